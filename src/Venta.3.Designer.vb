@@ -1,0 +1,4 @@
+Partial Class Venta
+    Inherits System.Windows.Forms.Form
+
+End Class
