@@ -21,8 +21,7 @@ Public Class Acceso
 
         If White.State = ConnectionState.Open Then
             ConexionCalrirel = White
-            Module1.CadenaConexionCalrirel = "Data Source=10.10.11.254,50152;User ID=sa; password=YOUR_PASSWORD;initial catalog=TALVATIX" &
-               ";Integrated Security=false;Connection Timeout=2"
+            Module1.CadenaConexionCalrirel = My.Settings.CadenaConexionCalrirel
         Else
 
             Try
@@ -32,8 +31,7 @@ Public Class Acceso
 
             If White2.State = ConnectionState.Open Then
                 ConexionCalrirel = White2
-                Module1.CadenaConexionCalrirel = "Data Source=203.0.113.10,50152;User ID=sa; password=YOUR_PASSWORD;initial catalog=TALVATIX" &
-               ";Integrated Security=false;Connection Timeout=2"
+                Module1.CadenaConexionCalrirel = Module1.CadenaConexionCalrirel2
             End If
 
             If White.State <> ConnectionState.Open And White2.State <> ConnectionState.Open Then

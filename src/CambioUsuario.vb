@@ -5,7 +5,7 @@ Public Class CambioUsuario
     ''' Connection Timeout=2 makes Open fail after two seconds, so an unreachable server soon shows
     ''' the message box.
     ''' </summary>
-    Private connectionString As String = "Data Source=203.0.113.10,50152;User ID=sa; password=YOUR_PASSWORD;initial catalog=TALVATIX;Integrated Security=false;Connection Timeout=2"
+    Private connectionString As String = CadenaConexionCalrirel2
     Private Sub CambioUsuario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Clearing first stops a repeated Load from duplicating buttons.
         FlowLayoutTrabajador.Controls.Clear()

@@ -41,6 +41,7 @@ Partial Public Class Cierre
     ''' form instance gets its own connection object.
     ''' </summary>
     Dim ConexionBetania As New SqlClient.SqlConnection(CadenaConexionBetania)
+    Dim ConexionCalrirel As New SqlClient.SqlConnection(CadenaConexionCalrirel)
 
     ''' <summary>
     ''' Field initializers, including the connection above, run before InitializeComponent. The

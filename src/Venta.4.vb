@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Partial Public Class Venta
     Inherits System.Windows.Forms.Form
 
-    Private ConexionBetania As SqlConnection
+    Private ConexionBetania As New SqlConnection(CadenaConexionBetania)
     Dim Entregado, productotx, IDproductotx, Preciotx As Object
     Dim elbotonCAT As Object
     Dim Tickettx, Pagotx As Object

@@ -9,11 +9,7 @@ Partial Public Class Ventas2
 
     'Required by the Windows Form Designer
 
-    ''' <summary>
-    ''' This only declares the field. It holds Nothing until a connection is assigned, and any use
-    ''' before that throws.
-    ''' </summary>
-    Dim ConexionCalrirel As SqlConnection
+    Dim ConexionCalrirel As New SqlConnection(CadenaConexionCalrirel)
     ''' <summary>
     ''' Fields declared without As are Object and late-bound, so they compile only with Option
     ''' Strict Off, and arithmetic or comparisons on them resolve at run time.

@@ -43,6 +43,42 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,50152;User ID=sa;password=TalvaTix.2026;initial catalog=TALVATIX;Integrated Security=false;Connection Timeout=2")>  _
+        Public ReadOnly Property CadenaConexionCalrirel() As String
+            Get
+                Return CType(Me("CadenaConexionCalrirel"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,50152;User ID=sa;password=TalvaTix.2026;initial catalog=TALVATIX;Integrated Security=false;Connection Timeout=2")>  _
+        Public ReadOnly Property CadenaConexionCalrirel2() As String
+            Get
+                Return CType(Me("CadenaConexionCalrirel2"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,50152;User ID=sa;password=TalvaTix.2026;initial catalog=TALVATIX;Integrated Security=false;Connection Timeout=2")>  _
+        Public ReadOnly Property CadenaConexionBetania() As String
+            Get
+                Return CType(Me("CadenaConexionBetania"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,50152;User ID=sa;password=TalvaTix.2026;initial catalog=TALVATIX;Integrated Security=false;Connection Timeout=2")>  _
+        Public ReadOnly Property CadenaConexionBetania2() As String
+            Get
+                Return CType(Me("CadenaConexionBetania2"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
