@@ -1,0 +1,26 @@
+-- Stand-in for the hotel program's database SHERCOGESTIONHOTEL (another program's, not TalvaTix's):
+-- only the tables and columns that Cobro's room-charge lookup reads. Loaded by stubs/SqlServer.
+CREATE DATABASE SHERCOGESTIONHOTEL;
+GO
+USE SHERCOGESTIONHOTEL;
+GO
+CREATE TABLE RESERVAS (
+    RESID int IDENTITY(1,1) PRIMARY KEY,
+    RESFECHAINI date,
+    RESFECHAFIN date,
+    RESCHECKOUT char(1) NOT NULL DEFAULT 'N',
+    resestado int NOT NULL DEFAULT 0
+);
+CREATE TABLE DETALLEOCUPACION (
+    DOIDRESERVA int,
+    DONUMHABIACION varchar(10),
+    DOIDCLIENTE int
+);
+CREATE TABLE CLIENTES (
+    USID int IDENTITY(1,1) PRIMARY KEY,
+    USNOMBRE char(30),
+    USAPELLIDO1 char(30),
+    USAPELLIDO2 char(30),
+    USDNI varchar(20)
+);
+GO
