@@ -1,0 +1,148 @@
+Imports System.Collections.Concurrent
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helper: runs test code on one UI thread (the program's default form instances belong to
+''' it), answers the modal message and input boxes the program shows and records their text, reads
+''' the database through the SQL Server stand-in and waits for printed tickets.
+''' </summary>
+Public Module Ui
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Answers for the next message boxes (OK when empty) and input boxes.</summary>
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Inputs As New Queue(Of String)
+    ''' <summary>Run on the UI thread when a modal form of that type shows.</summary>
+    Public ReadOnly OnModal As New Dictionary(Of Type, Action(Of Form))
+
+    Sub New()
+        Dim t As New Thread(AddressOf Loop_)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+    End Sub
+
+    Private Sub Loop_()
+        Dim timer As New System.Windows.Forms.Timer() With {.Interval = 50}
+        AddHandler timer.Tick, AddressOf Answer
+        timer.Start()
+        For Each a In work.GetConsumingEnumerable()
+            a()
+        Next
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            ElseIf f.GetType().Assembly Is GetType(Interaction).Assembly Then
+                Dim box = AllControls(f).OfType(Of TextBox)().First()
+                box.Text = If(Inputs.Count > 0, Inputs.Dequeue(), "")
+                f.DialogResult = DialogResult.OK
+            ElseIf OnModal.ContainsKey(f.GetType()) AndAlso f.Modal Then
+                Dim handler = OnModal(f.GetType())
+                OnModal.Remove(f.GetType())
+                handler(f)
+            End If
+        Next
+    End Sub
+
+    Public Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Runs the test body on the UI thread and rethrows what it throws.</summary>
+    Public Sub Run(body As Action)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            work.Add(Sub()
+                         Try
+                             Messages.Clear()
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 f.Hide()
+                             Next
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Lets the UI thread handle what is queued (paint, timers) for a while.</summary>
+    Public Sub Pump(Optional ms As Integer = 300)
+        Dim until = Date.Now.AddMilliseconds(ms)
+        While Date.Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>Logs in through the login form, as the program starts.</summary>
+    Public Sub LogIn(user As String)
+        Dim acceso As New Acceso()
+        acceso.Show()
+        acceso.TextBoxanom.Text = user
+        acceso.TextBoxpass.Text = "1234"
+        acceso.Buttonentrar.PerformClick()
+        Pump(100)
+    End Sub
+
+    ' ---------------------------------------------------------------- database
+    Public Function Query(sql As String, ParamArray values As Object()) As DataTable
+        Using conn As New SqlConnection(Module1.CadenaConexionCalrirel)
+            Dim cmd As New SqlCommand(sql, conn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim table As New DataTable()
+            Call New SqlDataAdapter(cmd).Fill(table)
+            Return table
+        End Using
+    End Function
+
+    Public Function Scalar(sql As String, ParamArray values As Object()) As Object
+        Dim t = Query(sql, values)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    ' ---------------------------------------------------------------- printed tickets
+    Public Const Spool = "/var/spool/cups-pdf/"
+
+    Public Function PrintedSoFar(printer As String) As HashSet(Of String)
+        Directory.CreateDirectory(Spool & printer)
+        Return New HashSet(Of String)(Directory.GetFiles(Spool & printer, "*.pdf"))
+    End Function
+
+    ''' <summary>The text of the PDFs printed on that queue since "before", waiting for them.</summary>
+    Public Function Printed(printer As String, before As HashSet(Of String), Optional count As Integer = 1) As String
+        Dim until = Date.Now.AddSeconds(30)
+        Do
+            Dim files = Directory.GetFiles(Spool & printer, "*.pdf").Where(Function(f) Not before.Contains(f)).OrderBy(Function(f) File.GetLastWriteTime(f)).ToList()
+            If files.Count >= count Then
+                Thread.Sleep(500)
+                Return String.Join(vbLf, files.Select(AddressOf PdfText))
+            End If
+            If Date.Now > until Then Return ""
+            Pump(200)
+        Loop
+    End Function
+
+    Private Function PdfText(pdf As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+End Module
