@@ -6,6 +6,6 @@ set -euo pipefail
 cd "$(dirname "$0")"
 bash stubs/sqlserver.sh
 bash stubs/printers.sh
-dotnet build src/TalvaTix.vbproj -v q --nologo >/dev/null
+dotnet build src/TalvaTix.vbproj -v q --nologo -clp:ErrorsOnly
 cd src/bin/Debug/net48
 LANG=es_ES.UTF-8 MONO_IOMAP=all exec mono TalvaTix.exe

@@ -5,7 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 bash stubs/sqlserver.sh
 bash stubs/printers.sh
-dotnet build tests/TalvaTix.Tests.vbproj -v q --nologo
+dotnet build tests/TalvaTix.Tests.vbproj -v q --nologo -clp:ErrorsOnly
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 set +e

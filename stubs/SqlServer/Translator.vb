@@ -185,8 +185,9 @@ Public Class Translator
     Private Shared Function Sym(s As String) As Tok
         Return New Tok(TokKind.Sym, s)
     End Function
+    ''' <summary>A word the translation writes: emitted as it is.</summary>
     Private Shared Function W(s As String) As Tok
-        Return New Tok(TokKind.Word, s)
+        Return New Tok(TokKind.Sym, s)
     End Function
     Private Shared Function Raw(s As String) As List(Of Tok)
         Return Tokenize(s)
