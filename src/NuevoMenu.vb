@@ -27,7 +27,7 @@ Public Class NuevoMenu
         Me.Controls.Add(ButtonToggleGestores)
 
         ' Configurar el panel de usuarios
-        Dim textosUsuarios As String() = {"Venta de productos", "Control de productos", "Cierre diario", "", "", "", "", ""}
+        Dim textosUsuarios As String() = {"Venta de productos", "Control de productos", "Cierre diario", "Venta en barra", "Venta en comedor", "", "", ""}
         ' The blank captions still become buttons, keeping both panels at eight equal rows.
         botonesUsuarios = CrearBotones(textosUsuarios, PanelUsuarios, AddressOf BotonUsuario_Click)
 
@@ -131,6 +131,12 @@ Public Class NuevoMenu
                 Me.Close()
             Case "Cierre diario"
                 Cierre.Show()
+                Me.Close()
+            Case "Venta en barra"
+                Venta.Show()
+                Me.Close()
+            Case "Venta en comedor"
+                Ventas2.Show()
                 Me.Close()
         End Select
     End Sub

@@ -72,7 +72,8 @@ Public Class MainMenuTests
         Ui.Run(Sub()
                    Dim screens = New Dictionary(Of String, Type) From {
                        {"Venta de productos", GetType(mesasventa)}, {"Control de productos", GetType(NuevoProducto)},
-                       {"Cierre diario", GetType(Cierre)}, {"Trazas", GetType(Trazas)},
+                       {"Cierre diario", GetType(Cierre)}, {"Venta en barra", GetType(Venta)}, {"Venta en comedor", GetType(Ventas2)},
+                       {"Trazas", GetType(Trazas)},
                        {"Cuadrante por meses", GetType(ControlVentas)}, {"Control de cierres", GetType(ControlCaja)},
                        {"Control de Tickets", GetType(TicketsMal)}, {"Control de Pagos", GetType(ControlPagos)},
                        {"Tickets sin contabilizar", GetType(elimninarPresencias)},
