@@ -146,3 +146,68 @@ Public Module Ui
         Return text
     End Function
 End Module
+
+''' <summary>Steps of the program's jobs, as a user takes them, shared by the tests.</summary>
+Friend Module Steps
+    Public Function Forms() As Global.TalvaTix.My.MyProject.MyForms
+        Return Global.TalvaTix.My.MyProject.Forms
+    End Function
+
+    Public Function Click(parent As Control, caption As String) As Button
+        Dim b = Ui.AllControls(parent).OfType(Of Button)().First(Function(x) x.Text = caption OrElse x.Text.StartsWith(caption & vbCrLf))
+        b.PerformClick()
+        Ui.Pump(50)
+        Return b
+    End Function
+
+    ''' <summary>Calls a form's own handler that no public control raises (grid clicks).</summary>
+    Public Sub Handler(target As Object, name As String, ParamArray args As Object())
+        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, args)
+        Ui.Pump(50)
+    End Sub
+
+    Public Function Shown(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>Job 18: a product added through Control de productos, unless it is there.</summary>
+    Public Sub Product(name As String, price As String, category As Integer)
+        If Ui.Scalar("select count(*) from Productos where Nombre = @p0", name) > 0 Then Return
+        Dim form = Forms.NuevoProducto
+        form.Show()
+        form.TextBoxNombre.Text = name
+        form.TextBoxprecio.Text = price
+        form.ComboBoxCategoria.SelectedValue = category
+        form.Buttonguardar.PerformClick()
+        form.Hide()
+    End Sub
+
+    ''' <summary>Jobs 4-5: the table map with the waiter and the dining room chosen.</summary>
+    Public Function TableMap() As mesasventa
+        Ui.LogIn("camarero")
+        Click(Forms.NuevoMenu, "Venta de productos")
+        Dim map = Forms.mesasventa
+        Ui.OnModal(GetType(CambioUsuario)) = Sub(f) Click(f, "Camarero")
+        map.Button1.PerformClick()
+        Ui.OnModal(GetType(Salones)) = Sub(f)
+                                           Dim grid = CType(f, Salones).DataGridViewsalones
+                                           Handler(f, "DataGridViewsalones_CellMouseClick", grid, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                                       End Sub
+        map.ButtonSalones.PerformClick()
+        Ui.Pump(100)
+        Return map
+    End Function
+
+    ''' <summary>Job 8: a table's order screen, opened from the map.</summary>
+    Public Function OpenTable(number As Integer) As Ventas
+        Dim map = TableMap()
+        Click(map.PanelBotones, number.ToString())
+        Return Shown(Of Ventas)()
+    End Function
+
+    ''' <summary>Job 9: a product of a category added to the order.</summary>
+    Public Sub Order(ventas As Ventas, category As String, product As String)
+        Click(ventas.flpCategorias, category)
+        Click(ventas.flpProductos, product)
+    End Sub
+End Module

@@ -215,7 +215,7 @@ INSERT INTO Trabajadores (IDTrabajador, Trabajador, Nivel, Activo, Visible, Usua
 INSERT INTO Trabajadores (IDTrabajador, Trabajador, Nivel, Activo, Visible, Usuario, Pass) VALUES (2, 'Camarero', 1, 1, 0, 'camarero', '1234');
 INSERT INTO Categorias (CATID, CATNombre, CATORDEN) VALUES (1, 'Bebidas', 1);
 INSERT INTO Categorias (CATID, CATNombre, CATORDEN) VALUES (7, 'Cafés', 2);
-INSERT INTO Categorias (CATID, CATNombre, CATORDEN, CATENUSO) VALUES (12, 'Menú', 3, 1);
+INSERT INTO Categorias (CATID, CATNombre, CATORDEN) VALUES (12, 'Menú', 3);
 INSERT INTO Categorias (CATID, CATNombre, CATORDEN) VALUES (13, 'Cocina', 4);
 INSERT INTO Categorias (CATID, CATNombre, CATORDEN) VALUES (16, 'Postres', 5);
 INSERT INTO Categorias (CATID, CATNombre, CATORDEN) VALUES (17, 'Primeros', 6);
