@@ -40,8 +40,8 @@ Module Module1
                 command.Parameters.AddWithValue("@FECHA", Date.Now)
                 command.Parameters.AddWithValue("@TIPO", CInt(tipo))
                 command.Parameters.AddWithValue("@PRODUCTO", CInt(idproducto))
-                command.Parameters.AddWithValue("@CANTIDAD", CDec(cantidad))
-                command.Parameters.AddWithValue("@PRECIO", CDec(precio))
+                command.Parameters.AddWithValue("@CANTIDAD", Importe(cantidad))
+                command.Parameters.AddWithValue("@PRECIO", Importe(precio))
                 command.Parameters.AddWithValue("@USUARIO", CInt(trabajador))
                 command.Parameters.AddWithValue("@MESA", CInt(mesa))
                 command.Parameters.AddWithValue("@TICKET", CInt(ticket))
@@ -52,4 +52,10 @@ Module Module1
             Debug.WriteLine("AñadirMovimiento: " & ex.Message)
         End Try
     End Sub
+
+    ''' <summary>A number given as a number or as text with a decimal comma or point ("2,5", "2.5").</summary>
+    Private Function Importe(valor) As Decimal
+        If TypeOf valor Is String Then Return Decimal.Parse(Replace(valor, ",", "."), Globalization.CultureInfo.InvariantCulture)
+        Return CDec(valor)
+    End Function
 End Module
