@@ -29,3 +29,131 @@ Public Class TableServiceTests
                End Sub)
     End Sub
 End Class
+
+Public Class TableLayoutTests
+
+    Private Shared Function Mouse(x As Integer, y As Integer) As MouseEventArgs
+        Return New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+    End Function
+
+    <Fact>
+    Public Sub Edited_layout_is_stored_and_out_of_use_tables_come_back()
+        Ui.Run(Sub()
+                   Dim map = Steps.TableMap()
+                   map.Bntmover.PerformClick()
+                   Dim table = map.PanelBotones.Controls.OfType(Of Button)().First(Function(b) b.Text = "2")
+                   Steps.Handler(map, "Button_MouseDown", table, Mouse(10, 10))
+                   Steps.Handler(map, "Button_MouseMove", table, Mouse(40, 30))
+                   Steps.Handler(map, "Button_MouseUp", table, Mouse(40, 30))
+                   Dim stored = Ui.Query("select COOLEFT, COOTOP from COORDENADASMESAS where COOIDMESA = 2").Rows(0)
+                   Assert.Equal({table.Left, table.Top}, {CInt(stored(0)), CInt(stored(1))})
+
+                   ' flip it, put it out of use, then back in use
+                   Steps.Handler(map, "Button_Click", table, EventArgs.Empty)
+                   map.VOLTEARToolStripMenuItem.PerformClick()
+                   Assert.Equal("Mesa4", Trim(Ui.Scalar("select COOIMAGEN from COORDENADASMESAS where COOIDMESA = 2")))
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   map.PONERSINUSOToolStripMenuItem.PerformClick()
+                   Ui.Pump(100)
+                   Assert.Equal(1, CInt(Ui.Scalar("select COOUSO from COORDENADASMESAS where COOIDMESA = 2")))
+                   Dim aside = map.PanelSin.Controls.OfType(Of Button)().First(Function(b) b.Text = "2")
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   aside.PerformClick()
+                   Ui.Pump(100)
+                   Assert.Equal(0, CInt(Ui.Scalar("select COOUSO from COORDENADASMESAS where COOIDMESA = 2")))
+                   Assert.Contains(map.PanelBotones.Controls.OfType(Of Button)(), Function(b) b.Text = "2")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Default_layout_is_stored_and_restored()
+        Ui.Run(Sub()
+                   Dim map = Steps.TableMap()
+                   map.Button4.PerformClick()
+                   Assert.Contains("Mesas predefinidas con exito", Ui.Messages)
+                   Dim table = map.PanelBotones.Controls.OfType(Of Button)().First(Function(b) b.Text = "1")
+                   Assert.Equal(table.Left, CInt(Ui.Scalar("select COODLEFT from MESASPORDEFECTO where COODIDMESA = 1")))
+                   Ui.Query("update COORDENADASMESAS set COOLEFT = 777 where COOIDMESA = 1")
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Ui.OnModal(GetType(Salones)) = Sub(f) Steps.Handler(f, "DataGridViewsalones_CellMouseClick", CType(f, Salones).DataGridViewsalones, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, Mouse(0, 0)))
+                   map.Button6.PerformClick()
+                   Ui.Pump(100)
+                   Assert.Equal(table.Left, CInt(Ui.Scalar("select COOLEFT from COORDENADASMESAS where COOIDMESA = 1")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Dining_room_needs_a_waiter_first()
+        Ui.Run(Sub()
+                   Ui.LogIn("camarero")
+                   Steps.Click(Steps.Forms.NuevoMenu, "Venta de productos")
+                   Dim map = Steps.Forms.mesasventa
+                   map.Labeltrabajador.Text = "Selecciona usuario"
+                   map.ButtonSalones.PerformClick()
+                   Assert.Equal({"Selecciona primero que usuario eres"}, Ui.Messages)
+               End Sub)
+    End Sub
+End Class
+
+Public Class OrderTests
+
+    <Fact>
+    Public Sub A_line_is_lowered_then_removed()
+        Ui.Run(Sub()
+                   Steps.Product("Agua", "1,5", 1)
+                   Dim ventas = Steps.OpenTable(4)
+                   Steps.Order(ventas, "Bebidas", "Agua")
+                   Steps.Order(ventas, "Bebidas", "Agua")
+                   Dim row = ventas.dgvPedido.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("NombreProducto").Value = "Agua").Index
+                   Steps.Handler(ventas, "dgvPedido_CellClick", ventas.dgvPedido, New DataGridViewCellEventArgs(0, row))
+                   Assert.Equal(1, CInt(Ui.Scalar("select TZCantidad from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 4 and Nombre = 'Agua' and TZCobrado = 'N'")))
+                   row = ventas.dgvPedido.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("NombreProducto").Value = "Agua").Index
+                   Steps.Handler(ventas, "dgvPedido_CellClick", ventas.dgvPedido, New DataGridViewCellEventArgs(0, row))
+                   Assert.Equal(0, CInt(Ui.Scalar("select count(*) from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 4 and Nombre = 'Agua' and TZCobrado = 'N'")))
+                   Assert.Equal(2, CInt(Ui.Scalar("select count(*) from MOVIMIENTOS where MVMESA = 4 and MVTIPOMOV in (2, 4)")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Change_of_table_number_shows_that_table()
+        Ui.Run(Sub()
+                   Steps.Product("Vino", "3", 1)
+                   Dim ventas = Steps.OpenTable(5)
+                   Steps.Order(ventas, "Bebidas", "Vino")
+                   ventas.BtnCambioMesa.PerformClick()
+                   ventas.Buttonel1.PerformClick()
+                   ventas.Buttonel2.PerformClick()
+                   ventas.BtnOKCamMes.PerformClick()
+                   Assert.Equal("12", ventas.LabelMesa.Text)
+                   Assert.Equal("12", Module1.mesaselect)
+                   Assert.Equal(0, ventas.dgvPedido.Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Drinks_order_prints_on_POS_80B_and_is_marked_sent()
+        Ui.Run(Sub()
+                   Steps.Product("Croquetas", "6", 13)
+                   Dim ventas = Steps.OpenTable(1)
+                   ventas.Button8.PerformClick()
+                   Assert.Equal({"Nada que enviar"}, Ui.Messages)
+                   Steps.Order(ventas, "Cocina", "Croquetas")
+                   Dim before = Ui.PrintedSoFar("POS-80B")
+                   ventas.Button8.PerformClick()
+                   Dim ticket = Ui.Printed("POS-80B", before)
+                   Assert.Contains("COMANDA CARTA", ticket)
+                   Assert.Contains("Croquetas", ticket)
+                   Assert.Equal(1, CInt(Ui.Scalar("select min(TZENVIADOCOCINA) from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 1 and Nombre = 'Croquetas'")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cash_drawer_opens_with_a_page_on_the_default_printer()
+        Ui.Run(Sub()
+                   Dim ventas = Steps.OpenTable(1)
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   ventas.ButtonAbircj.PerformClick()
+                   Assert.NotNull(Ui.Printed("POS-80A", before))
+               End Sub)
+    End Sub
+End Class

@@ -70,14 +70,20 @@ Public Module Ui
                              failure = ex
                          Finally
                              For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                 f.Hide()
+                                 Try
+                                     f.Close()
+                                 Catch
+                                 End Try
                              Next
+                             OnModal.Clear()
+                             Answers.Clear()
+                             Inputs.Clear()
                              done.Set()
                          End Try
                      End Sub)
             done.Wait()
         End Using
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
     ''' <summary>Lets the UI thread handle what is queued (paint, timers) for a while.</summary>
@@ -134,7 +140,7 @@ Public Module Ui
                 Thread.Sleep(500)
                 Return String.Join(vbLf, files.Select(AddressOf PdfText))
             End If
-            If Date.Now > until Then Return ""
+            If Date.Now > until Then Return Nothing
             Pump(200)
         Loop
     End Function
