@@ -157,3 +157,65 @@ Public Class OrderTests
                End Sub)
     End Sub
 End Class
+
+Public Class MenuTests
+
+    <Fact>
+    Public Sub A_menu_with_its_dishes_is_ordered_and_sent_to_the_kitchen()
+        Ui.Run(Sub()
+                   Steps.Product("Ensalada mixta", "0", 17)
+                   Steps.MenuType("MENU DEL DIA", "12.50")
+                   Steps.MenuDish("MENU DEL DIA", "Primeros", "Ensalada mixta")
+                   Dim ventas = Steps.OpenTable(2)
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   Dim kitchen As String = Nothing
+                   Ui.OnModal(GetType(Menus)) =
+                       Sub(f)
+                           Dim menus = CType(f, Menus)
+                           menus.Button2.PerformClick()
+                           Steps.Click(menus.FlpMenus, "MENU DEL DIA")
+                           menus.BtnMasM.PerformClick()
+                           menus.Button1.PerformClick()
+                           Steps.Click(menus.FlpMenus, "Ensalada mixta")
+                           menus.Button8.PerformClick()
+                           kitchen = Ui.Printed("POS-80A", before)
+                           menus.Close()
+                       End Sub
+                   ventas.BtnMenusV.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal(12.5D, CDec(Ui.Scalar("select TZPrecio from Trazas2 where TZMESA = 2 and TZIDProducto = 12 and TZCobrado = 'N'")))
+                   Assert.Equal(1, CInt(Ui.Scalar("select count(*) from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 2 and Nombre = 'Ensalada mixta' and TZENVIADOCOCINA = 1")))
+                   Assert.Contains("Ensalada mixta", kitchen)
+               End Sub)
+    End Sub
+End Class
+
+Public Class ChargeTests
+
+    <Fact>
+    Public Sub Whole_table_charged_in_cash_prints_the_receipt_and_gives_change()
+        Ui.Run(Sub()
+                   Steps.Product("Café", "1,2", 7)
+                   Dim ventas = Steps.OpenTable(4)
+                   Steps.Order(ventas, "Cafés", "Café")
+                   Dim nextTicket = CInt(Ui.Scalar("select max(TZTicket) + 1 from Trazas2"))
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   Ui.OnModal(GetType(Cobrar)) =
+                       Sub(f)
+                           Dim cobrar = CType(f, Cobrar)
+                           cobrar.ButtonCobrR.PerformClick()
+                           cobrar.Buttonefectivo.PerformClick()
+                           cobrar.Buttonel5.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
+                       End Sub
+                   ventas.Button1.PerformClick()
+                   Assert.Equal({"No se ha puesto la forma de pago", "Hay que devolver 3,80"}, Ui.Messages)
+                   Dim line = Ui.Query("select TZCobrado, TZTicket, TZPago from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 4 and Nombre = 'Café'").Rows(0)
+                   Assert.Equal({"S", nextTicket.ToString(), "0"}, {line(0).ToString(), line(1).ToString(), line(2).ToString()})
+                   Assert.Equal(1, CInt(Ui.Scalar("select count(*) from MOVIMIENTOS where MVTIPOMOV = 5 and MVTICKET = @p0", nextTicket)))
+                   Dim receipt = Ui.Printed("POS-80A", before)
+                   Assert.Contains("Café", receipt)
+                   Assert.Contains("Mesa: 004", receipt)
+               End Sub)
+    End Sub
+End Class

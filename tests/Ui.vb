@@ -19,6 +19,7 @@ Public Module Ui
     Public ReadOnly Inputs As New Queue(Of String)
     ''' <summary>Run on the UI thread when a modal form of that type shows.</summary>
     Public ReadOnly OnModal As New Dictionary(Of Type, Action(Of Form))
+    Private ModalFailure As Exception
 
     Sub New()
         Dim t As New Thread(AddressOf Loop_)
@@ -49,7 +50,16 @@ Public Module Ui
             ElseIf OnModal.ContainsKey(f.GetType()) AndAlso f.Modal Then
                 Dim handler = OnModal(f.GetType())
                 OnModal.Remove(f.GetType())
-                handler(f)
+                ' Run from the dialog's own loop, not inside this tick, so message boxes that
+                ' the handler raises are answered too.
+                f.BeginInvoke(Sub()
+                                  Try
+                                      handler(f)
+                                  Catch ex As Exception
+                                      ModalFailure = ex
+                                      f.Close()
+                                  End Try
+                              End Sub)
             End If
         Next
     End Sub
@@ -65,12 +75,15 @@ Public Module Ui
             work.Add(Sub()
                          Try
                              Messages.Clear()
+                             ModalFailure = Nothing
                              body()
+                             If ModalFailure IsNot Nothing Then failure = ModalFailure
                          Catch ex As Exception
                              failure = ex
                          Finally
                              For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                  Try
+                                     f.Enabled = True
                                      f.Close()
                                  Catch
                                  End Try
@@ -146,7 +159,7 @@ Public Module Ui
     End Function
 
     Private Function PdfText(pdf As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
         Dim text = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return text
@@ -186,6 +199,7 @@ Friend Module Steps
         form.ComboBoxCategoria.SelectedValue = category
         form.Buttonguardar.PerformClick()
         form.Hide()
+        Assert.True(Ui.Scalar("select count(*) from Productos where Nombre = @p0", name) > 0, String.Join("; ", Ui.Messages))
     End Sub
 
     ''' <summary>Jobs 4-5: the table map with the waiter and the dining room chosen.</summary>
@@ -203,6 +217,33 @@ Friend Module Steps
         Ui.Pump(100)
         Return map
     End Function
+
+    ''' <summary>Job 20: a daily menu type added through Nuevo Menú, unless it is there.</summary>
+    Public Sub MenuType(name As String, price As String)
+        If Ui.Scalar("select count(*) from TIPOMENU2 where MU2NOMBRE = @p0", name) > 0 Then Return
+        Dim form = Forms.DiseñarMenus
+        form.Show()
+        form.TextBoxNuevoMenu.Text = name
+        form.TextBoxnmprecio.Text = price
+        form.CheckBoxtpmdia.Checked = True
+        form.BtnAñadirMenu.PerformClick()
+        form.Close()
+    End Sub
+
+    ''' <summary>Job 19: a product given to a menu type as a dish of a course.</summary>
+    Public Sub MenuDish(menu As String, course As String, product As String)
+        Dim form = Forms.ConfigurarMenus
+        form.Show()
+        Click(form, course)
+        For Each row As DataGridViewRow In form.dgvDPatos.Rows
+            row.Cells("Selpla").Value = row.Cells("Nombre").Value = product
+        Next
+        For Each row As DataGridViewRow In form.dgvDMenusC.Rows
+            row.Cells("Selmen").Value = row.Cells("MU2NOMBRE").Value = menu
+        Next
+        form.Button1.PerformClick()
+        form.Close()
+    End Sub
 
     ''' <summary>Job 8: a table's order screen, opened from the map.</summary>
     Public Function OpenTable(number As Integer) As Ventas
