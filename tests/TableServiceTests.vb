@@ -219,3 +219,84 @@ Public Class ChargeTests
                End Sub)
     End Sub
 End Class
+
+Public Class PaymentRuleTests
+
+    Private Shared Function Line(table As Integer, product As String) As DataRow
+        Return Ui.Query("select TZCobrado, TZPago, TZTicket, TZQUIENINVITA from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = @p0 and Nombre = @p1", table, product).Rows(0)
+    End Function
+
+    <Fact>
+    Public Sub Partial_charge_by_card_pays_only_the_chosen_line()
+        Ui.Run(Sub()
+                   Steps.Product("Tónica", "2", 1)
+                   Steps.Product("Zumo", "3", 1)
+                   Dim ventas = Steps.OpenTableNumber(22)
+                   Steps.Order(ventas, "Bebidas", "Tónica")
+                   Steps.Order(ventas, "Bebidas", "Zumo")
+                   Ui.OnModal(GetType(Cobrar)) =
+                       Sub(f)
+                           Dim cobrar = CType(f, Cobrar)
+                           cobrar.Button1.PerformClick()
+                           Dim row = cobrar.dgvPedidoCob.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("Producto").Value = "Tónica").Index
+                           Steps.Handler(cobrar, "dgvPedido_CellMouseUp", cobrar.dgvPedidoCob, New DataGridViewCellMouseEventArgs(0, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                           cobrar.Buttontarjeta.PerformClick()
+                           cobrar.Buttonel2.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
+                           cobrar.ButtonSalir.PerformClick()
+                       End Sub
+                   ventas.Button1.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal({"S", "1"}, {Line(22, "Tónica")(0).ToString(), Line(22, "Tónica")(1).ToString()})
+                   Assert.Equal("N", Line(22, "Zumo")(0).ToString())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Underpaid_is_refused_and_an_invitation_needs_who_authorises_it()
+        Ui.Run(Sub()
+                   Steps.Product("Refresco", "2,5", 1)
+                   Dim ventas = Steps.OpenTableNumber(23)
+                   Steps.Order(ventas, "Bebidas", "Refresco")
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   Ui.OnModal(GetType(Cobrar)) =
+                       Sub(f)
+                           Dim cobrar = CType(f, Cobrar)
+                           cobrar.Buttonefectivo.PerformClick()
+                           cobrar.Buttonel2.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
+                           cobrar.ButtonFact.PerformClick()
+                           cobrar.TextBoxQuienInvita.Text = "Ana"
+                           cobrar.ButtonCobrR.PerformClick()
+                           cobrar.TextBoxQuienInvita.Text = "Ana García"
+                           cobrar.ButtonCobrR.PerformClick()
+                       End Sub
+                   ventas.Button1.PerformClick()
+                   Assert.Equal({"El total pagado no coincide con el total a cobrar", "Hay que poner quien autoriza la invitación"}, Ui.Messages)
+                   Dim paid = Line(23, "Refresco")
+                   Assert.Equal({"S", "3", "Ana García"}, {paid(0).ToString(), paid(1).ToString(), paid(3).ToString()})
+                   Assert.Contains("Ana García", Ui.Printed("POS-80A", before))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_bill_prints_before_charging_and_stores_nothing()
+        Ui.Run(Sub()
+                   Steps.Product("Cerveza", "2,8", 1)
+                   Dim ventas = Steps.OpenTableNumber(24)
+                   Steps.Order(ventas, "Bebidas", "Cerveza")
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   Dim bill As String = Nothing
+                   Ui.OnModal(GetType(Cobrar)) =
+                       Sub(f)
+                           CType(f, Cobrar).Button4.PerformClick()
+                           bill = Ui.Printed("POS-80A", before)
+                           CType(f, Cobrar).ButtonSalir.PerformClick()
+                       End Sub
+                   ventas.Button1.PerformClick()
+                   Assert.Contains("Cerveza", bill)
+                   Assert.Contains("2,80", bill)
+                   Assert.Equal("N", Line(24, "Cerveza")(0).ToString())
+               End Sub)
+    End Sub
+End Class

@@ -252,6 +252,17 @@ Friend Module Steps
         Return Shown(Of Ventas)()
     End Function
 
+    ''' <summary>Jobs 8 and 11: the order screen moved to another table number.</summary>
+    Public Function OpenTableNumber(number As Integer) As Ventas
+        Dim ventas = OpenTable(1)
+        ventas.BtnCambioMesa.PerformClick()
+        For Each digit In number.ToString()
+            Click(ventas, digit.ToString())
+        Next
+        ventas.BtnOKCamMes.PerformClick()
+        Return ventas
+    End Function
+
     ''' <summary>Job 9: a product of a category added to the order.</summary>
     Public Sub Order(ventas As Ventas, category As String, product As String)
         Click(ventas.flpCategorias, category)
