@@ -300,3 +300,22 @@ Public Class PaymentRuleTests
                End Sub)
     End Sub
 End Class
+
+Public Class CashDrawerTests
+
+    <Fact>
+    Public Sub Charge_screen_sends_the_drawer_kick_to_POS_80A()
+        Ui.Run(Sub()
+                   Dim ventas = Steps.OpenTableNumber(25)
+                   Dim port = New IO.FileInfo("\\\POS-80A").FullName
+                   IO.File.Delete(port)
+                   Ui.OnModal(GetType(Cobrar)) =
+                       Sub(f)
+                           CType(f, Cobrar).ButtonaBRIRcAJON.PerformClick()
+                           CType(f, Cobrar).ButtonSalir.PerformClick()
+                       End Sub
+                   ventas.Button1.PerformClick()
+                   Assert.Equal(New Byte() {27, 112, 0, 25, 250}, IO.File.ReadAllBytes(port))
+               End Sub)
+    End Sub
+End Class
