@@ -188,6 +188,37 @@ Public Class MenuTests
                    Assert.Contains("Ensalada mixta", kitchen)
                End Sub)
     End Sub
+    <Fact>
+    Public Sub A_menu_keeps_its_dishes_until_they_are_removed()
+        Ui.Run(Sub()
+                   Steps.Product("Sopa", "0", 17)
+                   Steps.MenuType("MENU DEL DIA", "12.50")
+                   Steps.MenuDish("MENU DEL DIA", "Primeros", "Sopa")
+                   Dim ventas = Steps.OpenTableNumber(26)
+                   Dim menusLeft = -1
+                   Ui.OnModal(GetType(Menus)) =
+                       Sub(f)
+                           Dim menus = CType(f, Menus)
+                           menus.Button2.PerformClick()
+                           Steps.Click(menus.FlpMenus, "MENU DEL DIA")
+                           menus.BtnMasM.PerformClick()
+                           menus.Button1.PerformClick()
+                           Steps.Click(menus.FlpMenus, "Sopa")
+                           menus.Button2.PerformClick()
+                           menus.dgvDMenusM.Rows(0).Selected = True
+                           menus.BtnmenosM.PerformClick()
+                           menus.dgvDMenusPM.Rows(0).Selected = True
+                           menus.BtnRestarProd.PerformClick()
+                           menus.dgvDMenusM.Rows(0).Selected = True
+                           menus.BtnmenosM.PerformClick()
+                           menusLeft = CInt(Ui.Scalar("select count(*) from Trazas2 where TZMESA = 26"))
+                           menus.Close()
+                       End Sub
+                   ventas.BtnMenusV.PerformClick()
+                   Assert.Equal({"No hay un menu vacio. Elimina los platos entes de eliminar el menú"}, Ui.Messages)
+                   Assert.Equal(0, menusLeft)
+               End Sub)
+    End Sub
 End Class
 
 Public Class ChargeTests
