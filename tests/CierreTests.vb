@@ -1,6 +1,22 @@
 ''' <summary>Job 21: the daily closing.</summary>
 Public Class CierreTests
 
+    Friend Shared Function CashSale(table As Integer, product As String, price As String) As Integer
+        Steps.Product(product, price, 1)
+        Dim ventas = Steps.OpenTableNumber(table)
+        Steps.Order(ventas, "Bebidas", product)
+        Ui.OnModal(GetType(Cobrar)) =
+            Sub(f)
+                Dim cobrar = CType(f, Cobrar)
+                cobrar.Buttonefectivo.PerformClick()
+                cobrar.Buttonel5.PerformClick()
+                cobrar.Buttonel0.PerformClick()
+                cobrar.ButtonCobrR.PerformClick()
+            End Sub
+        ventas.Button1.PerformClick()
+        Return CInt(Ui.Scalar("select max(TZTicket) from Trazas2"))
+    End Function
+
     Private Shared Function OpenCierre() As Cierre
         Ui.LogIn("gerente")
         Dim menu = Global.TalvaTix.My.MyProject.Forms.NuevoMenu
@@ -21,6 +37,45 @@ Public Class CierreTests
                    Assert.Contains(cierre.TextBoxtkemitidos.Text, ticket)
                    Assert.Equal(cierres, CInt(Ui.Scalar("select count(*) from Cierre")))
                    cierre.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Z_needs_the_cash_and_card_to_match_then_closes_the_period()
+        Ui.Run(Sub()
+                   CashSale(31, "Gin tonic", "8")
+                   Ui.Messages.Clear()
+                   Dim cierre = OpenCierre()
+                   Dim open = CInt(Ui.Scalar("select count(*) from Trazas2 where TZZ = 0 and TZCobrado = 'S'"))
+                   cierre.TextBoxtotaltarjcaja.Text = "999"
+                   cierre.ButtonTotalapp.PerformClick()
+                   cierre.ButtonimprimirZ.PerformClick()
+                   Assert.Equal({"No cuadra el efectivo total", "No cuadra las tajetas en el total", "No se puede hacer Z si hay algun descuadre"}, Ui.Messages)
+                   Assert.Equal(Drawing.Color.Salmon, cierre.TextBoxdescuadreefec.BackColor)
+
+                   ' count the drawer: what the app says, less the withdrawals
+                   Dim cash = CDec(cierre.TextBoxtotalefectivoapp.Text) - CDec(cierre.TextBoxefretirado.Text)
+                   cierre.TextBox1e.Text = Math.Floor(cash).ToString()
+                   cierre.TextBox1c.Text = ((cash - Math.Floor(cash)) * 100).ToString("0")
+                   cierre.Buttonvertotalefec.PerformClick()
+                   cierre.TextBoxtotaltarjcaja.Text = cierre.TextBoxtotaltarjapp.Text
+                   Ui.Messages.Clear()
+                   cierre.ButtonTotalapp.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal("0,00", cierre.TextBoxdescuadreefec.Text)
+
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   Ui.Inputs.Enqueue(Date.Today.ToString("ddMMyyyy"))
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   cierre.ButtonimprimirZ.PerformClick()
+                   Assert.Contains("Cierre Z realizado con exito", Ui.Messages)
+                   Assert.Contains("Cierre Z", Ui.Printed("POS-80A", before))
+                   Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets, CRFecha from Cierre order by CRID desc").Rows(0)
+                   Assert.Equal(CDec(cierre.TextBoxtotalefectivoapp.Text), CDec(stored(0)))
+                   Assert.Equal(Date.Today, CDate(stored(2)))
+                   Assert.Equal(0, CInt(Ui.Scalar("select count(*) from Trazas2 where TZZ = 0 and TZCobrado = 'S'")))
+                   Assert.Equal(0, CInt(Ui.Scalar("select count(*) from Retiradas where REContabilizada = 0")))
+                   Assert.True(open > 0)
                End Sub)
     End Sub
 End Class

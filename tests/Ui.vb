@@ -43,7 +43,8 @@ Public Module Ui
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-            ElseIf f.GetType().Assembly Is GetType(Interaction).Assembly Then
+            ElseIf f.GetType() Is GetType(Form) AndAlso AllControls(f).OfType(Of TextBox)().Any() Then
+                ' Mono's InputBox is a plain Form with a TextBox
                 Dim box = AllControls(f).OfType(Of TextBox)().First()
                 box.Text = If(Inputs.Count > 0, Inputs.Dequeue(), "")
                 f.DialogResult = DialogResult.OK
