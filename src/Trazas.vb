@@ -274,8 +274,11 @@ Public Class Trazas
                 ConexionCalrirel.Close()
             End Try
 
-            ' Mostrar en el DataGridView
+            ' Mostrar en el DataGridView. Mono's grid fails to size AllCells columns while a bound
+            ' table adds them, so the columns are sized once they are all there.
+            DataGridViewTrazas.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             DataGridViewTrazas.DataSource = dt
+            DataGridViewTrazas.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
             ' Renombrar columnas y ocultar MVID
             If DataGridViewTrazas.Columns.Contains("MVID") Then

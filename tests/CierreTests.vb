@@ -17,7 +17,20 @@ Public Class CierreTests
         Return CInt(Ui.Scalar("select max(TZTicket) from Trazas2"))
     End Function
 
-    Private Shared Function OpenCierre() As Cierre
+    ''' <summary>Counts the drawer as the app says (less withdrawals), checks it and makes the Z.</summary>
+    Friend Shared Sub Balance(cierre As Cierre)
+        Dim cash = CDec(cierre.TextBoxtotalefectivoapp.Text) - CDec(cierre.TextBoxefretirado.Text)
+        cierre.TextBox1e.Text = Math.Floor(cash).ToString()
+        cierre.TextBox1c.Text = ((cash - Math.Floor(cash)) * 100).ToString("0")
+        cierre.Buttonvertotalefec.PerformClick()
+        cierre.TextBoxtotaltarjcaja.Text = cierre.TextBoxtotaltarjapp.Text
+        cierre.ButtonTotalapp.PerformClick()
+        Ui.Inputs.Enqueue(Date.Today.ToString("ddMMyyyy"))
+        Ui.Answers.Enqueue(DialogResult.Yes)
+        cierre.ButtonimprimirZ.PerformClick()
+    End Sub
+
+    Friend Shared Function OpenCierre() As Cierre
         Ui.LogIn("gerente")
         Dim menu = Global.TalvaTix.My.MyProject.Forms.NuevoMenu
         Ui.AllControls(menu).OfType(Of Button)().First(Function(b) b.Text = "Cierre diario").PerformClick()
@@ -53,22 +66,11 @@ Public Class CierreTests
                    Assert.Equal({"No cuadra el efectivo total", "No cuadra las tajetas en el total", "No se puede hacer Z si hay algun descuadre"}, Ui.Messages)
                    Assert.Equal(Drawing.Color.Salmon, cierre.TextBoxdescuadreefec.BackColor)
 
-                   ' count the drawer: what the app says, less the withdrawals
-                   Dim cash = CDec(cierre.TextBoxtotalefectivoapp.Text) - CDec(cierre.TextBoxefretirado.Text)
-                   cierre.TextBox1e.Text = Math.Floor(cash).ToString()
-                   cierre.TextBox1c.Text = ((cash - Math.Floor(cash)) * 100).ToString("0")
-                   cierre.Buttonvertotalefec.PerformClick()
-                   cierre.TextBoxtotaltarjcaja.Text = cierre.TextBoxtotaltarjapp.Text
                    Ui.Messages.Clear()
-                   cierre.ButtonTotalapp.PerformClick()
-                   Assert.Empty(Ui.Messages)
-                   Assert.Equal("0,00", cierre.TextBoxdescuadreefec.Text)
-
                    Dim before = Ui.PrintedSoFar("POS-80A")
-                   Ui.Inputs.Enqueue(Date.Today.ToString("ddMMyyyy"))
-                   Ui.Answers.Enqueue(DialogResult.Yes)
-                   cierre.ButtonimprimirZ.PerformClick()
-                   Assert.Contains("Cierre Z realizado con exito", Ui.Messages)
+                   Balance(cierre)
+                   Assert.Equal("0,00", cierre.TextBoxdescuadreefec.Text)
+                   Assert.Equal({"¿Quieres hacer el cierre Z con fecha " & Date.Today.ToString("dd/MM/yyyy") & "?", "Cierre Z realizado con exito"}, Ui.Messages)
                    Assert.Contains("Cierre Z", Ui.Printed("POS-80A", before))
                    Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets, CRFecha from Cierre order by CRID desc").Rows(0)
                    Assert.Equal(CDec(cierre.TextBoxtotalefectivoapp.Text), CDec(stored(0)))

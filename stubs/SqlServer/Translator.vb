@@ -190,7 +190,7 @@ Public Class Translator
         Return New Tok(TokKind.Sym, s)
     End Function
     Private Shared Function Raw(s As String) As List(Of Tok)
-        Return Tokenize(s)
+        Return Tokenize(s).Select(Function(x) If(x.Kind = TokKind.Word, W(x.Text), x)).ToList()
     End Function
     Private Shared Function Paren(inner As IEnumerable(Of Tok)) As List(Of Tok)
         Dim l As New List(Of Tok) From {Sym("(")}

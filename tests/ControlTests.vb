@@ -1,0 +1,68 @@
+''' <summary>Jobs 22-27: the manager's control screens, on sales made through the program.</summary>
+Public Class ControlTests
+
+    Private Shared Function Open(Of T As Form)(caption As String) As T
+        Ui.LogIn("gerente")
+        Steps.Click(Steps.Forms.NuevoMenu, caption)
+        Return Steps.Shown(Of T)()
+    End Function
+
+    <Fact>
+    Public Sub Closings_are_listed_and_one_is_shown_in_detail()
+        Ui.Run(Sub()
+                   CierreTests.CashSale(41, "Vermut", "3")
+                   CierreTests.Balance(CierreTests.OpenCierre())
+                   Dim caja = Open(Of ControlCaja)("Control de cierres")
+                   caja.DateTimePickerccd.Value = Date.Today.AddDays(-1)
+                   caja.DateTimePickerccd2.Value = Date.Today
+                   caja.Buttonguardar.PerformClick()
+                   Dim grid = caja.DataGridViewCaja
+                   Assert.True(grid.Rows.Count > 0)
+                   Dim last = grid.Rows(grid.Rows.Count - 1)
+                   grid.CurrentCell = last.Cells(0)
+                   last.Selected = True
+                   Steps.Handler(caja, "DataGridViewCaja_RowHeaderMouseClick", grid, New DataGridViewCellMouseEventArgs(-1, last.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                   Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets from Cierre order by CRID desc").Rows(0)
+                   Assert.Equal(CDec(stored(0)), CDec(caja.TextBoxefd.Text))
+                   Assert.Equal(stored(1).ToString(), caja.TextBoxtk.Text)
+                   Assert.Equal("0,00", caja.TextBoxdesef.Text)
+                   Assert.Contains("Cierre Z realizado con exito", Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Monthly_grid_sums_each_product_by_day()
+        Ui.Run(Sub()
+                   CierreTests.CashSale(42, "Mosto", "2")
+                   Dim grid = Open(Of ControlVentas)("Cuadrante por meses")
+                   grid.CheckBoxproducto.Checked = True
+                   Ui.Messages.Clear()
+                   grid.Buttoncuabuscar.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Dim row = grid.DataGridViewconven.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Mosto")
+                   Dim today = grid.DataGridViewconven.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "Dia" & Date.Today.Day)
+                   Assert.Equal(2D, CDec(row.Cells(today.Index).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Movement_log_filters_by_table_and_type()
+        Ui.Run(Sub()
+                   CierreTests.CashSale(9, "Horchata", "2")
+                   Dim log = Open(Of Trazas)("Trazas")
+                   log.cmbMesa.SelectedValue = 9
+                   log.cmbTipoMov.SelectedValue = 5
+                   log.btnFiltrar.PerformClick()
+                   Dim rows = log.DataGridViewTrazas.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+                   Assert.Single(rows)
+                   Assert.Equal(2D, CDec(rows(0).Cells("Precio").Value))
+
+                   log.txtTicket.Text = "uno"
+                   log.btnFiltrar.PerformClick()
+                   log.txtTicket.Text = ""
+                   log.dtpInicio.Value = Date.Today.AddDays(1)
+                   log.btnFiltrar.PerformClick()
+                   Assert.Equal({"Hay que devolver 48,00", "El ticket debe ser un número válido.", "La fecha final no puede ser menor que la inicial."}, Ui.Messages)
+               End Sub)
+    End Sub
+End Class
