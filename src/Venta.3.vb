@@ -360,7 +360,6 @@ Partial Public Class Venta
         Labeldev.Visible = False
         Labelent.Visible = False
         Buttonliment.Visible = False
-        Buttonlimp.Visible = False
         TextBoxEntregado.Text = "0"
         TextBoxEntregado.Visible = False
         Buttond1.Visible = False

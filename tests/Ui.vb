@@ -203,6 +203,27 @@ Friend Module Steps
         Assert.True(Ui.Scalar("select count(*) from Productos where Nombre = @p0", name) > 0, String.Join("; ", Ui.Messages))
     End Sub
 
+    ''' <summary>Job 18: a product ticked "U" (in use), which the counter screen lists.</summary>
+    Public Sub CounterProduct(name As String, price As String)
+        Product(name, price, 1)
+        If CInt(Ui.Scalar("select EnUso from Productos where Nombre = @p0", name)) = 1 Then Return
+        Dim form = Forms.NuevoProducto
+        form.Show()
+        form.CheckBoxuso.Checked = False
+        form.TextBoxBuscar.Text = name
+        Dim row = form.DataGridViewProductos.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("nombre").Value) = name)
+        form.DataGridViewProductos.CurrentCell = row.Cells("Uso")
+        Handler(form, "DataGridViewProductos_CellClick", form.DataGridViewProductos, New DataGridViewCellEventArgs(row.Cells("Uso").ColumnIndex, row.Index))
+        form.Close()
+    End Sub
+
+    ''' <summary>Job 28: the counter screen, from the main menu after logging in.</summary>
+    Public Function Counter() As Venta
+        Ui.LogIn("gerente")
+        Click(Forms.NuevoMenu, "Venta en barra")
+        Return Shown(Of Venta)()
+    End Function
+
     ''' <summary>Jobs 4-5: the table map with the waiter and the dining room chosen.</summary>
     Public Function TableMap() As mesasventa
         Ui.LogIn("camarero")
