@@ -102,7 +102,7 @@ Partial Public Class Venta
     ''' All worker buttons route here. The pressed button's Text and Name become the current
     ''' worker's name and id, which are used when saving.
     ''' </summary>
-    Private Sub ButtonPaneltra_Click(sendert As Object, e As EventArgs) Handles ButtonPaneltra.Click
+    Private Sub ButtonPaneltra_Click(sendert As Object, e As EventArgs)
 
         accnomtra = sendert.text
         accidtra = sendert.name

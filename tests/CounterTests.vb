@@ -42,4 +42,89 @@ Public Class CounterTests
                    Assert.Equal({"S", "1"}, {line(0).ToString(), line(1).ToString()})
                End Sub)
     End Sub
+
+    ''' <summary>Job 29: a counter ticket printed unpaid; returns its number.</summary>
+    Friend Shared Function PendingTicket(venta As Venta, product As String) As Integer
+        Steps.Click(venta.FlowLayoutPanelBEBIDAS, product)
+        venta.ButtonImprimir.PerformClick()
+        venta.ButtonLimpGrid.PerformClick()
+        Return LastTicket()
+    End Function
+
+    <Fact>
+    Public Sub Pending_ticket_is_printed_listed_recalled_and_charged()
+        Ui.Run(Sub()
+                   Steps.CounterProduct("Bocadillo", "4")
+                   Dim venta = Steps.Counter()
+                   Dim before = Ui.PrintedSoFar("POS-80A")
+                   Dim ticket = PendingTicket(venta, "Bocadillo")
+                   Assert.Contains("Bocadillo", Ui.Printed("POS-80A", before))
+                   Assert.Equal("N", Lines(ticket).Rows(0)(0).ToString())
+
+                   venta.Buttonpend.PerformClick()
+                   Dim pending = Steps.Shown(Of TicketsPendientes)()
+                   Assert.Contains(pending.DataGridViewPendientes.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells(0).Value) = ticket)
+                   pending.ButtonPENSALIR.PerformClick()
+
+                   venta = Steps.Shown(Of Venta)()
+                   venta.TextBoxtkbus.Text = ticket.ToString()
+                   venta.ButtonRecuperar.PerformClick()
+                   Assert.Equal("Ticket pendiente de cobro", venta.Labelestadoticket.Text)
+                   venta.Buttonefectivo.PerformClick()
+                   venta.Buttond5.PerformClick()
+                   venta.Buttonlimp.PerformClick()
+                   Assert.Equal("S", Lines(ticket).Rows(0)(0).ToString())
+                   venta.TextBoxtkbus.Text = "999999"
+                   venta.ButtonRecuperar.PerformClick()
+                   Assert.Contains("No se ha podido encontrar ningun ticket con ese número", Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cancelling_needs_a_reason_and_an_invitation_who_authorises_it()
+        Ui.Run(Sub()
+                   Steps.CounterProduct("Pincho", "2,5")
+                   Dim venta = Steps.Counter()
+                   Dim ticket = PendingTicket(venta, "Pincho")
+                   venta.TextBoxtkbus.Text = ticket.ToString()
+                   venta.ButtonRecuperar.PerformClick()
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Ui.Inputs.Enqueue("")
+                   venta.Button1.PerformClick()
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Ui.Inputs.Enqueue("Cliente se fue")
+                   venta.Button1.PerformClick()
+                   Assert.Contains("No se ha escrito el motivo de la cancelación del ticket", Ui.Messages)
+                   Dim cancelled = Lines(ticket).Rows(0)
+                   Assert.Equal({"1", "Cliente se fue"}, {cancelled(4).ToString(), cancelled(5).ToString()})
+
+                   venta.ButtonLimpGrid.PerformClick()
+                   Steps.Click(venta.FlowLayoutPanelBEBIDAS, "Pincho")
+                   Ui.Inputs.Enqueue("")
+                   venta.ButtonFact.PerformClick()
+                   Ui.Inputs.Enqueue("Director")
+                   venta.ButtonFact.PerformClick()
+                   Assert.Contains("Hay que poner quien autoriza la invitacion", Ui.Messages)
+                   Assert.Equal("2", Lines(LastTicket()).Rows(0)(1).ToString())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Withdrawal_is_stored_and_the_worker_chosen()
+        Ui.Run(Sub()
+                   Dim venta = Steps.Counter()
+                   Ui.Inputs.Enqueue("")
+                   venta.ButtonRetirada.PerformClick()
+                   Ui.Inputs.Enqueue("20")
+                   Ui.Inputs.Enqueue("Proveedor pan")
+                   venta.ButtonRetirada.PerformClick()
+                   Assert.Equal({"Escribe la candidad", "Retirada o pago añadido con exito"}, Ui.Messages)
+                   Assert.Equal(20D, CDec(Ui.Scalar("select RECantidad from Retiradas where RENombre = 'Proveedor pan'")))
+
+                   venta.ButtonPaneltra.PerformClick()
+                   Steps.Click(venta.FlowLayouttrabajadores, "Camarero")
+                   Assert.Equal("Camarero", venta.Labeltra.Text)
+                   Assert.Equal("2", Module1.accidtra)
+               End Sub)
+    End Sub
 End Class

@@ -86,8 +86,15 @@ Public Module Ui
                                  Try
                                      f.Enabled = True
                                      f.Close()
+                                     f.Dispose()
                                  Catch
                                  End Try
+                             Next
+                             ' The program's default form instances start anew in the next test.
+                             Dim forms = Global.TalvaTix.My.MyProject.Forms
+                             For Each field In forms.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) GetType(Form).IsAssignableFrom(x.FieldType))
+                                 CType(field.GetValue(forms), Form)?.Dispose()
+                                 field.SetValue(forms, Nothing)
                              Next
                              OnModal.Clear()
                              Answers.Clear()
@@ -174,7 +181,8 @@ Friend Module Steps
     End Function
 
     Public Function Click(parent As Control, caption As String) As Button
-        Dim b = Ui.AllControls(parent).OfType(Of Button)().First(Function(x) x.Text = caption OrElse x.Text.StartsWith(caption & vbCrLf))
+        Dim b = Ui.AllControls(parent).OfType(Of Button)().FirstOrDefault(Function(x) x.Text = caption OrElse x.Text.StartsWith(caption & vbCrLf))
+        If b Is Nothing Then Throw New Exception($"No button ""{caption}"" among: " & String.Join(" | ", Ui.AllControls(parent).OfType(Of Button)().Select(Function(x) x.Text)))
         b.PerformClick()
         Ui.Pump(50)
         Return b
