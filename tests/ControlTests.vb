@@ -65,4 +65,81 @@ Public Class ControlTests
                    Assert.Equal({"Hay que devolver 48,00", "El ticket debe ser un número válido.", "La fecha final no puede ser menor que la inicial."}, Ui.Messages)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Payments_of_the_month_are_listed_and_chosen_cells_summed()
+        Ui.Run(Sub()
+                   Dim venta = Steps.Counter()
+                   Ui.Inputs.Enqueue("12")
+                   Ui.Inputs.Enqueue("Hielo")
+                   venta.ButtonRetirada.PerformClick()
+                   venta.Close()
+                   Dim pagos = Open(Of ControlPagos)("Control de Pagos")
+                   pagos.Buttoncuabuscarp.PerformClick()
+                   Dim grid = pagos.DataGridVipagos
+                   Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Hielo")
+                   grid.ClearSelection()
+                   row.Cells(1).Selected = True
+                   Steps.Handler(pagos, "DataGridVipagos_MouseUp", grid, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                   Assert.Equal("12,00", pagos.Label6totalesvpa.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ticket_control_shows_cancelled_counter_lines_by_day()
+        Ui.Run(Sub()
+                   Steps.CounterProduct("Croissant", "1,8")
+                   Dim venta = Steps.Counter()
+                   Dim ticket = CounterTests.PendingTicket(venta, "Croissant")
+                   venta.TextBoxtkbus.Text = ticket.ToString()
+                   venta.ButtonRecuperar.PerformClick()
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Ui.Inputs.Enqueue("Repetido")
+                   venta.Button1.PerformClick()
+                   venta.Close()
+                   Dim control = Open(Of TicketsMal)("Control de Tickets")
+                   control.CheckBoxinita.Checked = False
+                   control.CheckBoxcancel.Checked = False
+                   control.CheckBoxsincob.Checked = False
+                   Ui.Messages.Clear()
+                   control.Buttoncuabuscar.PerformClick()
+                   Assert.Equal({"Seleciona que tipo de datos ver"}, Ui.Messages)
+                   control.CheckBoxcancel.Checked = True
+                   control.CheckBoxproducto.Checked = True
+                   control.Buttoncuabuscar.PerformClick()
+                   Dim row = control.DataGridViewconven.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Croissant")
+                   Dim today = control.DataGridViewconven.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "Dia" & Date.Today.Day)
+                   Assert.Equal(1.8D, CDec(row.Cells(today.Index).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Unposted_cash_lines_of_a_day_are_listed_and_deleted()
+        Ui.Run(Sub()
+                   Steps.CounterProduct("Churros", "3")
+                   Dim venta = Steps.Counter()
+                   Steps.Click(venta.FlowLayoutPanelBEBIDAS, "Churros")
+                   venta.Buttonefectivo.PerformClick()
+                   venta.Buttonlimp.PerformClick()
+                   venta.Close()
+                   Dim form = Open(Of elimninarPresencias)("Tickets sin contabilizar")
+                   form.Buttoncuabuscar.PerformClick()
+                   Dim grid = form.DataGridViewconvel
+                   Dim id = CInt(Ui.Scalar("select max(TZID) from Trazas"))
+                   Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("TZID").Value) = id)
+                   Assert.Equal(grid.Rows.Cast(Of DataGridViewRow)().Sum(Function(r) CDec(r.Cells("total").Value)).ToString(), form.Labeltoteli.Text)
+                   Ui.Messages.Clear()
+                   grid.ClearSelection()
+                   form.Button1.PerformClick()
+                   row.Selected = True
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   form.Button1.PerformClick()
+                   Assert.Equal(1, CInt(Ui.Scalar("select count(*) from Trazas where TZID = @p0", id)))
+                   row.Selected = True
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   form.Button1.PerformClick()
+                   Assert.Equal({"Nada seleccionado", "¿Seguro que quieres eliminar 1 tickets?", "Operacion cancelada", "¿Seguro que quieres eliminar 1 tickets?", "Tickets eliminados"}, Ui.Messages)
+                   Assert.Equal(0, CInt(Ui.Scalar("select count(*) from Trazas where TZID = @p0", id)))
+               End Sub)
+    End Sub
 End Class
