@@ -410,45 +410,45 @@ Partial Public Class Ventas2
 
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         ' The keypad adds the digit to the end of the trimmed text, so pressing 1 and then 2
         ' builds "12".
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 1
     End Sub
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 2
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 3
     End Sub
 
-    Private Sub Button17_Click(sender As Object, e As EventArgs)
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 4
     End Sub
 
-    Private Sub Button16_Click(sender As Object, e As EventArgs)
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 5
     End Sub
 
-    Private Sub Button15_Click(sender As Object, e As EventArgs)
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 6
     End Sub
 
-    Private Sub Button20_Click(sender As Object, e As EventArgs)
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 7
     End Sub
 
-    Private Sub Button19_Click(sender As Object, e As EventArgs)
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 8
     End Sub
 
-    Private Sub Button18_Click(sender As Object, e As EventArgs)
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 9
     End Sub
 
-    Private Sub Button21_Click(sender As Object, e As EventArgs)
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         TextBoxtkbus.Text = Trim(TextBoxtkbus.Text) & 0
     End Sub
 

@@ -449,7 +449,7 @@ Partial Public Class Ventas2
         TextBoxEntregado.Text = TextBoxEntregado.Text + "0"
     End Sub
 
-    Private Sub Buttondcoma_Click(sender As Object, e As EventArgs)
+    Private Sub Buttondcoma_Click(sender As Object, e As EventArgs) Handles Buttondcoma.Click
         TextBoxEntregado.Text = TextBoxEntregado.Text + ","
     End Sub
 

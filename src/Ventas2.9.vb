@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Partial Public Class Ventas2
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         ''IMPRIMOR
         Dim haylinea As Integer = 0
         ' Any row at all sets the flag. An empty grid leaves it 0 and stops before any ticket
@@ -201,7 +201,7 @@ Partial Public Class Ventas2
         End Try
         MsgBox("Retirada o pago añadido con exito")
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) ''Click en aceptar venta
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click ''Click en aceptar venta
         ' After the count this holds the last row index, or -1 when the grid is empty.
         Dim cantidadproductos As Integer = -1 'producto que compra el cliente
         Dim contador As Integer = -1 'todos los productos que hay en el datagrid
