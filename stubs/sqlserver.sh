@@ -9,12 +9,14 @@ if ! command -v pg_ctlcluster >/dev/null || [ ! -d /usr/lib/postgresql/15 ]; the
   apt-get update -q && DEBIAN_FRONTEND=noninteractive apt-get install -y -q postgresql-15 postgresql-contrib-15 >/dev/null
 fi
 pg_lsclusters -h | grep -q '^15 *main' || pg_createcluster 15 main >/dev/null
-pg_ctlcluster 15 main start 2>/dev/null || true
+# a restart also picks up a PostgreSQL that apt has just upgraded under a running server
+pg_ctlcluster 15 main restart 2>/dev/null || pg_ctlcluster 15 main start
 pkill -f 'SqlServer.dll' 2>/dev/null || true
+su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname = 'talvatix'\"" | grep -q 1 ||
+  su postgres -c "psql -q -c \"CREATE ROLE talvatix LOGIN SUPERUSER PASSWORD 'talvatix'\""
 su postgres -c "psql -q -v ON_ERROR_STOP=1" <<'SQL' >/dev/null
-DROP DATABASE IF EXISTS talvatix;
-DO $$ BEGIN IF NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'talvatix') THEN
-  CREATE ROLE talvatix LOGIN SUPERUSER PASSWORD 'talvatix'; END IF; END $$;
+SET client_min_messages = warning;
+DROP DATABASE IF EXISTS talvatix WITH (FORCE);
 CREATE DATABASE talvatix OWNER talvatix;
 \c talvatix
 CREATE EXTENSION citext;

@@ -4,9 +4,8 @@
 ' PostgreSQL does the real work; each SQL Server database is one PostgreSQL schema.
 '
 ' Usage: SqlServer --pg "<Npgsql connection string>" [--port 50152] [--user sa] [--password ...]
-'                  [--load script.sql ...] [--catalog script.sql ...]
-' --load runs T-SQL scripts (GO-separated batches) through the translator before listening;
-' --catalog only reads their column spellings.
+'                  [--load script.sql ...]
+' --load runs T-SQL scripts (GO-separated batches) through the translator before listening.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -30,7 +29,6 @@ Module Program
                 Case "--user" : i += 1 : LoginUser = args(i)
                 Case "--password" : i += 1 : LoginPassword = args(i)
                 Case "--load" : i += 1 : loads.Add(args(i))
-                Case "--catalog" : i += 1 : ReadCatalog(File.ReadAllText(args(i)))
             End Select
             i += 1
         End While
@@ -49,16 +47,6 @@ Module Program
             th.Start()
         Loop
     End Function
-
-    Sub ReadCatalog(script As String)
-        Dim tr As New Translator()
-        For Each stmt In Translator.SplitStatements(Translator.Tokenize(script))
-            If stmt.Count > 2 AndAlso stmt(0).Is_("create") AndAlso stmt(1).Is_("table") Then
-                Dim ignored As String = Nothing
-                tr.Translate(stmt, ignored)
-            End If
-        Next
-    End Sub
 
     Sub Serve(client As TcpClient)
         Using client
