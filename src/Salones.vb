@@ -23,6 +23,8 @@ Public Class Salones
 
         'Directamente llenamos el grid
         DataGridViewsalones.DataSource = dataTable
+        ' Mono's grid leaves bound rows at no height under AllCells sizing until they are sized again.
+        DataGridViewsalones.AutoResizeRows()
         ' Columns follow the SELECT order: 0 is COMID, hidden but kept so the click handler can
         ' read it by name.
         DataGridViewsalones.Columns(0).Visible = False
