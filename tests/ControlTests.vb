@@ -91,11 +91,7 @@ Public Class ControlTests
                    Steps.CounterProduct("Croissant", "1,8")
                    Dim venta = Steps.Counter()
                    Dim ticket = CounterTests.PendingTicket(venta, "Croissant")
-                   venta.TextBoxtkbus.Text = ticket.ToString()
-                   venta.ButtonRecuperar.PerformClick()
-                   Ui.Answers.Enqueue(DialogResult.Yes)
-                   Ui.Inputs.Enqueue("Repetido")
-                   venta.Button1.PerformClick()
+                   CounterTests.Cancel(venta, ticket, "Repetido")
                    venta.Close()
                    Dim control = Open(Of TicketsMal)("Control de Tickets")
                    control.CheckBoxinita.Checked = False

@@ -51,6 +51,15 @@ Public Class CounterTests
         Return LastTicket()
     End Function
 
+    ''' <summary>Job 30: the ticket recalled and cancelled with that reason.</summary>
+    Friend Shared Sub Cancel(venta As Venta, ticket As Integer, reason As String)
+        venta.TextBoxtkbus.Text = ticket.ToString()
+        venta.ButtonRecuperar.PerformClick()
+        Ui.Answers.Enqueue(DialogResult.Yes)
+        Ui.Inputs.Enqueue(reason)
+        venta.Button1.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Pending_ticket_is_printed_listed_recalled_and_charged()
         Ui.Run(Sub()
@@ -86,14 +95,8 @@ Public Class CounterTests
                    Steps.CounterProduct("Pincho", "2,5")
                    Dim venta = Steps.Counter()
                    Dim ticket = PendingTicket(venta, "Pincho")
-                   venta.TextBoxtkbus.Text = ticket.ToString()
-                   venta.ButtonRecuperar.PerformClick()
-                   Ui.Answers.Enqueue(DialogResult.Yes)
-                   Ui.Inputs.Enqueue("")
-                   venta.Button1.PerformClick()
-                   Ui.Answers.Enqueue(DialogResult.Yes)
-                   Ui.Inputs.Enqueue("Cliente se fue")
-                   venta.Button1.PerformClick()
+                   Cancel(venta, ticket, "")
+                   Cancel(venta, ticket, "Cliente se fue")
                    Assert.Contains("No se ha escrito el motivo de la cancelación del ticket", Ui.Messages)
                    Dim cancelled = Lines(ticket).Rows(0)
                    Assert.Equal({"1", "Cliente se fue"}, {cancelled(4).ToString(), cancelled(5).ToString()})

@@ -160,23 +160,33 @@ End Class
 
 Public Class MenuTests
 
+    ''' <summary>Jobs 18-20: a daily menu type whose first courses include the dish.</summary>
+    Private Shared Sub DailyMenuWith(dish As String)
+        Steps.Product(dish, "0", 17)
+        Steps.MenuType("MENU DEL DIA", "12.50")
+        Steps.MenuDish("MENU DEL DIA", "Primeros", dish)
+    End Sub
+
+    ''' <summary>Job 14: a daily menu added to the table (+) with the dish as its first course.</summary>
+    Private Shared Sub OrderMenu(menus As Menus, dish As String)
+        menus.Button2.PerformClick()
+        Steps.Click(menus.FlpMenus, "MENU DEL DIA")
+        menus.BtnMasM.PerformClick()
+        menus.Button1.PerformClick()
+        Steps.Click(menus.FlpMenus, dish)
+    End Sub
+
     <Fact>
     Public Sub A_menu_with_its_dishes_is_ordered_and_sent_to_the_kitchen()
         Ui.Run(Sub()
-                   Steps.Product("Ensalada mixta", "0", 17)
-                   Steps.MenuType("MENU DEL DIA", "12.50")
-                   Steps.MenuDish("MENU DEL DIA", "Primeros", "Ensalada mixta")
+                   DailyMenuWith("Ensalada mixta")
                    Dim ventas = Steps.OpenTable(2)
                    Dim before = Ui.PrintedSoFar("POS-80A")
                    Dim kitchen As String = Nothing
                    Ui.OnModal(GetType(Menus)) =
                        Sub(f)
                            Dim menus = CType(f, Menus)
-                           menus.Button2.PerformClick()
-                           Steps.Click(menus.FlpMenus, "MENU DEL DIA")
-                           menus.BtnMasM.PerformClick()
-                           menus.Button1.PerformClick()
-                           Steps.Click(menus.FlpMenus, "Ensalada mixta")
+                           OrderMenu(menus, "Ensalada mixta")
                            menus.Button8.PerformClick()
                            kitchen = Ui.Printed("POS-80A", before)
                            menus.Close()
@@ -191,19 +201,13 @@ Public Class MenuTests
     <Fact>
     Public Sub A_menu_keeps_its_dishes_until_they_are_removed()
         Ui.Run(Sub()
-                   Steps.Product("Sopa", "0", 17)
-                   Steps.MenuType("MENU DEL DIA", "12.50")
-                   Steps.MenuDish("MENU DEL DIA", "Primeros", "Sopa")
+                   DailyMenuWith("Sopa")
                    Dim ventas = Steps.OpenTableNumber(26)
                    Dim menusLeft = -1
                    Ui.OnModal(GetType(Menus)) =
                        Sub(f)
                            Dim menus = CType(f, Menus)
-                           menus.Button2.PerformClick()
-                           Steps.Click(menus.FlpMenus, "MENU DEL DIA")
-                           menus.BtnMasM.PerformClick()
-                           menus.Button1.PerformClick()
-                           Steps.Click(menus.FlpMenus, "Sopa")
+                           OrderMenu(menus, "Sopa")
                            menus.Button2.PerformClick()
                            menus.dgvDMenusM.Rows(0).Selected = True
                            menus.BtnmenosM.PerformClick()
