@@ -50,7 +50,7 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub Wrong_or_empty_password_is_refused()
+    Public Sub Wrong_password_empty_password_and_unknown_user_are_refused()
         Ui.Run(Sub()
                    Dim acceso As New Acceso()
                    acceso.Show()
@@ -59,7 +59,11 @@ Public Class LoginTests
                    acceso.Buttonentrar.PerformClick()
                    acceso.TextBoxpass.Text = ""
                    acceso.Buttonentrar.PerformClick()
-                   Assert.Equal({"CONTRASEÑA INCORRECTA", "ESCRIBE EL NOMBRE DE USUARIO"}, Ui.Messages)
+                   acceso.TextBoxanom.Text = "nadie"
+                   acceso.TextBoxpass.Text = "1234"
+                   acceso.Buttonentrar.PerformClick()
+                   Assert.Equal({"CONTRASEÑA INCORRECTA", "ESCRIBE EL NOMBRE DE USUARIO"}, Ui.Messages.Take(2))
+                   Assert.Equal("No se puede encontrar el usuario: nadie", Ui.Messages.Last())
                    Assert.True(acceso.Visible)
                End Sub)
     End Sub

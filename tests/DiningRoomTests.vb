@@ -12,7 +12,7 @@ Public Class DiningRoomTests
     End Function
 
     <Fact>
-    Public Sub Dining_room_order_is_charged_in_cash_with_the_change_shown()
+    Public Sub Dining_room_order_is_refused_a_short_card_payment_then_charged_in_cash_with_change()
         Ui.Run(Sub()
                    Steps.CounterProduct("Sangría", "6")
                    Dim sala = DiningRoom()
@@ -29,6 +29,9 @@ Public Class DiningRoomTests
                    Ui.OnModal(GetType(Cobro)) =
                        Sub(f)
                            Dim cobro = CType(f, Cobro)
+                           cobro.Buttontarjeta.PerformClick()
+                           cobro.TextBoxenttarj.Text = "10"
+                           cobro.Buttoncobrado.PerformClick()
                            cobro.Buttonefectivo.PerformClick()
                            cobro.TextBoxentefec.Text = "20"
                            cobro.Buttonvercambio.PerformClick()
@@ -38,7 +41,7 @@ Public Class DiningRoomTests
                    sala.Buttonlimp.PerformClick()
                    Assert.Equal(12D, Module1.cantcobro)
                    Assert.Equal("8,00 €", change)
-                   Assert.Equal({"No hay nada que cobrar", "Tienes que devolver 8,00 €"}, Ui.Messages)
+                   Assert.Equal({"No hay nada que cobrar", "Las cantidades no son correctas. Cobro cancelado", "Tienes que devolver 8,00 €"}, Ui.Messages)
                End Sub)
     End Sub
 
