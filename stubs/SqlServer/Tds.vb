@@ -14,8 +14,6 @@ Public Class TdsConnection
     Private packetSize As Integer = 4096
     Private session As Session
     Private loginDatabase As String = "talvatix"
-    Private Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, &H0, &H34}
-    Private Shared ReadOnly Epoch As New DateTime(1900, 1, 1)
 
     Public Sub New(stream As Stream)
         Me.stream = stream
@@ -143,7 +141,7 @@ Public Class TdsConnection
             Return False
         End Try
         w.EnvChange(1, TokenWriter.BVarChar(If(db = "", "TALVATIX", db)), TokenWriter.BVarChar("master"))
-        w.EnvChange(7, TokenWriter.BVarBytes(Collation), Array.Empty(Of Byte)())
+        w.EnvChange(7, TokenWriter.BVarBytes(TokenWriter.Collation), Array.Empty(Of Byte)())
         ' LOGINACK: interface 1, TDS 7.4, server name and version
         Dim ack As New MemoryStream()
         ack.WriteByte(1)
@@ -248,8 +246,8 @@ Public Class TdsConnection
                         If len = 4 Then Return BitConverter.ToInt32(b, 0) / 10000D
                         Return ((CLng(BitConverter.ToInt32(b, 0)) << 32) Or BitConverter.ToUInt32(b, 4)) / 10000D
                     Case &H6F
-                        If len = 4 Then Return Epoch.AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
-                        Return Epoch.AddDays(BitConverter.ToInt32(b, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(b, 4) * 10 / 3.0))
+                        If len = 4 Then Return TokenWriter.Epoch.AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
+                        Return TokenWriter.Epoch.AddDays(BitConverter.ToInt32(b, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(b, 4) * 10 / 3.0))
                     Case Else : Return New Guid(b)
                 End Select
             Case &H6A, &H6C   ' DECIMALN NUMERICN
@@ -323,8 +321,9 @@ End Class
 ''' <summary>Builds a tabular result: tokens in TDS 7.4 form.</summary>
 Public Class TokenWriter
     Private ReadOnly m As New MemoryStream()
-    Private Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, &H0, &H34}
-    Private Shared ReadOnly Epoch As New DateTime(1900, 1, 1)
+    ''' <summary>Latin1_General_CI_AS, the server's collation; datetime counts days from 1900.</summary>
+    Friend Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, &H0, &H34}
+    Friend Shared ReadOnly Epoch As New DateTime(1900, 1, 1)
 
     Public Function ToArray() As Byte()
         Return m.ToArray()

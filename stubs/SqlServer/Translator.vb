@@ -22,9 +22,6 @@ Public Class Tok
     Public Function Is_(word As String) As Boolean
         Return (Kind = TokKind.Word OrElse Kind = TokKind.Sym) AndAlso String.Equals(Text, word, StringComparison.OrdinalIgnoreCase)
     End Function
-    Public Overrides Function ToString() As String
-        Return Text
-    End Function
 End Class
 
 Public Class Translator
@@ -233,7 +230,6 @@ Public Class Translator
             Return Nothing
         End If
         If first.Is_("set") AndAlso toks.Count > 1 AndAlso Not toks(1).Text.StartsWith("@") Then Return Nothing
-        If first.Is_("go") Then Return Nothing
         If first.Is_("create") AndAlso toks.Count > 2 AndAlso toks(1).Is_("database") Then
             Return "CREATE SCHEMA IF NOT EXISTS " & PgName(toks(2).Text)
         End If
