@@ -1,4 +1,4 @@
-''' <summary>Jobs 22-27: the manager's control screens, on sales made through the program.</summary>
+﻿''' <summary>Jobs 22-27: the manager's control screens, on sales made through the program.</summary>
 Public Class ControlTests
 
     Private Shared Function Open(Of T As Form)(caption As String) As T
@@ -22,10 +22,13 @@ Public Class ControlTests
                    grid.CurrentCell = last.Cells(0)
                    last.Selected = True
                    Steps.Handler(caja, "DataGridViewCaja_RowHeaderMouseClick", grid, New DataGridViewCellMouseEventArgs(-1, last.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
-                   Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets from Cierre order by CRID desc").Rows(0)
+                   Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets, CRM1+CRM2+CRM5+CRM10+CRM20+CRM50+CRM1E+CRM2E+CRB5+CRB10+CRB20+CRB50+CRB100 from Cierre order by CRID desc").Rows(0)
                    Assert.Equal(CDec(stored(0)), CDec(caja.TextBoxefd.Text))
                    Assert.Equal(stored(1).ToString(), caja.TextBoxtk.Text)
-                   Assert.Equal("0,00", caja.TextBoxdesef.Text)
+                   ' Counted cash plus all the day's payouts, also those an earlier Z of the same day took.
+                   Dim payouts = CDec(Ui.Scalar("select isnull(sum(RECantidad), 0) from Retiradas where REFecha = @p0", Date.Today))
+                   Assert.Equal(payouts, CDec(caja.TextBoxpagos.Text))
+                   Assert.Equal(Format(CDec(stored(2)) + payouts - CDec(stored(0)), "0.00"), caja.TextBoxdesef.Text)
                    Assert.Contains("Cierre Z realizado con exito", Ui.Messages)
                End Sub)
     End Sub
