@@ -1,12 +1,10 @@
-''' <summary>Jobs 18-20: products, menu dishes, menu types.</summary>
+﻿''' <summary>Jobs 18-20: products, menu dishes, menu types.</summary>
 Public Class ProductTests
 
     <Fact>
     Public Sub Products_are_added_found_changed_and_put_in_use()
         Ui.Run(Sub()
-                   Ui.LogIn("gerente")
-                   Steps.Click(Steps.Forms.NuevoMenu, "Control de productos")
-                   Dim form = Steps.Shown(Of NuevoProducto)()
+                   Dim form = Steps.FromMenu(Of NuevoProducto)("Control de productos")
                    form.TextBoxprecio.Text = "4,75"
                    form.Buttonguardar.PerformClick()
                    form.TextBoxNombre.Text = "Tortilla"
@@ -59,9 +57,7 @@ Public Class MenuDishTests
                    Steps.Product("Flan", "0", 16)
                    Steps.MenuType("MENU DEL DIA", "12.50")
                    Steps.MenuType("MENU INFANTIL", "8.00")
-                   Ui.LogIn("gerente")
-                   Steps.Click(Steps.Forms.NuevoMenu, "Configuración Platos menú")
-                   Dim form = Steps.Shown(Of ConfigurarMenus)()
+                   Dim form = Steps.FromMenu(Of ConfigurarMenus)("Configuración Platos menú")
                    form.Button4.PerformClick()
                    form.Button1.PerformClick()
                    Tick(form.dgvDPatos, "Selpla", "Nombre", "Flan")
@@ -93,9 +89,7 @@ Public Class MenuTypeTests
     <Fact>
     Public Sub A_menu_type_is_added_changed_given_courses_and_deleted()
         Ui.Run(Sub()
-                   Ui.LogIn("gerente")
-                   Steps.Click(Steps.Forms.NuevoMenu, "Nuevo Menú")
-                   Dim form = Steps.Shown(Of DiseñarMenus)()
+                   Dim form = Steps.FromMenu(Of DiseñarMenus)("Nuevo Menú")
                    form.TextBoxNuevoMenu.Text = "MEN"
                    form.BtnAñadirMenu.PerformClick()
                    form.TextBoxNuevoMenu.Text = "menu de grupo"

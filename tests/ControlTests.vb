@@ -1,10 +1,10 @@
 ﻿''' <summary>Jobs 22-27: the manager's control screens, on sales made through the program.</summary>
 Public Class ControlTests
 
-    Private Shared Function Open(Of T As Form)(caption As String) As T
-        Ui.LogIn("gerente")
-        Steps.Click(Steps.Forms.NuevoMenu, caption)
-        Return Steps.Shown(Of T)()
+    ''' <summary>A product's amount today in a by-month grid (one "Dia" column a day).</summary>
+    Private Shared Function TodayOf(grid As DataGridView, product As String) As Decimal
+        Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = product)
+        Return CDec(row.Cells("Dia" & Date.Today.Day).Value)
     End Function
 
     <Fact>
@@ -12,7 +12,7 @@ Public Class ControlTests
         Ui.Run(Sub()
                    CierreTests.CashSale(41, "Vermut", "3")
                    CierreTests.Balance(CierreTests.OpenCierre())
-                   Dim caja = Open(Of ControlCaja)("Control de cierres")
+                   Dim caja = Steps.FromMenu(Of ControlCaja)("Control de cierres")
                    caja.DateTimePickerccd.Value = Date.Today.AddDays(-1)
                    caja.DateTimePickerccd2.Value = Date.Today
                    caja.Buttonguardar.PerformClick()
@@ -37,14 +37,12 @@ Public Class ControlTests
     Public Sub Monthly_grid_sums_each_product_by_day()
         Ui.Run(Sub()
                    CierreTests.CashSale(42, "Mosto", "2")
-                   Dim grid = Open(Of ControlVentas)("Cuadrante por meses")
+                   Dim grid = Steps.FromMenu(Of ControlVentas)("Cuadrante por meses")
                    grid.CheckBoxproducto.Checked = True
                    Ui.Messages.Clear()
                    grid.Buttoncuabuscar.PerformClick()
                    Assert.Empty(Ui.Messages)
-                   Dim row = grid.DataGridViewconven.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Mosto")
-                   Dim today = grid.DataGridViewconven.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "Dia" & Date.Today.Day)
-                   Assert.Equal(2D, CDec(row.Cells(today.Index).Value))
+                   Assert.Equal(2D, TodayOf(grid.DataGridViewconven, "Mosto"))
                End Sub)
     End Sub
 
@@ -52,7 +50,7 @@ Public Class ControlTests
     Public Sub Movement_log_filters_by_table_and_type()
         Ui.Run(Sub()
                    CierreTests.CashSale(9, "Horchata", "2")
-                   Dim log = Open(Of Trazas)("Trazas")
+                   Dim log = Steps.FromMenu(Of Trazas)("Trazas")
                    log.cmbMesa.SelectedValue = 9
                    log.cmbTipoMov.SelectedValue = 5
                    log.btnFiltrar.PerformClick()
@@ -77,7 +75,7 @@ Public Class ControlTests
                    Ui.Inputs.Enqueue("Hielo")
                    venta.ButtonRetirada.PerformClick()
                    venta.Close()
-                   Dim pagos = Open(Of ControlPagos)("Control de Pagos")
+                   Dim pagos = Steps.FromMenu(Of ControlPagos)("Control de Pagos")
                    pagos.Buttoncuabuscarp.PerformClick()
                    Dim grid = pagos.DataGridVipagos
                    Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Hielo")
@@ -96,7 +94,7 @@ Public Class ControlTests
                    Dim ticket = CounterTests.PendingTicket(venta, "Croissant")
                    CounterTests.Cancel(venta, ticket, "Repetido")
                    venta.Close()
-                   Dim control = Open(Of TicketsMal)("Control de Tickets")
+                   Dim control = Steps.FromMenu(Of TicketsMal)("Control de Tickets")
                    control.CheckBoxinita.Checked = False
                    control.CheckBoxcancel.Checked = False
                    control.CheckBoxsincob.Checked = False
@@ -106,9 +104,7 @@ Public Class ControlTests
                    control.CheckBoxcancel.Checked = True
                    control.CheckBoxproducto.Checked = True
                    control.Buttoncuabuscar.PerformClick()
-                   Dim row = control.DataGridViewconven.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "Croissant")
-                   Dim today = control.DataGridViewconven.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "Dia" & Date.Today.Day)
-                   Assert.Equal(1.8D, CDec(row.Cells(today.Index).Value))
+                   Assert.Equal(1.8D, TodayOf(control.DataGridViewconven, "Croissant"))
                End Sub)
     End Sub
 
@@ -121,7 +117,7 @@ Public Class ControlTests
                    venta.Buttonefectivo.PerformClick()
                    venta.Buttonlimp.PerformClick()
                    venta.Close()
-                   Dim form = Open(Of elimninarPresencias)("Tickets sin contabilizar")
+                   Dim form = Steps.FromMenu(Of elimninarPresencias)("Tickets sin contabilizar")
                    form.Buttoncuabuscar.PerformClick()
                    Dim grid = form.DataGridViewconvel
                    Dim id = CInt(Ui.Scalar("select max(TZID) from Trazas"))

@@ -1,10 +1,8 @@
-''' <summary>Jobs 32-33: the dining-room sale screen (Ventas2) and its payment (Cobro).</summary>
+﻿''' <summary>Jobs 32-33: the dining-room sale screen (Ventas2) and its payment (Cobro).</summary>
 Public Class DiningRoomTests
 
     Private Shared Function DiningRoom() As Ventas2
-        Ui.LogIn("gerente")
-        Steps.Click(Steps.Forms.NuevoMenu, "Venta en comedor")
-        Return Steps.Shown(Of Ventas2)()
+        Return Steps.FromMenu(Of Ventas2)("Venta en comedor")
     End Function
 
     Private Shared Function Captions(panel As Control) As List(Of String)

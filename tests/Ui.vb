@@ -1,4 +1,4 @@
-Imports System.Collections.Concurrent
+﻿Imports System.Collections.Concurrent
 Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Reflection
@@ -225,11 +225,16 @@ Friend Module Steps
         form.Close()
     End Sub
 
-    ''' <summary>Job 28: the counter screen, from the main menu after logging in.</summary>
-    Public Function Counter() As Venta
+    ''' <summary>Job 3: a screen of the main menu, opened by the manager after logging in.</summary>
+    Public Function FromMenu(Of T As Form)(caption As String) As T
         Ui.LogIn("gerente")
-        Click(Forms.NuevoMenu, "Venta en barra")
-        Return Shown(Of Venta)()
+        Click(Forms.NuevoMenu, caption)
+        Return Shown(Of T)()
+    End Function
+
+    ''' <summary>Job 28: the counter screen.</summary>
+    Public Function Counter() As Venta
+        Return FromMenu(Of Venta)("Venta en barra")
     End Function
 
     ''' <summary>Jobs 4-5: the table map with the waiter and the dining room chosen.</summary>
