@@ -306,7 +306,7 @@ Public Class Cobro
                 MsgBox("Tienes que devolver " & devolucion & " €", MsgBoxStyle.OkOnly)
             End If
             ' Closes the form once the amounts are accepted.
-            MyBase.Dispose()
+            Me.Close()
         End If
     End Sub
 

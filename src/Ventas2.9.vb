@@ -278,7 +278,9 @@ Partial Public Class Ventas2
             Exit Sub
         End If
         cantcobro = cobrotx
-        ' Opened modally, so this screen waits until the payment is closed.
+        ' Opened modally, so this screen waits until the payment is closed; the next charge opens
+        ' a new one.
         Cobro.ShowDialog()
+        Cobro.Dispose()
     End Sub
 End Class

@@ -44,6 +44,36 @@ Public Class DiningRoomTests
     End Sub
 
     <Fact>
+    Public Sub After_a_charge_the_dining_room_is_usable_and_charges_the_new_amount()
+        Ui.Run(Sub()
+                   Steps.CounterProduct("Sangría", "6")
+                   Dim sala = DiningRoom()
+                   Steps.Click(sala.FlowLayoutPanelBEBIDAS, "Sangría")
+                   Ui.OnModal(GetType(Cobro)) =
+                       Sub(f)
+                           CType(f, Cobro).Buttontarjeta.PerformClick()
+                           CType(f, Cobro).Buttoncobrado.PerformClick()
+                       End Sub
+                   sala.Buttonlimp.PerformClick()
+                   Assert.True(sala.Enabled)
+                   Steps.Click(sala.FlowLayoutPanelBEBIDAS, "Sangría")
+                   Dim amount As String = Nothing, typed As String = Nothing
+                   Ui.OnModal(GetType(Cobro)) =
+                       Sub(f)
+                           Dim cobro = CType(f, Cobro)
+                           amount = cobro.Labeltotalacobrar.Text
+                           cobro.Buttonefectivo.PerformClick()
+                           cobro.TextBoxentefec.Text = ""
+                           cobro.Buttont5.PerformClick()
+                           typed = cobro.TextBoxentefec.Text
+                           cobro.Close()
+                       End Sub
+                   sala.Buttonlimp.PerformClick()
+                   Assert.Equal({"12,00 €", "5"}, {amount, typed})
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Room_charge_finds_todays_guest_of_the_room()
         Ui.Run(Sub()
                    Steps.CounterProduct("Sangría", "6")
