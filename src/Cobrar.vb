@@ -805,8 +805,7 @@ Public Class Cobrar
 
         Dim tatoelegido As Decimal = 0
 
-        ' Sums the Total column of the selected rows. It is only compared with the payment in
-        ' partial mode.
+        ' Sums the Total column of the selected rows: the amount charged in partial mode.
         For Each fila As DataGridViewRow In dgvPedidoCob.SelectedRows
             tatoelegido = tatoelegido + fila.Cells("Total").Value
 
@@ -817,10 +816,10 @@ Public Class Cobrar
         Dim TarjetaP As Decimal = CDec(TextBoxPTarjeta.Text)
 
 
-        ' subtotal is the sum of every loaded row, not of the selection. It drives the change
-        ' below and the amount passed to AñadirMovimiento in both modes. tatoelegido is used only
-        ' for the partial-mode check.
+        ' subtotal is the sum of every loaded row in whole-table mode and of the chosen rows in
+        ' partial mode. It drives the change below and the amount passed to AñadirMovimiento.
         Dim subtotal As Decimal = pedidoActual.Sum(Function(p) p.Total)
+        If ImpTodoMesa = 1 Then subtotal = tatoelegido
         Dim totalproducto As Decimal = subtotal 'Precio de los productos del ticket
         Dim totalCobrar As Decimal = 0
         Dim pagoTotal As Decimal = CDec((recibio + TarjetaP)) 'Dinero introducido
@@ -910,8 +909,7 @@ Public Class Cobrar
             Next
         End If
 
-        ' Called once per charge with subtotal, the sum of every loaded row, even when only some
-        ' rows were charged.
+        ' Called once per charge with subtotal, the amount charged.
         AñadirMovimiento(mesaselect, 0, 1, trabajadorSeleccionadoID, NuevoNumTicket, subtotal, 5)
         Dim pagoE = ""
         Dim pagoT = 0

@@ -258,8 +258,15 @@ End Class
 Public Class PaymentRuleTests
 
     Private Shared Function Line(table As Integer, product As String) As DataRow
-        Return Ui.Query("select TZCobrado, TZPago, TZTicket, TZQUIENINVITA from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = @p0 and Nombre = @p1", table, product).Rows(0)
+        Return Ui.Query("select TZCobrado, TZPago, TZTicket, TZQUIENINVITA, TZEFECTIVO from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = @p0 and Nombre = @p1", table, product).Rows(0)
     End Function
+
+    ''' <summary>Job 16: "COBRO PARCIAL", then the product's line chosen.</summary>
+    Private Shared Sub ChooseLine(cobrar As Cobrar, product As String)
+        cobrar.Button1.PerformClick()
+        Dim row = cobrar.dgvPedidoCob.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("Producto").Value = product).Index
+        Steps.Handler(cobrar, "dgvPedido_CellMouseUp", cobrar.dgvPedidoCob, New DataGridViewCellMouseEventArgs(0, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+    End Sub
 
     <Fact>
     Public Sub Partial_charge_by_card_pays_only_the_chosen_line()
@@ -272,9 +279,7 @@ Public Class PaymentRuleTests
                    Ui.OnModal(GetType(Cobrar)) =
                        Sub(f)
                            Dim cobrar = CType(f, Cobrar)
-                           cobrar.Button1.PerformClick()
-                           Dim row = cobrar.dgvPedidoCob.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("Producto").Value = "Tónica").Index
-                           Steps.Handler(cobrar, "dgvPedido_CellMouseUp", cobrar.dgvPedidoCob, New DataGridViewCellMouseEventArgs(0, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                           ChooseLine(cobrar, "Tónica")
                            cobrar.Buttontarjeta.PerformClick()
                            cobrar.Buttonel2.PerformClick()
                            cobrar.ButtonCobrR.PerformClick()
@@ -284,6 +289,32 @@ Public Class PaymentRuleTests
                    Assert.Empty(Ui.Messages)
                    Assert.Equal({"S", "1"}, {Line(22, "Tónica")(0).ToString(), Line(22, "Tónica")(1).ToString()})
                    Assert.Equal("N", Line(22, "Zumo")(0).ToString())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Partial_charge_in_cash_gives_the_change_of_the_chosen_line()
+        Ui.Run(Sub()
+                   Steps.Product("Tónica", "2", 1)
+                   Steps.Product("Zumo", "3", 1)
+                   Dim ventas = Steps.OpenTableNumber(27)
+                   Steps.Order(ventas, "Bebidas", "Tónica")
+                   Steps.Order(ventas, "Bebidas", "Zumo")
+                   Ui.OnModal(GetType(Cobrar)) =
+                       Sub(f)
+                           Dim cobrar = CType(f, Cobrar)
+                           ChooseLine(cobrar, "Zumo")
+                           cobrar.Buttonefectivo.PerformClick()
+                           cobrar.Buttonel5.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
+                           cobrar.ButtonSalir.PerformClick()
+                       End Sub
+                   ventas.Button1.PerformClick()
+                   Assert.Equal({"Hay que devolver 2,00"}, Ui.Messages)
+                   Dim paid = Line(27, "Zumo")
+                   Assert.Equal(3D, CDec(paid(4)))
+                   Assert.Equal(3D, CDec(Ui.Scalar("select MVPRECIO from MOVIMIENTOS where MVTIPOMOV = 5 and MVTICKET = @p0", paid(2))))
+                   Assert.Equal("N", Line(27, "Tónica")(0).ToString())
                End Sub)
     End Sub
 
