@@ -209,8 +209,8 @@ Partial Public Class Cierre
 
                 MsgBox("Cierre Z realizado con exito")
                 NuevoMenu.Show()
-                ' The form is hidden, not closed, so its field values remain on it.
-                Me.Hide()
+                ' Disposed, as SALIR does, so that "Cierre diario" opens on the new period.
+                Me.Dispose()
 
             End If
 

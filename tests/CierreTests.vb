@@ -72,12 +72,16 @@ Public Class CierreTests
                    Assert.Equal("0,00", cierre.TextBoxdescuadreefec.Text)
                    Assert.Equal({"¿Quieres hacer el cierre Z con fecha " & Date.Today.ToString("dd/MM/yyyy") & "?", "Cierre Z realizado con exito"}, Ui.Messages)
                    Assert.Contains("Cierre Z", Ui.Printed("POS-80A", before))
-                   Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets, CRFecha from Cierre order by CRID desc").Rows(0)
+                   Dim stored = Ui.Query("select CREfectivoAPP, CRNTickets, CRFecha, CRCambio from Cierre order by CRID desc").Rows(0)
                    Assert.Equal(CDec(cierre.TextBoxtotalefectivoapp.Text), CDec(stored(0)))
                    Assert.Equal(Date.Today, CDate(stored(2)))
                    Assert.Equal(0, CInt(Ui.Scalar("select count(*) from Trazas2 where TZZ = 0 and TZCobrado = 'S'")))
                    Assert.Equal(0, CInt(Ui.Scalar("select count(*) from Retiradas where REContabilizada = 0")))
                    Assert.True(open > 0)
+
+                   Steps.Click(Steps.Forms.NuevoMenu, "Cierre diario")
+                   Dim period = Steps.Shown(Of Cierre)()
+                   Assert.Equal({"0", CStr(stored(3))}, {period.TextBoxtkemitidos.Text, period.TextBoxCambant.Text})
                End Sub)
     End Sub
 End Class
