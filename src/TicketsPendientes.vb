@@ -57,6 +57,6 @@ Public Class TicketsPendientes
 
     Private Sub ButtonPENSALIR_Click(sender As Object, e As EventArgs) Handles ButtonPENSALIR.Click
         Venta.Show()
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -86,6 +86,9 @@ Public Class CounterTests
                    venta.TextBoxtkbus.Text = "999999"
                    venta.ButtonRecuperar.PerformClick()
                    Assert.Contains("No se ha podido encontrar ningun ticket con ese número", Ui.Messages)
+                   venta.Buttonpend.PerformClick()
+                   pending = Steps.Shown(Of TicketsPendientes)()
+                   Assert.DoesNotContain(pending.DataGridViewPendientes.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells(0).Value) = ticket)
                End Sub)
     End Sub
 
