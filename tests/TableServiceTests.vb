@@ -42,11 +42,12 @@ Public Class TableLayoutTests
                    Dim map = Steps.TableMap()
                    map.Bntmover.PerformClick()
                    Dim table = map.PanelBotones.Controls.OfType(Of Button)().First(Function(b) b.Text = "2")
+                   Dim start = {table.Left, table.Top}
                    Steps.Handler(map, "Button_MouseDown", table, Mouse(10, 10))
                    Steps.Handler(map, "Button_MouseMove", table, Mouse(40, 30))
                    Steps.Handler(map, "Button_MouseUp", table, Mouse(40, 30))
                    Dim stored = Ui.Query("select COOLEFT, COOTOP from COORDENADASMESAS where COOIDMESA = 2").Rows(0)
-                   Assert.Equal({table.Left, table.Top}, {CInt(stored(0)), CInt(stored(1))})
+                   Assert.Equal({start(0) + 30, start(1) + 20}, {CInt(stored(0)), CInt(stored(1))})
 
                    ' flip it, put it out of use, then back in use
                    Steps.Handler(map, "Button_Click", table, EventArgs.Empty)
@@ -69,9 +70,10 @@ Public Class TableLayoutTests
     Public Sub Default_layout_is_stored_and_restored()
         Ui.Run(Sub()
                    Dim map = Steps.TableMap()
+                   Dim table = map.PanelBotones.Controls.OfType(Of Button)().First(Function(b) b.Text = "1")
+                   table.Left += 7
                    map.Button4.PerformClick()
                    Assert.Contains("Mesas predefinidas con exito", Ui.Messages)
-                   Dim table = map.PanelBotones.Controls.OfType(Of Button)().First(Function(b) b.Text = "1")
                    Assert.Equal(table.Left, CInt(Ui.Scalar("select COODLEFT from MESASPORDEFECTO where COODIDMESA = 1")))
                    Ui.Query("update COORDENADASMESAS set COOLEFT = 777 where COOIDMESA = 1")
                    Ui.Answers.Enqueue(DialogResult.Yes)
@@ -153,7 +155,8 @@ Public Class OrderTests
                    Dim ventas = Steps.OpenTable(1)
                    Dim before = Ui.PrintedSoFar("POS-80A")
                    ventas.ButtonAbircj.PerformClick()
-                   Assert.NotNull(Ui.Printed("POS-80A", before))
+                   ' one blank page: pdftotext gives only its page break
+                   Assert.Equal(vbFormFeed, Ui.Printed("POS-80A", before))
                End Sub)
     End Sub
 End Class
