@@ -50,7 +50,7 @@ Partial Public Class Ventas2
         Next
     End Sub
 
-    Private Sub ButtonPaneltra_Click(sendert As Object, e As EventArgs)
+    Private Sub ButtonPaneltra_Click(sendert As Object, e As EventArgs) Handles ButtonPaneltra.Click
 
 
         ' Sender is read late-bound (.text and .name), so it must be a control carrying the worker

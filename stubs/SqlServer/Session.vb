@@ -153,7 +153,6 @@ Public Class Session
             Case TypeOf v Is Date : Return CDate(v).ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture)
             Case TypeOf v Is Boolean : Return If(CBool(v), "1", "0")
             Case TypeOf v Is Double : Return CDbl(v).ToString("R", CultureInfo.InvariantCulture)
-            Case TypeOf v Is Byte() : Return "\x" & Convert.ToHexString(CType(v, Byte()))
         End Select
         Return Convert.ToString(v, CultureInfo.InvariantCulture)
     End Function

@@ -227,7 +227,7 @@ Public Class TdsConnection
     Private Shared Function ReadValue(r As BinaryReader) As Object
         Dim type = r.ReadByte()
         Select Case type
-            Case &H26, &H68, &H6D, &H6E, &H6F, &H24   ' INTN BITN FLTN MONEYN DATETIMN GUID
+            Case &H26, &H68, &H6D, &H6F   ' INTN BITN FLTN DATETIMN
                 r.ReadByte()
                 Dim len = r.ReadByte()
                 If len = 0 Then Return Nothing
@@ -242,13 +242,9 @@ Public Class TdsConnection
                         End Select
                     Case &H68 : Return b(0) <> 0
                     Case &H6D : Return If(len = 4, CDbl(BitConverter.ToSingle(b, 0)), BitConverter.ToDouble(b, 0))
-                    Case &H6E
-                        If len = 4 Then Return BitConverter.ToInt32(b, 0) / 10000D
-                        Return ((CLng(BitConverter.ToInt32(b, 0)) << 32) Or BitConverter.ToUInt32(b, 4)) / 10000D
-                    Case &H6F
+                    Case Else
                         If len = 4 Then Return TokenWriter.Epoch.AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
                         Return TokenWriter.Epoch.AddDays(BitConverter.ToInt32(b, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(b, 4) * 10 / 3.0))
-                    Case Else : Return New Guid(b)
                 End Select
             Case &H6A, &H6C   ' DECIMALN NUMERICN
                 r.ReadByte() : r.ReadByte()
@@ -260,57 +256,13 @@ Public Class TdsConnection
                 Dim v = New BigInteger(mag.Concat(New Byte() {0}).ToArray())
                 Dim d = CDec(v.ToString()) / CDec(Math.Pow(10, scale))
                 Return If(sign = 0, -d, d)
-            Case &HE7, &HEF, &HA7, &HAF, &HA5, &HAD   ' NVARCHAR NCHAR VARCHAR CHAR VARBINARY BINARY
-                Dim maxLen = r.ReadUInt16()
-                If type <> &HA5 AndAlso type <> &HAD Then r.ReadBytes(5)
-                Dim data As Byte()
-                If maxLen = &HFFFF Then
-                    data = ReadPlp(r)
-                Else
-                    Dim len = r.ReadUInt16()
-                    data = If(len = &HFFFF, Nothing, r.ReadBytes(len))
-                End If
-                If data Is Nothing Then Return Nothing
-                If type = &HA5 OrElse type = &HAD Then Return data
-                Return If(type = &HE7 OrElse type = &HEF, Encoding.Unicode.GetString(data), Encoding.Latin1.GetString(data))
-            Case &H63, &H23, &H22   ' NTEXT TEXT IMAGE
-                r.ReadInt32()
-                If type <> &H22 Then r.ReadBytes(5)
-                Dim len = r.ReadInt32()
-                If len < 0 Then Return Nothing
-                Dim data = r.ReadBytes(len)
-                If type = &H22 Then Return data
-                Return If(type = &H63, Encoding.Unicode.GetString(data), Encoding.Latin1.GetString(data))
-            Case &H28   ' DATEN
-                Dim len = r.ReadByte()
-                If len = 0 Then Return Nothing
-                Dim b = r.ReadBytes(3)
-                Return New DateTime(1, 1, 1).AddDays(b(0) Or (b(1) << 8) Or (b(2) << 16))
-            Case &H2A   ' DATETIME2N
-                Dim scale = r.ReadByte()
-                Dim len = r.ReadByte()
-                If len = 0 Then Return Nothing
-                Dim b = r.ReadBytes(len)
-                Dim t As Long = 0
-                For k = len - 4 To 0 Step -1
-                    t = (t << 8) Or b(k)
-                Next
-                Dim days = b(len - 3) Or (b(len - 2) << 8) Or (b(len - 1) << 16)
-                Return New DateTime(1, 1, 1).AddDays(days).AddTicks(CLng(t * Math.Pow(10, 7 - scale)))
+            Case &HE7   ' NVARCHAR
+                r.ReadBytes(7)  ' max length, collation
+                Dim len = r.ReadUInt16()
+                If len = &HFFFF Then Return Nothing
+                Return Encoding.Unicode.GetString(r.ReadBytes(len))
         End Select
         Throw New TdsError(8009, $"Parameter type 0x{type:X2} is not supported by the stand-in.")
-    End Function
-
-    Private Shared Function ReadPlp(r As BinaryReader) As Byte()
-        Dim total = r.ReadUInt64()
-        If total = &HFFFFFFFFFFFFFFFFUL Then Return Nothing
-        Dim m As New MemoryStream()
-        Do
-            Dim chunk = r.ReadUInt32()
-            If chunk = 0 Then Exit Do
-            m.Write(r.ReadBytes(CInt(chunk)), 0, CInt(chunk))
-        Loop
-        Return m.ToArray()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

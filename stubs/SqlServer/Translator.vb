@@ -26,9 +26,7 @@ End Class
 
 Public Class Translator
     ' Words that PostgreSQL reserves and T-SQL does not: as names they are quoted.
-    Private Shared ReadOnly PgOnlyReserved As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-        "do", "analyse", "analyze", "array", "asymmetric", "both", "limit", "offset", "only", "placing",
-        "returning", "symmetric", "variadic", "window", "lateral", "ilike", "similar", "verbose", "freeze"}
+    Private Shared ReadOnly PgOnlyReserved As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"do"}
     Private Shared ReadOnly StringFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "rtrim", "ltrim", "trim", "upper", "lower", "substring", "left", "right", "replace", "to_char", "concat"}
     Private Shared ReadOnly ChainBreakers As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
@@ -325,22 +323,10 @@ Public Class Translator
 
     ''' <summary>A SQL Server type name to PostgreSQL's; in tables text columns compare without case.</summary>
     Private Shared Function MapType(typeToks As List(Of Tok), inTable As Boolean) As List(Of Tok)
-        Dim name = typeToks(0).Text.ToLowerInvariant()
-        Dim sizeMax = typeToks.Count > 2 AndAlso typeToks(2).Is_("max")
-        Select Case name
-            Case "varchar", "nvarchar", "char", "nchar", "text", "ntext", "sysname"
+        Select Case typeToks(0).Text.ToLowerInvariant()
+            Case "varchar", "char"
                 If inTable Then Return New List(Of Tok) From {W("citext")}
-                If name.StartsWith("n") Then name = name.Substring(1)
-                If sizeMax OrElse name = "text" Then Return New List(Of Tok) From {W("text")}
-                Dim l As New List(Of Tok) From {W(name)}
-                If typeToks.Count > 1 Then l.AddRange(typeToks.GetRange(1, typeToks.Count - 1))
-                Return l
-            Case "datetime", "datetime2", "smalldatetime" : Return Raw("timestamp(3)")
-            Case "bit", "tinyint" : Return Raw("smallint")
-            Case "money" : Return Raw("numeric(19,4)")
-            Case "float" : Return Raw("double precision")
-            Case "image", "varbinary", "binary" : Return Raw("bytea")
-            Case "uniqueidentifier" : Return Raw("uuid")
+            Case "datetime" : Return Raw("timestamp(3)")
         End Select
         Return typeToks
     End Function
@@ -461,7 +447,7 @@ Public Class Translator
 
     ''' <summary>A call of a T-SQL function rewritten for PostgreSQL, or Nothing to keep it.</summary>
     Private Function RewriteCall(fname As String, toks As List(Of Tok), open As Integer, closeAt As Integer) As List(Of Tok)
-        If Not {"isnull", "len", "datepart", "year", "month", "day", "dateadd", "format", "cast", "convert"}.Contains(fname) Then Return Nothing
+        If Not {"isnull", "len", "datepart", "year", "month", "day", "dateadd", "format", "cast"}.Contains(fname) Then Return Nothing
         Dim a = Args(toks, open, closeAt).Select(Function(x) Rewrite(x)).ToList()
         Select Case fname
             Case "isnull"
@@ -487,17 +473,13 @@ Public Class Translator
                 Return Paren(l)
             Case "format"
                 Dim fmt = a(1)(0).Text.Trim("'"c)
-                Dim pg = Regex.Replace(fmt, "yyyy|yy|MM|dd|HH|mm|ss", Function(m)
-                                                                           Select Case m.Value
-                                                                               Case "yyyy" : Return "YYYY"
-                                                                               Case "yy" : Return "YY"
-                                                                               Case "MM" : Return "MM"
-                                                                               Case "dd" : Return "DD"
-                                                                               Case "HH" : Return "HH24"
-                                                                               Case "mm" : Return "MI"
-                                                                               Case Else : Return "SS"
-                                                                           End Select
-                                                                       End Function)
+                Dim pg = Regex.Replace(fmt, "yyyy|MM|dd", Function(m)
+                                                              Select Case m.Value
+                                                                  Case "yyyy" : Return "YYYY"
+                                                                  Case "MM" : Return "MM"
+                                                                  Case Else : Return "DD"
+                                                              End Select
+                                                          End Function)
                 Dim l As New List(Of Tok) From {W("to_char")}
                 Dim inner As New List(Of Tok)(a(0))
                 inner.Add(Sym(","))
@@ -511,13 +493,6 @@ Public Class Translator
                 Dim l As New List(Of Tok) From {W("CAST")}
                 Dim inner As New List(Of Tok)(arg.GetRange(0, asAt + 1))
                 inner.AddRange(MapType(arg.GetRange(asAt + 1, arg.Count - asAt - 1), False))
-                l.AddRange(Paren(inner))
-                Return l
-            Case "convert"
-                Dim l As New List(Of Tok) From {W("CAST")}
-                Dim inner As New List(Of Tok)(a(1))
-                inner.Add(W("AS"))
-                inner.AddRange(MapType(a(0), False))
                 l.AddRange(Paren(inner))
                 Return l
         End Select
@@ -559,10 +534,6 @@ Public Class Translator
             Case "weekday", "dw", "w" : Return If(forInterval, "day", "isodow")
             Case "month", "mm", "m" : Return "month"
             Case "year", "yy", "yyyy" : Return "year"
-            Case "hour", "hh" : Return "hour"
-            Case "minute", "mi", "n" : Return "minute"
-            Case "second", "ss", "s" : Return "second"
-            Case "week", "wk", "ww" : Return "week"
         End Select
         Throw New TdsError(155, $"'{part}' is not a recognized datepart option.")
     End Function
