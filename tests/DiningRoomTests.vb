@@ -1,7 +1,9 @@
 ﻿''' <summary>Jobs 32-33: the dining-room sale screen (Ventas2) and its payment (Cobro).</summary>
 Public Class DiningRoomTests
 
+    ''' <summary>The dining-room screen, with a Sangría at 6 among its products.</summary>
     Private Shared Function DiningRoom() As Ventas2
+        Steps.CounterProduct("Sangría", "6")
         Return Steps.FromMenu(Of Ventas2)("Venta en comedor")
     End Function
 
@@ -12,7 +14,6 @@ Public Class DiningRoomTests
     <Fact>
     Public Sub Dining_room_order_is_refused_a_short_card_payment_then_charged_in_cash_with_change()
         Ui.Run(Sub()
-                   Steps.CounterProduct("Sangría", "6")
                    Dim sala = DiningRoom()
                    Assert.Contains("Camarero", Captions(sala.FlowLayouttrabajadores))
                    Assert.Contains("Salón", Captions(sala.FlowLayoutcomedor))
@@ -46,7 +47,6 @@ Public Class DiningRoomTests
     <Fact>
     Public Sub After_a_charge_the_dining_room_is_usable_and_charges_the_new_amount()
         Ui.Run(Sub()
-                   Steps.CounterProduct("Sangría", "6")
                    Dim sala = DiningRoom()
                    Steps.Click(sala.FlowLayoutPanelBEBIDAS, "Sangría")
                    Ui.OnModal(GetType(Cobro)) =
@@ -76,7 +76,6 @@ Public Class DiningRoomTests
     <Fact>
     Public Sub Room_charge_finds_todays_guest_of_the_room()
         Ui.Run(Sub()
-                   Steps.CounterProduct("Sangría", "6")
                    Dim sala = DiningRoom()
                    Steps.Click(sala.FlowLayoutPanelBEBIDAS, "Sangría")
                    Dim guest As String = Nothing, room As String = Nothing
