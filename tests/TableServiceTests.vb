@@ -271,14 +271,20 @@ Public Class PaymentRuleTests
         Steps.Handler(cobrar, "dgvPedido_CellMouseUp", cobrar.dgvPedidoCob, New DataGridViewCellMouseEventArgs(0, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
     End Sub
 
+    ''' <summary>Jobs 8-9: a table with a Tónica at 2 and a Zumo at 3.</summary>
+    Private Shared Function TonicAndJuice(table As Integer) As Ventas
+        Steps.Product("Tónica", "2", 1)
+        Steps.Product("Zumo", "3", 1)
+        Dim ventas = Steps.OpenTableNumber(table)
+        Steps.Order(ventas, "Bebidas", "Tónica")
+        Steps.Order(ventas, "Bebidas", "Zumo")
+        Return ventas
+    End Function
+
     <Fact>
     Public Sub Partial_charge_by_card_pays_only_the_chosen_line()
         Ui.Run(Sub()
-                   Steps.Product("Tónica", "2", 1)
-                   Steps.Product("Zumo", "3", 1)
-                   Dim ventas = Steps.OpenTableNumber(22)
-                   Steps.Order(ventas, "Bebidas", "Tónica")
-                   Steps.Order(ventas, "Bebidas", "Zumo")
+                   Dim ventas = TonicAndJuice(22)
                    Ui.OnModal(GetType(Cobrar)) =
                        Sub(f)
                            Dim cobrar = CType(f, Cobrar)
@@ -298,11 +304,7 @@ Public Class PaymentRuleTests
     <Fact>
     Public Sub Partial_charge_in_cash_gives_the_change_of_the_chosen_line()
         Ui.Run(Sub()
-                   Steps.Product("Tónica", "2", 1)
-                   Steps.Product("Zumo", "3", 1)
-                   Dim ventas = Steps.OpenTableNumber(27)
-                   Steps.Order(ventas, "Bebidas", "Tónica")
-                   Steps.Order(ventas, "Bebidas", "Zumo")
+                   Dim ventas = TonicAndJuice(27)
                    Ui.OnModal(GetType(Cobrar)) =
                        Sub(f)
                            Dim cobrar = CType(f, Cobrar)
