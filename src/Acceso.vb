@@ -62,9 +62,6 @@ Public Class Acceso
         Dim tmp55 As String = TextBoxpass.Text
 
         Try
-            TextBoxanom.Text = Replace(TextBoxanom.Text, Chr(39), "xx")
-            TextBoxanom.Text = Replace(TextBoxanom.Text, "--", "xx")
-
             If (ConexionCalrirel.State = ConnectionState.Open) Then
                 Const sql67 = "select [IDTrabajador] ,[Trabajador],[Nivel],[Activo],[Telefono],[Email],[Usuario],[Pass]
                     FROM Trabajadores where Usuario = @nomd"
