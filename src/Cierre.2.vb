@@ -4,20 +4,21 @@ Partial Public Class Cierre
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' One handler per coin or note. Each one shows count times face value in its own box. It adds
-    ''' that amount to TotalEfectivoCaja and copies the running total to TextBox14 and
+    ''' One handler per coin or note. Each one shows count times face value in its own box. It replaces
+    ''' this box's previous amount in TotalEfectivoCaja with that amount and copies the running total to TextBox14 and
     ''' TextBoxtotalefectivocaja. Example: 7 coins here give 0.07.
     ''' </summary>
     Private Sub TextBox1c_LostFocus(sender As Object, e As EventArgs) Handles TextBox1c.LostFocus
-        ' An empty box is turned into "0" because CDec cannot convert empty text. Any other
-        ' non-numeric text still makes CDec throw. CDec reads the decimal separator from the
+        ' An empty box is turned into "0" because empty text cannot be converted. Any other
+        ' non-numeric text is reported and counted as 0. The decimal separator comes from the
         ' current culture.
         If TextBox1c.Text = "" Then
             TextBox1c.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox1c.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox1c)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox37)
         TextBox37.Text = ncant * 0.01
 
         'multiplicamos este por 0,01
@@ -37,8 +38,9 @@ Partial Public Class Cierre
             TextBox2c.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox2c.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox2c)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox36)
         TextBox36.Text = ncant * 0.02
 
         'multiplicamos este por 0,02
@@ -58,8 +60,9 @@ Partial Public Class Cierre
             TextBox5c.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox5c.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox5c)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox35)
         TextBox35.Text = ncant * 0.05
 
         'multiplicamos este por 0,05
@@ -79,8 +82,9 @@ Partial Public Class Cierre
             TextBox10c.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox10c.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox10c)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox34)
         TextBox34.Text = ncant * 0.1
 
         'multiplicamos este por 0,1
@@ -100,8 +104,9 @@ Partial Public Class Cierre
             TextBox20c.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox20c.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox20c)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox33)
         TextBox33.Text = ncant * 0.2
         'multiplicamos este por 0,2
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 0.2)
@@ -119,8 +124,9 @@ Partial Public Class Cierre
             TextBox50c.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox50c.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox50c)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox32)
         TextBox32.Text = ncant * 0.5
         'multiplicamos este por 0,5
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 0.5)
@@ -139,8 +145,9 @@ Partial Public Class Cierre
             TextBox1e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox1e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox1e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox31)
         TextBox31.Text = ncant * 1
         'multiplicamos este por 1
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 1)
@@ -159,8 +166,9 @@ Partial Public Class Cierre
             TextBox2e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox2e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox2e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox30)
         TextBox30.Text = ncant * 2
         'multiplicamos este por 2
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 2)
@@ -178,8 +186,9 @@ Partial Public Class Cierre
             TextBox5e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox5e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox5e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox29)
         TextBox29.Text = ncant * 5
         'multiplicamos este por 5
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 5)
@@ -197,8 +206,9 @@ Partial Public Class Cierre
             TextBox10e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox10e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox10e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox28)
         TextBox28.Text = ncant * 10
         'multiplicamos este por 10
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 10)
@@ -216,8 +226,9 @@ Partial Public Class Cierre
             TextBox20e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox20e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox20e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox27)
         TextBox27.Text = ncant * 20
         'multiplicamos este por 20
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 20)
@@ -235,8 +246,9 @@ Partial Public Class Cierre
             TextBox50e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox50e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox50e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox26)
         TextBox26.Text = ncant * 50
         'multiplicamos este por 50
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 50)
@@ -254,8 +266,9 @@ Partial Public Class Cierre
             TextBox100e.Text = "0"
         End If
 
-        Dim ncant As Decimal = CDec(TextBox100e.Text)
+        Dim ncant As Decimal = LeerCantidad(TextBox100e)
 
+        TotalEfectivoCaja = TotalEfectivoCaja - ImporteAnterior(TextBox22)
         TextBox22.Text = ncant * 100
         'multiplicamos este por 100
         TotalEfectivoCaja = TotalEfectivoCaja + (ncant * 100)
@@ -330,6 +343,7 @@ Partial Public Class Cierre
             TextBoxtotalefectivoapp.Text = CStr(dt2.Rows(0)("efectivo"))
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Not TypeOf ex Is InvalidCastException Then MessageBox.Show("Error al leer el total en efectivo: " & ex.Message)
             TextBoxtotalefectivoapp.Text = "0"
         End Try
 
@@ -349,6 +363,7 @@ Partial Public Class Cierre
             TextBoxtotaltarjapp.Text = CStr(dt3.Rows(0)("tarjeta"))
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Not TypeOf ex Is InvalidCastException Then MessageBox.Show("Error al leer el total de tarjeta: " & ex.Message)
             TextBoxtotaltarjapp.Text = "0"
         End Try
 
@@ -407,6 +422,7 @@ Partial Public Class Cierre
             TextBoxefretirado.Text = CStr(dt6.Rows(0)("RECantidad"))
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Not TypeOf ex Is InvalidCastException Then MessageBox.Show("Error al leer el efectivo retirado: " & ex.Message)
             TextBoxefretirado.Text = "0"
         End Try
 
@@ -434,4 +450,20 @@ Partial Public Class Cierre
         TextBoxcmg.Text = ncantt - ncanttt
 
     End Sub
+
+    Private Function LeerCantidad(t As TextBox) As Decimal
+        Dim n As Decimal
+        If Not Decimal.TryParse(t.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, n) Then
+            MessageBox.Show("Cantidad no válida: " & t.Text)
+            t.Text = "0"
+            n = 0
+        End If
+        Return n
+    End Function
+
+    Private Function ImporteAnterior(t As TextBox) As Decimal
+        Dim n As Decimal
+        If Not Decimal.TryParse(t.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, n) Then n = 0
+        Return n
+    End Function
 End Class
