@@ -32,6 +32,8 @@ Partial Public Class Cierre
             Cursor = Cursors.Default
             defretirado = "0"
             TextBoxefretirado.Text = defretirado
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
         End Try
 
         Dim efectivocaja As Decimal
@@ -49,13 +51,15 @@ Partial Public Class Cierre
 
         Try
             ' Any box that cannot be read as a number, an empty one included, ends the check here
-            ' with the "no sales" message.
+            ' with the "no sales" message. An empty next-day change box is skipped.
             efectivoapp = TextBoxtotalefectivoapp.Text
             efectivocaja = TextBoxtotalefectivocaja.Text
             efectivoretirado = TextBoxefretirado.Text
-            cambio = TextBoxCambant.Text
-            cambiod = Replace(TextBoxcambio.Text, ".", ",")
-            efectivoap = Format((cambiod - cambio), "#0.00,00")
+            If TextBoxcambio.Text <> "" Then
+                cambio = TextBoxCambant.Text
+                cambiod = Replace(TextBoxcambio.Text, ".", ",")
+                efectivoap = Format((cambiod - cambio), "#0.00,00")
+            End If
 
             ' Counted cash minus app cash net of withdrawals, e.g. caja 150, app 200, retirado 50
             ' gives 0,00.
@@ -74,13 +78,17 @@ Partial Public Class Cierre
             TextBoxdescuadreefec.BackColor = Color.Salmon
         End If
 
-        ' A blank app card total is treated as zero so the card conversion below does not throw.
+        ' Blank card totals are treated as zero so the card conversions below do not throw.
         If TextBoxtotaltarjapp.Text = "" Then
             TextBoxtotaltarjapp.Text = "0"
         End If
 
         If TextBoxtotalefectivoapp.Text = "" Then
             TextBoxtotalefectivoapp.Text = "0"
+        End If
+
+        If TextBoxtotaltarjcaja.Text = "" Then
+            TextBoxtotaltarjcaja.Text = "0"
         End If
 
         tarjetaapp = TextBoxtotaltarjapp.Text
@@ -125,9 +133,9 @@ Partial Public Class Cierre
         TextBoxtotalefectivocaja.Text = 0
 
         Dim can01 As Decimal
-        ' Unlike the print handler, empty boxes are not defaulted to 0 here, so every count box
-        ' must hold a number.
-        can01 = TextBox1c.Text
+        ' Unlike the print handler, empty boxes are read as 0 here without changing what they
+        ' show.
+        can01 = CantidadCaja(TextBox1c)
         TextBox37.Text = can01 * 0.01
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 0.01)
         ' TextBox14 and TextBoxtotalefectivocaja both show the running total after each
@@ -137,21 +145,21 @@ Partial Public Class Cierre
 
         can01 = Nothing
 
-        can01 = TextBox2c.Text
+        can01 = CantidadCaja(TextBox2c)
         TextBox36.Text = can01 * 0.02
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 0.02)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox5c.Text
+        can01 = CantidadCaja(TextBox5c)
         TextBox35.Text = can01 * 0.05
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 0.05)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox10c.Text
+        can01 = CantidadCaja(TextBox10c)
         TextBox34.Text = can01 * 0.1
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 0.1)
         TextBox14.Text = TotalEfectivoCaja
@@ -159,69 +167,76 @@ Partial Public Class Cierre
 
 
         can01 = Nothing
-        can01 = TextBox20c.Text
+        can01 = CantidadCaja(TextBox20c)
         TextBox33.Text = can01 * 0.2
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 0.2)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox50c.Text
+        can01 = CantidadCaja(TextBox50c)
         TextBox32.Text = can01 * 0.5
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 0.5)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox1e.Text
+        can01 = CantidadCaja(TextBox1e)
         TextBox31.Text = can01 * 1
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 1)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox2e.Text
+        can01 = CantidadCaja(TextBox2e)
         TextBox30.Text = can01 * 2
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 2)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox5e.Text
+        can01 = CantidadCaja(TextBox5e)
         TextBox29.Text = can01 * 5
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 5)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox10e.Text
+        can01 = CantidadCaja(TextBox10e)
         TextBox28.Text = can01 * 10
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 10)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox20e.Text
+        can01 = CantidadCaja(TextBox20e)
         TextBox27.Text = can01 * 20
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 20)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox50e.Text
+        can01 = CantidadCaja(TextBox50e)
         TextBox26.Text = can01 * 50
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 50)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
         can01 = Nothing
-        can01 = TextBox100e.Text
+        can01 = CantidadCaja(TextBox100e)
         TextBox22.Text = can01 * 100
         TotalEfectivoCaja = TotalEfectivoCaja + (can01 * 100)
         TextBox14.Text = TotalEfectivoCaja
         TextBoxtotalefectivocaja.Text = TotalEfectivoCaja
 
     End Sub
+
+    Private Function CantidadCaja(caja As TextBox) As Decimal
+        If caja.Text = "" Then
+            Return 0
+        End If
+        Return caja.Text
+    End Function
 
     ''' <summary>
     ''' The reason and the next-day change amount can only be entered while the checkbox is ticked.
@@ -279,6 +294,9 @@ Partial Public Class Cierre
             Cursor = Cursors.Default
             defretirado = "0"
             TextBoxefretirado.Text = defretirado
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            e.Cancel = True
+            Exit Sub
         End Try
 
         ' y is passed as the horizontal coordinate and posicion as the vertical one, so y is the
@@ -424,12 +442,14 @@ Partial Public Class Cierre
         Dim cambio As Decimal
 
         efectivoapp = TextBoxtotalefectivoapp.Text
-        ' The cash difference uses this box as last filled by the count button, while the
-        ' "Efectivo de caja" line prints the total recomputed above.
-        efectivocaja = TextBoxtotalefectivocaja.Text
+        ' The cash difference uses the total recomputed above, the same one the
+        ' "Efectivo de caja" line prints.
+        efectivocaja = TotalEfectivoCaja
         efectivoretirado = TextBoxefretirado.Text
-        cambio = TextBoxCambant.Text
-        cambiod = TextBoxcambio.Text
+        If TextBoxcambio.Text <> "" Then
+            cambio = TextBoxCambant.Text
+            cambiod = TextBoxcambio.Text
+        End If
 
         ' Same cash difference formula as the totals button.
         TextBoxdescuadreefec.Text = Format(efectivocaja - (efectivoapp - efectivoretirado), "#0.00")
