@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Globalization
 
 
 Public Class Cobro
@@ -263,12 +264,17 @@ Public Class Cobro
     Private Sub Buttoncobrado_Click(sender As Object, e As EventArgs) Handles Buttoncobrado.Click
 
         Dim totalacobrar As Decimal = Me.totalacobrar
-        ' Empty boxes become "0" before the implicit string-to-Decimal conversions below.
+        ' Empty boxes become "0" before the string-to-Decimal conversions below.
         If TextBoxentefec.Text = "" Then TextBoxentefec.Text = "0"
         If TextBoxenttarj.Text = "" Then TextBoxenttarj.Text = "0"
 
-        Dim dineroentregef As Decimal = TextBoxentefec.Text 'DINERO ENTREGADO EFECTIVO
-        Dim dineroentregtj As Decimal = TextBoxenttarj.Text 'DINERO ENTREGADO TARJETA
+        Dim dineroentregef As Decimal 'DINERO ENTREGADO EFECTIVO
+        Dim dineroentregtj As Decimal 'DINERO ENTREGADO TARJETA
+        If Not Decimal.TryParse(TextBoxentefec.Text, NumberStyles.Any, CultureInfo.CurrentCulture, dineroentregef) OrElse Not Decimal.TryParse(TextBoxenttarj.Text, NumberStyles.Any, CultureInfo.CurrentCulture, dineroentregtj) Then
+            MsgBox("Las cantidades no son correctas. Cobro cancelado", MsgBoxStyle.Critical)
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         Dim dineroentregtot As Decimal = dineroentregef + dineroentregtj
 
         Dim dineroentregtottot As Decimal = Me.totalacobrar
@@ -286,7 +292,7 @@ Public Class Cobro
             Labelcambio.ForeColor = Color.Plum
         End If
 
-        If totdeuda <> dineroentregtot - devolucion Then
+        If totdeuda <> dineroentregtot - devolucion OrElse (devolucion < 0 AndAlso Label1comopaga.Text <> "Habitación") Then
             MsgBox("Las cantidades no son correctas. Cobro cancelado", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
         Else
@@ -312,7 +318,8 @@ Public Class Cobro
 
     Private Sub TextBoxentefec_TextChanged(sender As Object, e As EventArgs) Handles TextBoxentefec.TextChanged
         If TextBoxentefec.Text <> "" Then
-            Dim entufec As Decimal = CDec(TextBoxentefec.Text)
+            Dim entufec As Decimal
+            If Not Decimal.TryParse(TextBoxentefec.Text, NumberStyles.Any, CultureInfo.CurrentCulture, entufec) Then Exit Sub
             ' Live preview only for amounts above 0 and below 10000; anything else leaves the last
             ' shown change.
             If entufec > 0 And entufec < 10000 Then
@@ -363,7 +370,8 @@ Public Class Cobro
 
         ' In split mode the preview from the card box waits until the cash box has text as well.
         If TextBoxentefec.Text <> "" And TextBoxenttarj.Text <> "" Then
-            Dim entutarj As Decimal = CDec(TextBoxenttarj.Text)
+            Dim entutarj As Decimal
+            If Not Decimal.TryParse(TextBoxenttarj.Text, NumberStyles.Any, CultureInfo.CurrentCulture, entutarj) Then Exit Sub
             If entutarj > 0 And entutarj < 10000 Then
                 Dim totalacobrar As Decimal = Me.totalacobrar
                 If TextBoxentefec.Text = "" Then TextBoxentefec.Text = "0"
