@@ -55,6 +55,7 @@ Public Class ConfigurarMenus
             dataAdapter.Fill(dataTable)
         Catch ex As Exception
             MsgBox("No se ha podido rellenar los menus", MsgBoxStyle.Critical)
+            connection.Close()
             Cursor = Cursors.Default
             Exit Function
         End Try
@@ -114,6 +115,7 @@ Public Class ConfigurarMenus
         Catch ex As Exception
             MsgBox("No se ha podido rellenar los platos", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            connection.Close()
             Exit Function
         End Try
 
@@ -232,6 +234,7 @@ Public Class ConfigurarMenus
             Else
                 MsgBox("Error al añadir los platos: " & ex.Message, MsgBoxStyle.Critical)
             End If
+            connection.Close()
             Cursor = Cursors.Default
             Exit Function
         End Try
@@ -326,6 +329,7 @@ Public Class ConfigurarMenus
         Catch ex As Exception
             MsgBox("No se ha podido rellenar los platos", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            connection.Close()
             Exit Function
         End Try
 
@@ -380,6 +384,7 @@ Public Class ConfigurarMenus
                     dataAdapter.Fill(dataTable)
                 Catch ex As Exception
                     MsgBox("No se ha podido eliminar los componentes seleccionados", MsgBoxStyle.Critical)
+                    connection.Close()
                     Cursor = Cursors.Default
                     Exit Sub
                 End Try
