@@ -59,10 +59,11 @@ Public Class ControlPagos
 
     Private Sub DataGridVipagos_MouseUp(sender As Object, e As MouseEventArgs) Handles DataGridVipagos.MouseUp
         Dim intTotal As Double
+        Dim valor As Double
         Try
             For Each cellSelected As DataGridViewCell In DataGridVipagos.SelectedCells
-                If cellSelected.Value IsNot System.DBNull.Value Then
-                    intTotal += (Convert.ToDouble(cellSelected.Value))
+                If cellSelected.Value IsNot System.DBNull.Value AndAlso Double.TryParse(Convert.ToString(cellSelected.Value), valor) Then
+                    intTotal += valor
                 End If
             Next
             ' For example, selecting 12.5 and 3 shows "15.50".
@@ -105,9 +106,10 @@ Public Class ControlPagos
         Dim SqlPagos As SqlCommand = New SqlCommand(" SELECT RENombre,RECantidad,REFecha,Trabajador
         FROM Calrirel.dbo.Retiradas
         inner join Trabajadores on REUsuario = IDTrabajador
-        where month(REFecha) = @mes
+        where month(REFecha) = @mes and year(REFecha) = @ano
         order by REFecha", ConexionCalrirel)
         SqlPagos.Parameters.AddWithValue("@mes", "" & strMes)
+        SqlPagos.Parameters.AddWithValue("@ano", "" & ComboBoxañop.Text)
         Dim adapterE As SqlDataAdapter = New SqlDataAdapter(SqlPagos)
         Dim datatableE As DataTable = New DataTable()
 
