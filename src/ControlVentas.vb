@@ -217,7 +217,7 @@ Public Class ControlVentas
         ' TZCOBRADO = 'S' and TZESTADO = 0 are counted.
         Dim strSQl3 As String = " SELECT " & cadenaselect & ",'0' as total,  [01] as Dia1,[02] as Dia2,[03] as Dia3,
         [04] as Dia4,[05] as Dia5,[06] as Dia6,[07] as Dia7,[08] as Dia8,[09] as Dia9,[10] as Dia10,  [11] as Dia11,[12] as Dia12,
-        [13] as Dia13,  [14] as Dia14,[15] as Dia1,[16] as Dia16,[17] as Dia17,[18] as Dia18,[19] as Dia19,[20] as Dia20, 
+        [13] as Dia13,  [14] as Dia14,[15] as Dia15,[16] as Dia16,[17] as Dia17,[18] as Dia18,[19] as Dia19,[20] as Dia20, 
         [21] as Dia21,[22] as Dia22,[23] as Dia23,  [24] as Dia24,[25] as Dia25,[26] as Dia26,[27] as Dia27,[28] as Dia28,[29] as Dia29,
         [30] as Dia30, [31] as Dia31 " & tcate2 & " " & tpago2 & " " & gruproducto & "
 
@@ -275,6 +275,12 @@ Public Class ControlVentas
             DataGridViewconven.Columns(fila).Width = 160
             fijacol = fijacol + 1
         End If
+        If Ter <> "" Then
+            fila = fila + 1
+            DataGridViewconven.Columns(fila).HeaderText = "Trabajador"
+            DataGridViewconven.Columns(fila).Width = 150
+            fijacol = fijacol + 1
+        End If
         If tcate <> "" Then
             fila = fila + 1
             DataGridViewconven.Columns(fila).HeaderText = "Categoría"
@@ -285,12 +291,6 @@ Public Class ControlVentas
             fila = fila + 1
             DataGridViewconven.Columns(fila).HeaderText = "Pago"
             DataGridViewconven.Columns(fila).Width = 100
-            fijacol = fijacol + 1
-        End If
-        If Ter <> "" Then
-            fila = fila + 1
-            DataGridViewconven.Columns(fila).HeaderText = "Trabajador"
-            DataGridViewconven.Columns(fila).Width = 150
             fijacol = fijacol + 1
         End If
         If contador = 1 Then
@@ -498,15 +498,15 @@ Public Class ControlVentas
     End Sub
 
     ''' <summary>
-    ''' Sums the selected cells into Label6totalesvp and skips NULL days, so 12.50 and 7.50 show
-    ''' "20.00". A text cell in the selection throws, and the label keeps its previous value.
+    ''' Sums the selected cells into Label6totalesvp and skips NULL days and text cells, so 12.50
+    ''' and 7.50 show "20.00".
     ''' </summary>
     Private Sub DataGridView1_MouseUp(sender As Object, e As MouseEventArgs) Handles DataGridViewconven.MouseUp
         Dim suma As Double
         Try
 
             For Each celda As DataGridViewCell In DataGridViewconven.SelectedCells
-                If celda.Value Is DBNull.Value Then
+                If celda.Value Is DBNull.Value OrElse Not IsNumeric(celda.Value) Then
                 Else
                     suma = suma + Convert.ToDouble(celda.Value)
                 End If
