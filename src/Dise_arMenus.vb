@@ -78,7 +78,10 @@ Public Class DiseñarMenus
     ''' </summary>
     Private Function RellenalosMenus()
         Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-        CNETambos.Open()
+        Try
+            CNETambos.Open()
+        Catch ex As Exception
+        End Try
         If CNETambos.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -98,6 +101,7 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido posicionar las mesas", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Function
         End Try
 
@@ -133,7 +137,10 @@ Public Class DiseñarMenus
     ''' </summary>
     Private Function RellenalosComponentes()
         Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-        CNETambos.Open()
+        Try
+            CNETambos.Open()
+        Catch ex As Exception
+        End Try
         If CNETambos.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -152,6 +159,7 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido obtener los componentes", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Function
         End Try
 
@@ -171,7 +179,10 @@ Public Class DiseñarMenus
     ''' </summary>
     Private Function AñadeComponentes(MMenuid As String, MTipoPlato As String)
         Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-        CNETambos.Open()
+        Try
+            CNETambos.Open()
+        Catch ex As Exception
+        End Try
         If CNETambos.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -193,6 +204,7 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido añadir los componentes", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Function
         End Try
 
@@ -222,7 +234,10 @@ Public Class DiseñarMenus
             End If
 
 
-            CNETambos.Open()
+            Try
+                CNETambos.Open()
+            Catch ex As Exception
+            End Try
             If CNETambos.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -246,6 +261,7 @@ Public Class DiseñarMenus
             Catch ex As Exception
                 MsgBox("No se ha podido encontrar los componentes añadidos", MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
+                CNETambos.Close()
                 Exit Function
             End Try
 
@@ -272,6 +288,7 @@ Public Class DiseñarMenus
             Catch ex As Exception
                 MsgBox("No se ha podido obtener los componentes", MsgBoxStyle.Critical)
                 Cursor = Cursors.Default
+                CNETambos.Close()
                 Exit Function
             End Try
 
@@ -289,7 +306,10 @@ Public Class DiseñarMenus
     Private Function EliminaComponentesAD(MMenuidE As String, MTipoPlatoE As String)
 
         Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-        CNETambos.Open()
+        Try
+            CNETambos.Open()
+        Catch ex As Exception
+        End Try
         If CNETambos.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -314,6 +334,7 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido eliminar los componentes añadidos", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Function
         End Try
 
@@ -326,7 +347,10 @@ Public Class DiseñarMenus
     ''' </summary>
     Private Function EliminaMenu(MMenuidE As String)
         Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-        CNETambos.Open()
+        Try
+            CNETambos.Open()
+        Catch ex As Exception
+        End Try
         If CNETambos.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -348,6 +372,7 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido eliminar el menú", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Function
         End Try
 
@@ -366,6 +391,7 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido eliminar el menú en detalle", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Function
         End Try
 
@@ -377,6 +403,11 @@ Public Class DiseñarMenus
     ''' lists only dishes not yet in it, so this screen does not offer the same pair twice.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If MenuSelec = 0 Then
+            MsgBox("No se ha seleccionado ningún menú", MsgBoxStyle.Critical)
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' Todas las líneas de mi DataGridView seleccionadas
         For Each fila As DataGridViewRow In DataGridCompM.SelectedRows
             AñadeComponentes(MenuSelec, fila.Cells("PLAID").Value)
@@ -442,7 +473,10 @@ Public Class DiseñarMenus
             ' Names are stored in upper case.
             TextBoxNuevoMenu.Text = TextBoxNuevoMenu.Text.ToUpper
             Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-            CNETambos.Open()
+            Try
+                CNETambos.Open()
+            Catch ex As Exception
+            End Try
             If CNETambos.State = ConnectionState.Open Then
             Else
                 MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -501,6 +535,7 @@ Public Class DiseñarMenus
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir el nuevo menú", MsgBoxStyle.Critical)
                     Cursor = Cursors.Default
+                    CNETambos.Close()
                     Exit Sub
                 End Try
 
@@ -518,6 +553,7 @@ Public Class DiseñarMenus
                 MenuSelec = 0
 
             End If
+            CNETambos.Close()
         End If
     End Sub
 
@@ -533,7 +569,10 @@ Public Class DiseñarMenus
             usomenClick = "N"
         End If
         Dim CNETambos As New SqlConnection(CadenaConexionCalrirel)
-        CNETambos.Open()
+        Try
+            CNETambos.Open()
+        Catch ex As Exception
+        End Try
         If CNETambos.State = ConnectionState.Open Then
         Else
             MsgBox("No se ha podido conectar al servidor", MsgBoxStyle.Critical)
@@ -565,8 +604,10 @@ Public Class DiseñarMenus
         Catch ex As Exception
             MsgBox("No se ha podido modificar el nuevo menú", MsgBoxStyle.Critical)
             Cursor = Cursors.Default
+            CNETambos.Close()
             Exit Sub
         End Try
+        CNETambos.Close()
 
         TextBoxPrecioMenu.Text = "0"
         TextBoxsupPri.Text = "0"
