@@ -491,11 +491,10 @@ Public Class Menus
         Dim maxcant = 0
         Dim mincant = 0
         Dim totalprod = 0
-        ' The limit comes from the selected row of dgvDMenusM, not from CPIDMenu, so that row must
-        ' be the same menu as CPIDMenu. With nothing selected the limit stays 0 and every dish is
-        ' refused.
-        For Each Row As DataGridViewRow In dgvDMenusM.SelectedRows
-            maxcant = Row.Cells("Cantidad").Value
+        ' The limit comes from the row of dgvDMenusM whose MU2ID is CPIDMenu. With no such row the
+        ' limit stays 0 and every dish is refused.
+        For Each Row As DataGridViewRow In dgvDMenusM.Rows
+            If Convert.ToString(Row.Cells("MU2ID").Value) = Convert.ToString(CPIDMenu) Then maxcant = Row.Cells("Cantidad").Value
         Next
 
         Dim con As New SqlClient.SqlConnection(CadenaConexionCalrirel)
@@ -564,6 +563,7 @@ Public Class Menus
             MsgBox("No se puede añadir ese componente al menú, ya tiene todos los permitidos o no has añadido el menú", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Esviable = 1
+            con.Close()
             Exit Function
         End If
         con.Close()
@@ -650,6 +650,7 @@ Public Class Menus
         If dt2.Rows.Count = 0 Then
             MsgBox("No hay un menu vacio. Elimina los platos entes de eliminar el menú", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
+            con.Close()
             Exit Function
         End If
         If dt2.Rows.Count > 0 Then
@@ -1473,15 +1474,14 @@ Public Class Menus
             Me.Cursor = Cursors.Default
             Exit Function
         End If
-        ' Only categories 16 to 19 are marked as sent. Category 1, which the drinks ticket prints,
-        ' is not in this list. So drink rows keep TZENVIADOCOCINA = 0 and print again on every
-        ' later send while the drinks box is ticked. Any category a kitchen ticket prints must be
+        ' Categories 16 to 19 are marked as sent, and category 1, which the drinks ticket prints,
+        ' only when the drinks box is ticked. Any category a kitchen ticket prints must be
         ' in this list, or its dishes repeat on the next send.
         Dim sql As String = "update trazas2 set TZENVIADOCOCINA = 1  
         from trazas2
         LEFT JOIN Productos ON IDProducto = TZIDProducto
         left JOIN Categorias ON IDCategoria = CATID
-        where TZMESA = " & MMesaSel & " AND TZDETALLEPLATO IN (16,17,18,19)
+        where TZMESA = " & MMesaSel & " AND TZDETALLEPLATO IN (16,17,18,19" & If(CheckBoxPersonaBebidas.Checked, ",1", "") & ")
         and cast(TZFecha as date) = '" & Mid(Date.Now, 1, 10) & "' and TZCobrado = 'N' and TZENVIADOCOCINA = 0"
 
         Dim comando As New SqlCommand(sql, con)
