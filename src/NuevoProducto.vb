@@ -10,6 +10,8 @@ Public Class NuevoProducto
 
     ' Columna de celdas del grid con checkbox
     Dim celdapc As New DataGridViewCheckBoxColumn
+    ' IDProducto of the row whose values were last loaded into the fields
+    Private idProductoCargado As Object = Nothing
     Private Sub NuevoProducto_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If bEvento = 1 Then
             Labelcpevento.Visible = True
@@ -108,6 +110,7 @@ Public Class NuevoProducto
         ' When the search box held text, clearing it raises TextChanged and reloads the grid
         ' unfiltered a second time.
         TextBoxBuscar.Text = ""
+        idProductoCargado = Nothing
     End Sub
     Private Sub DataGridViewProductos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewProductos.CellClick
         If DataGridViewProductos.CurrentRow Is Nothing Then Exit Sub
@@ -147,6 +150,7 @@ Public Class NuevoProducto
         Else
             ' Cargar campos con los datos del producto seleccionado
             Try
+                idProductoCargado = DataGridViewProductos.Rows(e.RowIndex).Cells("IDProducto").Value
                 Dim valorNombre = DataGridViewProductos.Rows(e.RowIndex).Cells("nombre").Value
                 Dim valorPrecio = DataGridViewProductos.Rows(e.RowIndex).Cells("precio").Value
                 Dim valorCoste = DataGridViewProductos.Rows(e.RowIndex).Cells("coste").Value
@@ -178,17 +182,17 @@ Public Class NuevoProducto
 
 
     ''' <summary>
-    ''' The update targets whatever row is current, not a remembered id. The current row must be the
-    ''' product whose values are in the fields, and a reload can move it.
+    ''' The update targets the remembered id of the product whose values were loaded into the
+    ''' fields, so a reload that moves the current row does not change the target.
     ''' </summary>
     Private Sub ButtonMof_Click(sender As Object, e As EventArgs) Handles ButtonMof.Click
-        If DataGridViewProductos.CurrentRow Is Nothing Then
+        If idProductoCargado Is Nothing Then
             MsgBox("No hay producto seleccionado para modificar.", vbInformation)
             Exit Sub
         End If
 
         ' Obtener el ID del producto seleccionado desde el DataGrid
-        Dim idProducto As String = DataGridViewProductos.CurrentRow.Cells("IDProducto").Value
+        Dim idProducto As String = idProductoCargado
 
         ' Validaciones
         If TextBoxNombre.Text = "" Then
@@ -275,6 +279,7 @@ Public Class NuevoProducto
             ComboBoxCategoria.SelectedIndex = 0
         End If
         TextBoxBuscar.Text = ""
+        idProductoCargado = Nothing
     End Sub
     Private Sub DataGridViewProductos_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridViewProductos.RowHeaderMouseClick
         ' Validación de la fila seleccionada
@@ -282,6 +287,7 @@ Public Class NuevoProducto
 
         Try
             ' Obtener los valores de la fila seleccionada
+            idProductoCargado = DataGridViewProductos.CurrentRow.Cells("IDProducto").Value
             Dim valorNombre = DataGridViewProductos.CurrentRow.Cells("nombre").Value
             Dim valorPrecio = DataGridViewProductos.CurrentRow.Cells("precio").Value
             Dim valorCoste = DataGridViewProductos.CurrentRow.Cells("coste").Value
