@@ -263,7 +263,7 @@ Public Class TicketsMal
         ' that t exposes.
         Dim miComando3 As New SqlCommand(" SELECT " & cadenaselect & ",'0' as total,  [01] as Dia1,[02] as Dia2,[03] as Dia3,
         [04] as Dia4,[05] as Dia5,[06] as Dia6,[07] as Dia7,[08] as Dia8,[09] as Dia9,[10] as Dia10,  [11] as Dia11,[12] as Dia12,
-        [13] as Dia13,  [14] as Dia14,[15] as Dia1,[16] as Dia16,[17] as Dia17,[18] as Dia18,[19] as Dia19,[20] as Dia20, 
+        [13] as Dia13,  [14] as Dia14,[15] as Dia15,[16] as Dia16,[17] as Dia17,[18] as Dia18,[19] as Dia19,[20] as Dia20, 
         [21] as Dia21,[22] as Dia22,[23] as Dia23,  [24] as Dia24,[25] as Dia25,[26] as Dia26,[27] as Dia27,[28] as Dia28,[29] as Dia29,
         [30] as Dia30, [31] as Dia31 " & categoriaT2 & " " & pagoT2 & " " & productoT2 & "
 
@@ -316,6 +316,12 @@ Public Class TicketsMal
             DataGridViewconven.Columns(lasceldas).Width = 160
             lascelda2 = lascelda2 + 1
         End If
+        If trabajadorT <> "" Then
+            lasceldas = lasceldas + 1
+            DataGridViewconven.Columns(lasceldas).HeaderText = "Trabajador"
+            DataGridViewconven.Columns(lasceldas).Width = 150
+            lascelda2 = lascelda2 + 1
+        End If
         If categoriaT <> "" Then
             lasceldas = lasceldas + 1
             DataGridViewconven.Columns(lasceldas).HeaderText = "Categoría"
@@ -326,12 +332,6 @@ Public Class TicketsMal
             lasceldas = lasceldas + 1
             DataGridViewconven.Columns(lasceldas).HeaderText = "Pago"
             DataGridViewconven.Columns(lasceldas).Width = 100
-            lascelda2 = lascelda2 + 1
-        End If
-        If trabajadorT <> "" Then
-            lasceldas = lasceldas + 1
-            DataGridViewconven.Columns(lasceldas).HeaderText = "Trabajador"
-            DataGridViewconven.Columns(lasceldas).Width = 150
             lascelda2 = lascelda2 + 1
         End If
 
@@ -549,7 +549,7 @@ Public Class TicketsMal
         Dim sum As Double
         Try
             For Each cell As DataGridViewCell In DataGridViewconven.SelectedCells
-                If Not cell.Value Is DBNull.Value Then
+                If Not cell.Value Is DBNull.Value AndAlso IsNumeric(cell.Value) Then
                     sum += Convert.ToDouble(cell.Value)
                 End If
             Next
