@@ -92,7 +92,7 @@ Partial Public Class Venta
             DataGridViewventa.Rows(filaProd).Cells(4).Value = IDproductotx
             DataGridViewventa.Rows(filaProd).Cells(5).Value = 0
             DataGridViewventa.Rows(filaProd).Cells(6).Value = 0
-            DataGridViewventa.Rows(filaProd).Cells(7).Value = elbotonCAT
+            DataGridViewventa.Rows(filaProd).Cells(7).Value = catprod
         Else
             If laIgual = 0 Then
                 filaProd = DataGridViewventa.Rows.Add()
