@@ -109,6 +109,7 @@ Partial Public Class Venta
         Next
         If hayticket = 0 Then
             Tickettx = Convert.ToString(ds.Rows(0)("TZTicket"))
+            If Tickettx = "" Then Tickettx = "0"
             Tickettx = Tickettx + 1
         Else
             Tickettx = hayticket
@@ -183,6 +184,7 @@ Partial Public Class Venta
                     Try
                         consulta.Parameters.AddWithValue("@param1", t)
                         adaptador.Fill(ds2)
+                        Row.Cells("Ticket").Value = Tickettx
                         Exit While
                     Catch ex As Exception
                         Dim texto As String = "No se ha podido guardar la venta, revisa la conexión a internet y dale SI después. Si el error persiste apuntalo en un papel y dale NO. Mételo nuevo cuando tengas conexión a internet"
@@ -292,6 +294,8 @@ Partial Public Class Venta
 
         Dim par As New Font("courier new", 10, FontStyle.Bold)
         Dim pen As New SolidBrush(Color.Black)
+        Dim par9 As New Font("courier new", 9, FontStyle.Bold)
+        Dim par14 As New Font("courier new", 14, FontStyle.Bold)
         e.Graphics.DrawString("Calle Mayor, 1", par, pen, X, Y)
         Y = Y + 15
         e.Graphics.DrawString("28000 Villaejemplo", par, pen, X, Y)
@@ -303,7 +307,7 @@ Partial Public Class Venta
         tx = Convert.ToString(Tickettx)
         ' The ticket number is padded to ten digits, e.g. 42 prints as BK-0000000042.
         tx = tx.PadLeft(10, "0")
-        e.Graphics.DrawString("Factura simplificada BK-" & tx, (New Font("courier new", 9, FontStyle.Bold)), (New SolidBrush(Color.Black)), X, Y)
+        e.Graphics.DrawString("Factura simplificada BK-" & tx, par9, pen, X, Y)
         Y = Y + 20
 
         Dim par1 As New Font("courier new", 7, FontStyle.Bold)
@@ -328,7 +332,7 @@ Partial Public Class Venta
         Y = Y + 15
         e.Graphics.DrawString("------------------------------------------", par1, pen1, X, Y)
         Y = Y + 15
-        e.Graphics.DrawString("TOTAL          " & imptotal & " €", (New Font("courier new", 14, FontStyle.Bold)), (New SolidBrush(Color.Black)), X, Y)
+        e.Graphics.DrawString("TOTAL          " & imptotal & " €", par14, pen, X, Y)
         Y = Y + 10
         e.Graphics.DrawString("------------------------------------------", par1, pen1, X, Y)
         Y = Y + 15
@@ -341,16 +345,23 @@ Partial Public Class Venta
         Y = Y + 15
         e.Graphics.DrawString("Valido solo 1,2 3 de julio del 2022 ", par1, pen1, X, Y)
         Y = Y + 15
-        e.Graphics.DrawString("    ¡ Gracias por su visita !", (New Font("courier new", 9, FontStyle.Bold)), (New SolidBrush(Color.Black)), X, Y)
+        e.Graphics.DrawString("    ¡ Gracias por su visita !", par9, pen, X, Y)
         Y = Y + 30
-        e.Graphics.DrawString("      Pelnovan AlleVik", (New Font("courier new", 9, FontStyle.Bold)), (New SolidBrush(Color.Black)), X, Y)
+        e.Graphics.DrawString("      Pelnovan AlleVik", par9, pen, X, Y)
         Y = Y + 15
-        e.Graphics.DrawString("          CIF: R0000000X", (New Font("courier new", 9, FontStyle.Bold)), (New SolidBrush(Color.Black)), X, Y)
+        e.Graphics.DrawString("          CIF: R0000000X", par9, pen, X, Y)
         Y = Y + 15
         ' The invoice always fits on a single page.
         e.HasMorePages = False
         ' This clears the running total so the next invoice starts from zero.
         imptotal = 0
+        drawFont.Dispose()
+        par.Dispose()
+        pen.Dispose()
+        par9.Dispose()
+        par14.Dispose()
+        par1.Dispose()
+        pen1.Dispose()
 
     End Sub
 End Class
