@@ -20,7 +20,7 @@ Partial Public Class Venta
         End Try
         ' The next ticket number is worked out the same way as in ButtonImprimir_Click: max + 1,
         ' or 1 when the maximum is 0.
-        Dim numTicket As Integer = dthuecJuntos.Rows(0).Item("TZTicket")
+        Dim numTicket As Integer = If(IsDBNull(dthuecJuntos.Rows(0).Item("TZTicket")), 0, dthuecJuntos.Rows(0).Item("TZTicket"))
         If numTicket = 0 Then
             Tickettx = 1
         Else
@@ -299,7 +299,7 @@ Partial Public Class Venta
         If elspr = 0 Then
             ' A new number is max(TZTicket) + 1, for example 41 gives 42. A maximum of 0 starts
             ' the count at 1.
-            If dthuec2.Rows(0).Item("TZTicket") = 0 Then
+            If IsDBNull(dthuec2.Rows(0).Item("TZTicket")) OrElse dthuec2.Rows(0).Item("TZTicket") = 0 Then
                 Tickettx = 1
             Else
                 Tickettx = Convert.ToString(dthuec2.Rows(0).Item("TZTicket"))
