@@ -81,7 +81,9 @@ Partial Public Class Venta
             ' current culture's decimal separator.
             Subtotal = Subtotal + nuevoNum
             texto = cantidad1 & texto & precio1 & nuevoNum
-            e.Graphics.DrawString(texto, New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x, altura)
+            Using fuenteFila As New Font("courier new", 7, FontStyle.Bold)
+                e.Graphics.DrawString(texto, fuenteFila, Brushes.Black, x, altura)
+            End Using
             texto = ""
             altura += 15
         Next
@@ -95,7 +97,7 @@ Partial Public Class Venta
         altura += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x, altura)
         altura += 15
-        e.Graphics.DrawString("TOTAL          " & Subtotal & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), x, altura)
+        e.Graphics.DrawString("TOTAL          " & Format(Subtotal, "0.00") & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), x, altura)
         altura += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x, altura)
         altura += 15
@@ -133,9 +135,19 @@ Partial Public Class Venta
         AddHandler pd.PrintPage, AddressOf Abrir_Cajon_PrintPage
         pd.Print()
     End Sub
+    Private Sub LimpiarPanelBotones()
+        For i As Integer = FlowLayoutPanelBEBIDAS.Controls.Count - 1 To 0 Step -1
+            Dim viejo As Control = FlowLayoutPanelBEBIDAS.Controls(i)
+            Dim fuenteVieja As Font = viejo.Font
+            viejo.Dispose()
+            If fuenteVieja IsNot FlowLayoutPanelBEBIDAS.Font Then fuenteVieja.Dispose()
+        Next
+        FlowLayoutPanelBEBIDAS.Controls.Clear()
+    End Sub
+
     Private Sub Buttoncafes_Click(sender As Object, e As EventArgs) Handles Buttoncafes.Click
         ' The previous category's buttons are cleared before the panel is refilled.
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
+        LimpiarPanelBotones()
         Labelpanel.Text = "Cafes e infusiones"
 
         LaCateg = 7
