@@ -147,6 +147,7 @@ Partial Public Class Venta
                                 Cmd3.Parameters.AddWithValue("@param1", miphone4)
                                 Da3.Fill(Dt3)
                                 fallo2 = 1
+                                fila.Cells("Ticket").Value = Tickettx
                             Catch ex As Exception
                                 Dim lamsgbox As String
                                 lamsgbox = "No se ha podido guardar la venta, revisa la conexión a internet y dale SI después. Si el error persiste apuntalo en un papel y dale NO. Mételo nuevo cuando tengas conexión a internet"
@@ -274,14 +275,15 @@ Partial Public Class Venta
                         Dim fallo2 As Integer
                         fallo2 = 0
                         While fallo2 = 0
-                            Dim Cmd3 As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago)
-                            values (@fecha,@idtra,@cantidad,@idproducto,@param1,@ticket,@pago)", ConexionCalrirel)
+                            Dim Cmd3 As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago,tzinvita)
+                            values (@fecha,@idtra,@cantidad,@idproducto,@param1,@ticket,@pago,@invita)", ConexionCalrirel)
                             Cmd3.Parameters.AddWithValue("@fecha", CStr(Now()))
                             Cmd3.Parameters.AddWithValue("@idtra", Convert.ToString(accidtra))
                             Cmd3.Parameters.AddWithValue("@cantidad", Convert.ToString(miphone3))
                             Cmd3.Parameters.AddWithValue("@idproducto", Convert.ToString(miphone))
                             Cmd3.Parameters.AddWithValue("@ticket", Convert.ToString(Tickettx))
                             Cmd3.Parameters.AddWithValue("@pago", Convert.ToString(Pagotx))
+                            Cmd3.Parameters.AddWithValue("@invita", invita)
                             Dim Da3 As New SqlDataAdapter(Cmd3)
                             Dim Dt3 As New DataTable
                             Cmd3.CommandTimeout = 100
@@ -302,9 +304,10 @@ Partial Public Class Venta
                     Else
                         Dim miphone2 = fila.Cells("TZID").Value
                         Dim Cmd2 As New SqlCommand("update trazas set TZCantidad = @cantidad,TZPago = @pago,TZIDTrabajadorCobro = @idtra,
-                            TZFechaCobro = @fecha,TZCobrado = 'S'
+                            TZFechaCobro = @fecha,TZCobrado = 'S', tzinvita = @invita
                             where tzid = @tzid", ConexionCalrirel)
                         Cmd2.Parameters.AddWithValue("@cantidad", Convert.ToString(miphone3))
+                        Cmd2.Parameters.AddWithValue("@invita", invita)
                         Cmd2.Parameters.AddWithValue("@pago", Convert.ToString(Pagotx))
                         Cmd2.Parameters.AddWithValue("@idtra", Convert.ToString(accidtra))
                         Cmd2.Parameters.AddWithValue("@fecha", CStr(Now()))
