@@ -90,7 +90,9 @@ Partial Public Class Venta
 
                 Producto = Cant & Producto & Precio & PrecioTx
 
-                e.Graphics.DrawString(Producto, New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
+                Using fuenteLinea As New Font("courier new", 7, FontStyle.Bold), pincelLinea As New SolidBrush(Color.Black)
+                    e.Graphics.DrawString(Producto, fuenteLinea, pincelLinea, x_start, y_start)
+                End Using
                 Producto = ""
 
                 y_start += 15
@@ -106,7 +108,7 @@ Partial Public Class Venta
         y_start += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
         y_start += 15
-        e.Graphics.DrawString("TOTAL          " & suma & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
+        e.Graphics.DrawString("TOTAL          " & Format(suma, "0.00") & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
         y_start += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
         y_start += 15
@@ -217,7 +219,7 @@ Partial Public Class Venta
         y_start += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
         y_start += 15
-        e.Graphics.DrawString("TOTAL          " & suma & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
+        e.Graphics.DrawString("TOTAL          " & Format(suma, "0.00") & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
         y_start += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
         y_start += 15
