@@ -20,6 +20,7 @@ Public Class Ventas
     Dim UsoCambioPrecio As Object = 0
     Dim UsoCambioMesa As Object = 0
     Dim UsoCantidad As Object = 0
+    Dim ComandaFallida As Boolean = False
 
     ''' <summary>
     ''' ConfigurarDataGridView must run before ActualizaDataLoad and ActualizaDataColor, because
@@ -514,7 +515,7 @@ Public Class Ventas
         Dim TZIdEncontrado As Integer = 0
         ' The price is sent with a dot decimal point: "2,50" becomes "2.50".
         ATPrecioPunto = Replace(ATPrecio, ",", ".")
-        Dim squerybus As String = "select tzid from Trazas2 where tzmesa = @Mesa and TZCobrado = 'N' AND cast(TZFecha as date) = @Fecha AND TZIDProducto = @IdProducto AND TZPrecio = @Precio"
+        Dim squerybus As String = "select tzid from Trazas2 where tzmesa = @Mesa and TZCobrado = 'N' AND cast(TZFecha as date) = @Fecha AND TZIDProducto = @IdProducto AND TZPrecio = @Precio order by TZENVIADOCOCINA"
         Try
             ' Conectar a la base de datos y ejecutar la consulta
             Using connection As New SqlConnection(connectionString)
@@ -532,15 +533,14 @@ Public Class Ventas
                 Try
                     adapterbus.Fill(dtbus)
                     If dtbus.Rows.Count > 0 Then
-                        ' Only the first matching row is updated. Other open rows with the same
+                        ' Only the first matching row is updated, an unsent one first. Other open rows with the same
                         ' table, product and price keep their own quantities.
                         TZIdEncontrado = Convert.ToString(dtbus.Rows(0)("tzid"))
 
 
-                        Dim squery2 As String = "update Trazas2 set TZCantidad = @Cantidad where tzid = @Id "
+                        Dim squery2 As String = "update Trazas2 set TZCantidad = TZCantidad - @Cantidad where tzid = @Id "
                         Dim command2 As New SqlCommand(squery2, connection)
-                        ' ATCantidad becomes the new total quantity of the row. It is not added to
-                        ' the old one.
+                        ' ATCantidad is taken off the row's current quantity.
                         command2.Parameters.AddWithValue("@Cantidad", ATCantidad)
                         command2.Parameters.AddWithValue("@Id", TZIdEncontrado)
                         Dim adapter2 As New SqlDataAdapter(command2)
@@ -742,8 +742,8 @@ Public Class Ventas
         'Si se ha pulsado cambiar precio tomamos el contenido Labelprecio 
         Dim CantidadSELECT As Int16 = 0
         ' LabelCant must hold a whole number from -32768 to 32767. An empty label, as left by
-        ' pressing 0 while it shows "0", makes CShort throw here.
-        CantidadSELECT = CShort(LabelCant.Text)
+        ' pressing 0 while it shows "0", counts as 0.
+        CantidadSELECT = CShort(Val(LabelCant.Text))
         Dim precioSELECT As String = ""
         precioSELECT = Replace(LabelPrecio.Text, ",", ".")
 
@@ -753,8 +753,8 @@ Public Class Ventas
             precioSELECT = producto.Precio
         End If
 
-        'Búsqueda si existe el producto en el pedido actual
-        Dim productoActual As ProductoPedido = pedidoActual.FirstOrDefault(Function(p) p.IdProducto = producto.IdProducto)
+        'Búsqueda si existe el producto en el pedido actual, al mismo precio y sin enviar a cocina
+        Dim productoActual As ProductoPedido = pedidoActual.FirstOrDefault(Function(p) p.IdProducto = producto.IdProducto AndAlso p.Precio = CDec(Replace(precioSELECT, ".", ",")) AndAlso p.ConCOmanda = 0)
 
         ' Changes to pedidoActual here last only until ActualizarDataGridView reloads the list
         ' from Trazas2 below. Only the database writes persist.
@@ -769,9 +769,9 @@ Public Class Ventas
                 'actualiza tabla movimientos para ver si productos borrados o movidos
                 AñadirMovimiento(Me.LabelMesa.Text, producto.IdProducto, CantidadSELECT, trabajadorSeleccionadoID, "0", precioSELECT, 3)
             Else
-                ' The summed quantity is passed as the new absolute value. ActualizarProductoeX
-                ' overwrites TZCantidad with it and does not add to it.
-                ActualizarProductoeX(Me.LabelMesa.Text, producto.IdProducto, Mid(Date.Now, 1, 10), precioSELECT, productoActual.Cantidad)
+                ' The added units are added to the stored row of this line: ActualizarProductoeX
+                ' takes the quantity off the row, so it is passed negative.
+                ActualizarProductoeX(Me.LabelMesa.Text, producto.IdProducto, Mid(Date.Now, 1, 10), precioSELECT, -CantidadSELECT)
                 'actualiza tabla movimientos para ver si productos borrados o movidos
                 AñadirMovimiento(Me.LabelMesa.Text, producto.IdProducto, CantidadSELECT, trabajadorSeleccionadoID, "0", precioSELECT, 3)
                 '1 nuevo 2 BORRAR 3 ACTUALIZA 4 ACTUALIZA
@@ -798,6 +798,7 @@ Public Class Ventas
         LabelCant.Text = "1"
 
         ActualizarDataGridView()
+        ActualizaDataColor()
     End Sub
     Private Sub ConfigurarDataGridView()
 
@@ -945,19 +946,20 @@ Public Class Ventas
                     'si existe, eliminamos o descontamos un producto del pedido y tambien de la base de datos
                     Dim CantidadSELECT As Int16 = 0
                     If producto.Cantidad > 1 Then
-                        CantidadSELECT = CShort(LabelCant.Text)
+                        CantidadSELECT = CShort(Val(LabelCant.Text))
+                        If CantidadSELECT > producto.Cantidad Then CantidadSELECT = CShort(producto.Cantidad)
                         ' The quantity is lowered by LabelCant. The Decimal price turns into text
                         ' with the current culture, for example 2.5 into "2,5", and
                         ' ActualizarProductoeX then changes it to "2.5".
                         producto.Cantidad -= CantidadSELECT
                         'Actualiza cantidad o elimina en Trazas2 el producto a borrar
-                        ActualizarProductoeX(Me.LabelMesa.Text, producto.IdProducto, Mid(Date.Now, 1, 10), producto.Precio, producto.Cantidad)
+                        ActualizarProductoeX(Me.LabelMesa.Text, producto.IdProducto, Mid(Date.Now, 1, 10), producto.Precio, CantidadSELECT)
                         'actualiza tabla movimientos para ver si productos borrados o movidos
                         AñadirMovimiento(Me.LabelMesa.Text, producto.IdProducto, CantidadSELECT, trabajadorSeleccionadoID, BusTicket, producto.Precio, 4)
                     Else
                         ' A line with quantity 1 or less is deleted outright. LabelCant here only
                         ' goes into the movement log.
-                        CantidadSELECT = CShort(LabelCant.Text)
+                        CantidadSELECT = CShort(Val(LabelCant.Text))
                         'Actualiza cantidad o elimina en Trazas2 el producto a borrar
                         EliminarProductoeX(Me.LabelMesa.Text, producto.IdProducto, Mid(Date.Now, 1, 10), producto.Precio, producto.Cantidad)
                         'actualiza tabla movimientos para ver si productos borrados o movidos
@@ -1349,10 +1351,13 @@ Public Class Ventas
 
         ' The printer is chosen by name. Print fails if no printer has this name.
         pd.PrinterSettings.PrinterName = "POS-80B" ' Asegúrate de que este sea el nombre de tu impresora
+        ComandaFallida = False
         pd.Print()
+        If ComandaFallida Then Exit Sub
         ' The rows are marked as sent only after Print returns. If Print throws, the update never
         ' runs and the drinks stay pending for the next send.
         ActualizaEnvioComanda(CInt(mesaselect)) ' Actualizar el pedido en la base de datos
+        ActualizaDataLoad(mesaselect, Mid(Date.Now, 1, 10))
 
         ActualizaDataColor() 'cambio de color los botones
     End Sub
@@ -1391,13 +1396,18 @@ Public Class Ventas
 
                 Catch ex As Exception
                     MsgBox("No se ha podido buscar los platos para la comanda" & ex.Message, 16)
-                    ' Returning without drawing still completes the page, so a failed query prints
-                    ' a blank comanda. The same happens for the empty result below.
+                    ' The job is cancelled, so a failed query prints nothing. An empty result
+                    ' below still returns without drawing and prints a blank comanda.
+                    ComandaFallida = True
+                    e.Cancel = True
                     Exit Sub
                 End Try
             End Using
         Catch ex As Exception
             MessageBox.Show("Error al buscar los platos para la comanda: " & ex.Message)
+            ComandaFallida = True
+            e.Cancel = True
+            Exit Sub
         End Try
 
         ' Verificar si hay datos en el DataTable
@@ -1413,29 +1423,30 @@ Public Class Ventas
         '  imprimir una imagen como logo del ticket
         e.Graphics.DrawImage(My.Resources.Logo, 5, 0, 150, 75)
         yPos += 55
-        e.Graphics.DrawString("Calle Ejemplo 1", New Font("courier new", 10, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        Using fuente10 As New Font("courier new", 10, FontStyle.Bold), fuente14 As New Font("courier new", 14, FontStyle.Bold), fuente18 As New Font("courier new", 18, FontStyle.Bold), fuente7 As New Font("courier new", 7, FontStyle.Bold)
+        e.Graphics.DrawString("Calle Ejemplo 1", fuente10, Brushes.Black, marginLeft, yPos)
         yPos += 15
-        e.Graphics.DrawString("00000 Villa Ejemplo", New Font("courier new", 10, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("00000 Villa Ejemplo", fuente10, Brushes.Black, marginLeft, yPos)
         yPos += 15
-        e.Graphics.DrawString("Telef. 900000000", New Font("courier new", 10, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("Telef. 900000000", fuente10, Brushes.Black, marginLeft, yPos)
         yPos += 30
 
         ' Texto en la columna
 
 
-        e.Graphics.DrawString("COMANDA CARTA", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("COMANDA CARTA", fuente14, Brushes.Black, marginLeft, yPos)
         yPos += 30
 
         Dim Mesaformateada As String = Convert.ToString(mesaselect)
 
 
         ' The table number is padded to three digits: "7" prints as "007".
-        e.Graphics.DrawString("Mesa - " & Mesaformateada.PadLeft(3, "0"), New Font("courier new", 18, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("Mesa - " & Mesaformateada.PadLeft(3, "0"), fuente18, Brushes.Black, marginLeft, yPos)
         yPos += 30
 
-        e.Graphics.DrawString("Cant Producto                       ", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("Cant Producto                       ", fuente7, Brushes.Black, marginLeft, yPos)
         yPos += 15
-        e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("------------------------------------------", fuente7, Brushes.Black, marginLeft, yPos)
         yPos += 15
         ' Imprimir el ticket título y empresa etc...
 
@@ -1450,18 +1461,18 @@ Public Class Ventas
 
 
             Dim linea = CANTID & " " & MUNOMBRE
-            e.Graphics.DrawString(linea, New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+            e.Graphics.DrawString(linea, fuente7, Brushes.Black, marginLeft, yPos)
             yPos += 15
 
         Next
 
 
         yPos += 15
-        e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString("------------------------------------------", fuente7, Brushes.Black, marginLeft, yPos)
         yPos += 30
         ' pie de factura           
 
-        e.Graphics.DrawString(Date.Now, New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), marginLeft, yPos)
+        e.Graphics.DrawString(Date.Now, fuente7, Brushes.Black, marginLeft, yPos)
         yPos += 15
 
         ' Indicar que no hay más páginas
@@ -1470,6 +1481,7 @@ Public Class Ventas
         ' The movement is logged inside the page handler, so every rendering of the page adds one
         ' entry, with code 6 and TicketLibreM as the ticket.
         AñadirMovimiento(Mesaformateada, "0", "1", trabajadorSeleccionadoID, TicketLibreM, "0", 6)
+        End Using
 
 
     End Sub
@@ -1513,6 +1525,7 @@ Public Class Ventas
         Catch ex As Exception
             MsgBox("No se ha podido actualizar si se ha enviado la comanda", 16)
             Me.Cursor = Cursors.Default
+            Conget.Close()
             Exit Function
         End Try
         Conget.Close()
