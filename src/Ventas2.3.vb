@@ -8,7 +8,7 @@ Partial Public Class Ventas2
     Private Sub ButtonPanelCombinados_Click(sender As Object, e As EventArgs) Handles ButtonPanelCombinados.Click
 
         ' Clearing first makes the panel show only this category's buttons.
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
+        LimpiarPanelBotones()
         Labelpanel.Text = "Combinados"
 
         LaCateg = 3 
@@ -46,7 +46,7 @@ Partial Public Class Ventas2
 
     Private Sub ButtonPanelDulce_Click(sender As Object, e As EventArgs) Handles ButtonPanelDulce.Click
 
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
+        LimpiarPanelBotones()
 
         Labelpanel.Text = "Dulce"
 
@@ -77,7 +77,7 @@ Partial Public Class Ventas2
 
     Private Sub ButtonPanelHelados_Click(sender As Object, e As EventArgs) Handles ButtonPanelHelados.Click
 
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
+        LimpiarPanelBotones()
 
         Labelpanel.Text = "Helados"
 
@@ -104,6 +104,18 @@ Partial Public Class Ventas2
             End If
         Next
 
+    End Sub
+
+    Private Sub LimpiarPanelBotones()
+        For i As Integer = FlowLayoutPanelBEBIDAS.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = FlowLayoutPanelBEBIDAS.Controls(i)
+            Dim f As Font = c.Font
+            c.Dispose()
+            If f IsNot FlowLayoutPanelBEBIDAS.Font Then
+                f.Dispose()
+            End If
+        Next
+        FlowLayoutPanelBEBIDAS.Controls.Clear()
     End Sub
 
     Private Sub Buttonefectivo_Click(sender As Object, e As EventArgs) Handles Buttonefectivo.Click
@@ -174,7 +186,6 @@ Partial Public Class Ventas2
         TextBoxdev.Visible = False
         Labeldev.Visible = False
         Labelent.Visible = False
-        Buttonlimp.Visible = False
         TextBoxEntregado.Text = "0"
         TextBoxEntregado.Visible = False
         Buttond1.Visible = False
@@ -328,7 +339,7 @@ reinTentaNuevoAgreg:
             If row.Cells("Ticket").Value = 0 Then  'AQUI ENTRA SI ES LA PRIMERA VEZ QUE SE COBRA EL TICKET
 
                 Dim Command As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago,TZCobrado)
-                            values (@fecha,@idtra,@cant,@idpr,@param1,@ticket,@pago,'S')", ConexionCalrirel)
+                            output inserted.TZID values (@fecha,@idtra,@cant,@idpr,@param1,@ticket,@pago,'S')", ConexionCalrirel)
                 Dim DataAgrid As New SqlDataAdapter(Command)
                 Dim Datasetempleados As New DataTable
                 Command.CommandTimeout = 100
@@ -343,8 +354,10 @@ reinTentaNuevoAgreg:
                     Command.Parameters.AddWithValue("@param1", NewPre)
                     Command.Parameters.AddWithValue("@ticket", Convert.ToString(Tickettx))
                     Command.Parameters.AddWithValue("@pago", Convert.ToString(Pagotx))
-                    ' Fill is used only to run the statement; insert and update return no rows.
+                    ' Fill runs the statement; the insert returns the new TZID, the update returns no rows.
                     DataAgrid.Fill(Datasetempleados)
+                    row.Cells("TZID").Value = Datasetempleados.Rows(0).Item("TZID")
+                    row.Cells("Ticket").Value = Tickettx
                 Catch ex As Exception
                     Dim returnValuenuevoverificacion As MsgBoxResult = MsgBox("No se ha podido guardar la venta, revisa la conexión a internet y dale SI después. Si el error persiste apuntalo en un papel y dale NO. Mételo nuevo cuando tengas conexión a internet", MsgBoxStyle.YesNo)
 
