@@ -103,7 +103,9 @@ Partial Public Class Ventas2
             tipodeldocumento = procanti & tipodeldocumento & proprecio & prokanttotal
             ' The column alignment depends on Courier New being fixed-width and on the header line
             ' using the same size-7 font.
-            e.Graphics.DrawString(tipodeldocumento, New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), izq, h)
+            Using fuenteLinea As New Font("courier new", 7, FontStyle.Bold), pincelLinea As New SolidBrush(Color.Black)
+                e.Graphics.DrawString(tipodeldocumento, fuenteLinea, pincelLinea, izq, h)
+            End Using
 
             tipodeldocumento = "" 'Borramos para reutilizarlo.
 
@@ -119,7 +121,7 @@ Partial Public Class Ventas2
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), izq, h)
 
         h += 15
-        e.Graphics.DrawString("TOTAL          " & CStr(eltotal) & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), izq, h)
+        e.Graphics.DrawString("TOTAL          " & Format(eltotal, "0.00") & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), izq, h)
 
         h += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), izq, h)
@@ -170,7 +172,7 @@ Partial Public Class Ventas2
 
     Private Sub Buttoncafes_Click(sender As Object, e As EventArgs) Handles Buttoncafes.Click
         ' The panel is cleared first so buttons from a previously chosen category do not stay.
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
+        LimpiarPanelBotones()
         Labelpanel.Text = "Cafes e infusiones"
 
         LaCateg = 7
