@@ -54,7 +54,7 @@ Partial Public Class Ventas2
                     ' The first ticket ever is numbered 1. Otherwise the next number is max + 1,
                     ' e.g. max 57 gives 58. Tickettx holds the text "57", and adding 1 to it gives
                     ' the number 58.
-                    If CuadroDatoss.Rows(0)("TZTicket") = 0 Then
+                    If IsDBNull(CuadroDatoss.Rows(0)("TZTicket")) OrElse CuadroDatoss.Rows(0)("TZTicket") = 0 Then
                         Tickettx = 1
                     Else
                         Tickettx = Convert.ToString(CuadroDatoss.Rows(0)("TZTicket"))
@@ -136,7 +136,7 @@ REPETIRLOTICKET:
                         ' In one-per-ticket mode every line is stored with quantity 1 and the name
                         ' of whoever authorised the complimentary ticket.
                         Dim ComandoTz1 As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago,tzinvita)
-                    values (@fecha,@trabajador,1,@producto,@param1,@ticket,@pago,@invita)", ConexionCalrirel)
+                    output inserted.TZID values (@fecha,@trabajador,1,@producto,@param1,@ticket,@pago,@invita)", ConexionCalrirel)
                         Dim AdaptadorSQL3 As New SqlDataAdapter(ComandoTz1)
                         Dim CuadroDatos3 As New DataTable()
 
@@ -167,6 +167,8 @@ REPETIRLOTICKET:
                             End If
 
                         End Try
+                        row.Cells("TZID").Value = CuadroDatos3.Rows(0)("TZID")
+                        row.Cells("Ticket").Value = Tickettx
 
                     Else
                         'si ya tiene producto hay que actualizar
@@ -319,7 +321,7 @@ REPETIRLOTICKET2:
                         ' Summary mode stores the grid quantity and does not write tzinvita, so
                         ' the authorising name is not kept for these lines.
                         Dim ComandoTz1 As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago)
-                            values (@fecha,@trabajador,@cantidad,@producto,@param1,@ticket,@pago)", ConexionCalrirel)
+                            output inserted.TZID values (@fecha,@trabajador,@cantidad,@producto,@param1,@ticket,@pago)", ConexionCalrirel)
                         Dim AdaptadorSQL3 As New SqlDataAdapter(ComandoTz1)
                         Dim CuadroDatos3 As New DataTable()
 
@@ -350,6 +352,8 @@ REPETIRLOTICKET2:
                             End If
 
                         End Try
+                        row.Cells("TZID").Value = CuadroDatos3.Rows(0)("TZID")
+                        row.Cells("Ticket").Value = Tickettx
 
                     Else
                         'si ya tiene producto hay que actualizar
@@ -480,7 +484,7 @@ SIGUIENTE4:
         Try
             ' A non-numeric entry or Cancel throws when assigned to Double. It is swallowed, and
             ' elpago stays 0, which is rejected next. Negative amounts pass.
-            elpago = InputBox("¿Que cantidad se va a retirar o pagar?", "")
+            elpago = Replace(InputBox("¿Que cantidad se va a retirar o pagar?", ""), ".", ",")
         Catch ex As Exception
 
         End Try
