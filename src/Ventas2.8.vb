@@ -113,17 +113,15 @@ Partial Public Class Ventas2
 
         ' Calculo total
         basestring = Format(totaldouble / 1.1, "0.00")
-        ' IVA is 10% of the base already rounded to two decimals, so base plus IVA matches the
+        ' IVA is the total minus the base already rounded to two decimals, so base plus IVA matches the
         ' total to the cent; e.g. total 10.00 gives base 9.09 (10 / 1.1 = 9.0909) and IVA 0.91.
-        IVAstring = Format(basestring * 0.1, "0.00")
+        IVAstring = Format(totaldouble - basestring, "0.00")
 
         yposdetalle += 15.0F
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
         yposdetalle += 15.0F
 
-        ' The total is joined with its default text, not "0.00", so 10.5 prints as "10.5" while
-        ' base and IVA always show two decimals.
-        e.Graphics.DrawString("TOTAL          " & totaldouble & " €", New System.Drawing.Font("courier new", 14, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
+        e.Graphics.DrawString("TOTAL          " & Format(totaldouble, "0.00") & " €", New System.Drawing.Font("courier new", 14, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
         yposdetalle += 15.0F
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
         yposdetalle += 15.0F
@@ -240,14 +238,14 @@ Partial Public Class Ventas2
 
         Next
 
-        ' Same split as the meal invoice: base is total / 1.1 and IVA is 10% of the rounded base.
+        ' Same split as the meal invoice: base is total / 1.1 and IVA is the total minus the rounded base.
         basestring = Format(totaldouble / 1.1, "0.00")
-        IVAstring = Format(basestring * 0.1, "0.00")
+        IVAstring = Format(totaldouble - basestring, "0.00")
 
         yposdetalle += 15.0F
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
         yposdetalle += 15.0F
-        e.Graphics.DrawString("TOTAL          " & totaldouble & " €", New System.Drawing.Font("courier new", 14, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
+        e.Graphics.DrawString("TOTAL          " & Format(totaldouble, "0.00") & " €", New System.Drawing.Font("courier new", 14, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
         yposdetalle += 15.0F
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, System.Drawing.FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Black), xposcant, yposdetalle)
         yposdetalle += 15.0F
