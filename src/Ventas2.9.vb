@@ -39,7 +39,7 @@ Partial Public Class Ventas2
         Next
 
         If ptienenticket = 0 Then
-            If ultimoticket.Rows(0).Item("TZTicket") = 0 Then
+            If IsDBNull(ultimoticket.Rows(0).Item("TZTicket")) OrElse ultimoticket.Rows(0).Item("TZTicket") = 0 Then
                 Tickettx = 1
             Else
                 Tickettx = Convert.ToString(ultimoticket.Rows(0).Item("TZTicket"))
