@@ -61,7 +61,7 @@ Public Class elimninarPresencias
 
 
                 ' Empty cells are skipped. Selecting a non-numeric cell such as the date makes
-                ' Convert throw, and the Catch leaves the label showing the previous sum.
+                ' Convert throw, and the Catch clears the label so no sum is shown.
                 If cell.Value IsNot DBNull.Value Then
                     totalw += Convert.ToDouble(cell.Value)
                 End If
@@ -70,7 +70,7 @@ Public Class elimninarPresencias
             ' El resultado de la suma se pasa al label o textbox
             Label6totalessub.Text = totalw.ToString
         Catch ex As Exception
-
+            Label6totalessub.Text = ""
         End Try
     End Sub
 
