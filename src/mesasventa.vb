@@ -54,8 +54,8 @@ Public Class mesasventa
             Exit Sub
         End If
 
-        ' Handlers are detached from the old buttons before the panels are cleared. Controls.Clear
-        ' removes them from the panels but does not dispose them.
+        ' Handlers are detached from the old buttons before the panels are cleared. The old
+        ' buttons are then removed from the panels and disposed.
         Dim ctl As Control
         For Each ctl In PanelBotones.Controls
             If TypeOf ctl Is Button Then
@@ -81,8 +81,8 @@ Public Class mesasventa
         ' SalonSeleccionado.
         Salones.ShowDialog()
 
-        PanelBotones.Controls.Clear()
-        PanelSin.Controls.Clear()
+        VaciarPanel(PanelBotones)
+        VaciarPanel(PanelSin)
 
         ' Only tables in use (COOUSO = 0) for the room are loaded. A table counts as occupied when
         ' Trazas2 has an unpaid row (TZCobrado 'N', TZDETALLEPLATO 0) dated today. Free tables get
@@ -113,9 +113,8 @@ Public Class mesasventa
 
         Dim comando = New SqlCommand(QUERYDATOS, ConexionCalrirel)
         comando.Parameters.AddWithValue("@salon", SalonSeleccionadoID)
-        ' The date parameter is the first ten characters of Now as a string. It only matches when
-        ' that text is something SQL Server converts to today's date.
-        comando.Parameters.AddWithValue("@fecha", Mid(DateTime.Now, 1, 10))
+        ' The date parameter is today's date, passed as a date value rather than as text.
+        comando.Parameters.AddWithValue("@fecha", DateTime.Today)
         Dim adaptador = New SqlDataAdapter(comando)
         Dim tabla = New DataTable
 
@@ -254,6 +253,7 @@ Public Class mesasventa
 
             laestoyusando = 1
         End If
+        isLongPress = False
 
         ' In edit mode every release saves the button's position, even if it did not move. The row
         ' is matched by COOIDMESA only, not by room.
@@ -428,6 +428,7 @@ Public Class mesasventa
         End If
         ' Outside edit mode, a short press on a side-column button opens the table menu.
         If puedomover = 0 And laestoyusando = 0 Then
+            btnSEL = botonclicado
             ContextMenuStripmod.Show(Cursor.Position)
         End If
 
@@ -579,7 +580,7 @@ Public Class mesasventa
 
         ' Only the main panel is cleared. Side-column buttons from the previous load stay as they
         ' were.
-        PanelBotones.Controls.Clear()
+        VaciarPanel(PanelBotones)
 
         Dim comando = New SqlCommand("select * from MESASPORDEFECTO WHERE COODSALON =  @salon order by COODIDMESA", ConexionCalrirel)
         comando.Parameters.AddWithValue("@salon", SalonSeleccionadoID)
@@ -793,5 +794,18 @@ Public Class mesasventa
         ' Any text other than the "Selecciona usuario" marker enables room loading and sales.
         Labeltrabajador.Text = trabajadorSeleccionado
 
+    End Sub
+
+    Private Sub VaciarPanel(contenedor As Control)
+        Dim botones(contenedor.Controls.Count - 1) As Control
+        contenedor.Controls.CopyTo(botones, 0)
+        contenedor.Controls.Clear()
+        For Each ctl As Control In botones
+            Dim fuente As Drawing.Font = ctl.Font
+            ctl.Dispose()
+            If TypeOf ctl Is Button AndAlso fuente IsNot contenedor.Font AndAlso fuente IsNot Control.DefaultFont Then
+                fuente.Dispose()
+            End If
+        Next
     End Sub
 End Class
