@@ -246,7 +246,7 @@ Partial Public Class Ventas2
             DataGridViewventa.Rows(nuevaFila).Cells(4).Value = IDproductotx
             DataGridViewventa.Rows(nuevaFila).Cells(5).Value = 0
             DataGridViewventa.Rows(nuevaFila).Cells(6).Value = 0
-            DataGridViewventa.Rows(nuevaFila).Cells(7).Value = elbotonCAT
+            DataGridViewventa.Rows(nuevaFila).Cells(7).Value = laidcategoria
         Else
             If cantidad = 0 Then
                 Dim nuevaFila = DataGridViewventa.Rows.Add()
