@@ -239,6 +239,7 @@ Public Class Translator
         toks = Rewrite(toks)
         If first.Is_("update") Then toks = UpdateFrom(toks)
         If first.Is_("delete") Then toks = DeleteTop(toks)
+        If first.Is_("insert") Then toks = OutputInserted(toks)
         Return Emit(toks)
     End Function
 
@@ -370,6 +371,16 @@ Public Class Translator
         If whereAt >= 0 Then inner.AddRange(toks.GetRange(whereAt, toks.Count - whereAt))
         inner.Add(W("LIMIT")) : inner.Add(New Tok(TokKind.Num, n))
         r.AddRange(Paren(inner))
+        Return r
+    End Function
+
+    ''' <summary>INSERT .. OUTPUT inserted.c VALUES (..)  ->  INSERT .. VALUES (..) RETURNING c.</summary>
+    Private Shared Function OutputInserted(toks As List(Of Tok)) As List(Of Tok)
+        Dim at = TopLevelIndex(toks, "output", 0)
+        If at < 0 Then Return toks
+        Dim r As New List(Of Tok)(toks)
+        r.RemoveRange(at, 4)
+        r.Add(W("RETURNING")) : r.Add(toks(at + 3))
         Return r
     End Function
 
