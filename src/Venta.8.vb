@@ -12,7 +12,7 @@ Partial Public Class Venta
         ' A cancelled or non-numeric answer fails to convert to Double. cantidad then stays 0 and
         ' is rejected by the check below.
         Try
-            cantidad = InputBox("¿Que cantidad se va a retirar o pagar?")
+            cantidad = Replace(InputBox("¿Que cantidad se va a retirar o pagar?"), ".", ",")
         Catch ex As Exception
 
         End Try

@@ -158,7 +158,7 @@ Partial Public Class Ventas2
         Try
             ' Text that is not a number makes the conversion throw. The empty Catch keeps cantra
             ' at 0, and the check below reports that.
-            cantra = InputBox("¿Que cantidad se va a retirar o pagar?")
+            cantra = Replace(InputBox("¿Que cantidad se va a retirar o pagar?"), ".", ",")
 
 
         Catch ex As Exception
