@@ -319,15 +319,15 @@ Partial Public Class Venta
         e.Graphics.DrawString(implinea, par1, pen1, X, Y)
 
         Dim implineabase As String
-        ' Prices include 10% VAT, so the base is total / 1.1. The base is rounded to 2 decimals
-        ' before the VAT is taken from it. For a total of 12.50, the base is 11.36 and the VAT is
+        ' Prices include 10% VAT, so the base is total / 1.1, rounded to 2 decimals, and the VAT
+        ' is the total less that base. For a total of 12.50, the base is 11.36 and the VAT is
         ' 1.14.
         implineabase = Format(imptotal / 1.1, "0.00")
         Dim implineaiva As String
         ' 10/11/21 MODIFICACION CALCULO
         ' El IVA = TOTAL / 11
         ' El TOTAL sin IVA = Restar el IVA al TOTAL
-        implineaiva = Format(implineabase * 0.1, "0.00")
+        implineaiva = Format(imptotal - implineabase, "0.00")
 
         Y = Y + 15
         e.Graphics.DrawString("------------------------------------------", par1, pen1, X, Y)

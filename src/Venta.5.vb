@@ -49,11 +49,11 @@ Partial Public Class Venta
         laalturatxt = laalturatxt + 15
         e.Graphics.DrawString(implinea, New System.Drawing.Font("courier new", 7, FontStyle.Bold), New System.Drawing.SolidBrush(Color.Black), hh, laalturatxt)
 
-        ' The base takes the 10% IVA out of the total, and the IVA is then worked out from the
-        ' rounded base. For example, a total of 11 gives a base of 10.00 and IVA of 1.00. Base +
-        ' IVA can differ from the total by a cent.
+        ' The base takes the 10% IVA out of the total, and the IVA is the total less the rounded
+        ' base. For example, a total of 11 gives a base of 10.00 and IVA of 1.00, so base + IVA
+        ' is the total.
         Dim laBASE As String = Format(imptotal / 1.1, "0.00")
-        Dim elIVA As String = Format(CType(laBASE, Double) * 0.1, "0.00")
+        Dim elIVA As String = Format(imptotal - CType(laBASE, Double), "0.00")
         laalturatxt = laalturatxt + 15
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, FontStyle.Bold), New System.Drawing.SolidBrush(Color.Black), hh, laalturatxt)
         laalturatxt = laalturatxt + 15

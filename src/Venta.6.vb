@@ -90,9 +90,9 @@ Partial Public Class Venta
         ' Prices already include 10% VAT, so the base is total / 1.1. For example, a total of
         ' 11.00 gives a base of 10.00.
         Dim base As String = Format(Subtotal / 1.1, "0.00")
-        ' The VAT is taken from the rounded base text, not from the total. For example, a base of
-        ' 10.00 gives VAT of 1.00.
-        Dim iva As String = Format(CDbl(base) * 0.1, "0.00")
+        ' The VAT is the total less the rounded base text. For example, a total of 11.00 gives VAT
+        ' of 1.00.
+        Dim iva As String = Format(Subtotal - CDbl(base), "0.00")
 
         altura += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x, altura)

@@ -101,9 +101,8 @@ Partial Public Class Venta
         ' Prices are treated as VAT-inclusive at 10%, so the base is total / 1.1. For example, a
         ' total of 22 gives a base of 20.00 and VAT of 2.00.
         Dim sumaSinIva As String = Format(suma / 1.1, "0.00")
-        ' VAT is taken from the already rounded base text, so base plus VAT can differ from the
-        ' total by a cent.
-        Dim IvaTx = Format(sumaSinIva * 0.1, "0.00")
+        ' VAT is the total less the already rounded base text, so base plus VAT is the total.
+        Dim IvaTx = Format(suma - sumaSinIva, "0.00")
 
         y_start += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)
@@ -214,7 +213,7 @@ Partial Public Class Venta
 
         Next
         Dim sumaSinIva As String = Format(suma / 1.1, "0.00")
-        Dim IvaTx = Format(sumaSinIva * 0.1, "0.00")
+        Dim IvaTx = Format(suma - sumaSinIva, "0.00")
 
         y_start += 15
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), x_start, y_start)

@@ -47,9 +47,8 @@ Partial Public Class Ventas2
         ivaimp = Format(imptotal / 1.1, "0.00")
 
         Dim ivaimp2 As String
-        ' The VAT is worked out from the base after it has been rounded to two decimals, not from
-        ' the total itself.
-        ivaimp2 = Format(ivaimp * 0.1, "0.00")
+        ' The VAT is the total less the base after it has been rounded to two decimals.
+        ivaimp2 = Format(imptotal - ivaimp, "0.00")
         yTitulos = yTitulos + 15
 
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
@@ -165,7 +164,7 @@ Partial Public Class Ventas2
         ivaimp = Format(imptotal / 1.1, "0.00")
 
         Dim ivaimp2 As String
-        ivaimp2 = Format(ivaimp * 0.1, "0.00")
+        ivaimp2 = Format(imptotal - ivaimp, "0.00")
         yTitulos = yTitulos + 15
 
 

@@ -111,10 +111,10 @@ Partial Public Class Ventas2
 
             h += 15
         Next
-        ' Prices include 10% VAT. The base is the total divided by 1.1, and VAT is 10% of the
-        ' rounded base. For example, a total of 11.00 gives a base of 10.00 and VAT of 1.00.
+        ' Prices include 10% VAT. The base is the total divided by 1.1, and VAT is the total less
+        ' the rounded base. For example, a total of 11.00 gives a base of 10.00 and VAT of 1.00.
         base = Format(eltotal / 1.1, "0.00")
-        iva = Format(CDbl(base) * 0.1, "0.00")
+        iva = Format(eltotal - CDbl(base), "0.00")
 
 
         h += 15
