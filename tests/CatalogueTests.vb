@@ -23,8 +23,11 @@ Public Class ProductTests
 
                    form.DataGridViewProductos.CurrentCell = rows(0).Cells("nombre")
                    Steps.Handler(form, "DataGridViewProductos_CellClick", form.DataGridViewProductos, New DataGridViewCellEventArgs(rows(0).Cells("nombre").ColumnIndex, 0))
+                   ' a search that reloads the list moves the current row, not the product changed
+                   form.TextBoxBuscar.Text = ""
                    form.TextBoxprecio.Text = "5,25"
                    form.ButtonMof.PerformClick()
+                   Assert.Equal(1, CInt(Ui.Scalar("select count(*) from Productos where Nombre = 'Tortilla'")))
                    Assert.Equal(5.25D, CDec(Ui.Scalar("select Precio from Productos where Nombre = 'Tortilla'")))
 
                    form.TextBoxBuscar.Text = "tortil"

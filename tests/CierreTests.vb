@@ -44,6 +44,11 @@ Public Class CierreTests
                    CashSale(32, "Mojito", "7")
                    Dim cierres = CInt(Ui.Scalar("select count(*) from Cierre"))
                    Dim cierre = OpenCierre()
+                   ' a count box left twice counts once
+                   cierre.TextBox1e.Text = "3"
+                   Steps.Handler(cierre, "TextBox1e_LostFocus", cierre.TextBox1e, EventArgs.Empty)
+                   Steps.Handler(cierre, "TextBox1e_LostFocus", cierre.TextBox1e, EventArgs.Empty)
+                   Assert.Equal("3", cierre.TextBox14.Text)
                    Dim before = Ui.PrintedSoFar("POS-80A")
                    cierre.ButtonimprimirX.PerformClick()
                    Dim ticket = Ui.Printed("POS-80A", before)

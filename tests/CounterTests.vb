@@ -126,6 +126,10 @@ Public Class CounterTests
                    venta.ButtonRetirada.PerformClick()
                    Assert.Equal({"Escribe la candidad", "Retirada o pago añadido con exito"}, Ui.Messages)
                    Assert.Equal(20D, CDec(Ui.Scalar("select RECantidad from Retiradas where RENombre = 'Proveedor pan'")))
+                   Ui.Inputs.Enqueue("2.5")
+                   Ui.Inputs.Enqueue("Proveedor hielo")
+                   venta.ButtonRetirada.PerformClick()
+                   Assert.Equal(2.5D, CDec(Ui.Scalar("select RECantidad from Retiradas where RENombre = 'Proveedor hielo'")))
 
                    venta.ButtonPaneltra.PerformClick()
                    Steps.Click(venta.FlowLayouttrabajadores, "Camarero")

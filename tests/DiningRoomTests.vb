@@ -32,6 +32,9 @@ Public Class DiningRoomTests
                            cobro.TextBoxenttarj.Text = "10"
                            cobro.Buttoncobrado.PerformClick()
                            cobro.Buttonefectivo.PerformClick()
+                           cobro.TextBoxentefec.Text = "5"
+                           cobro.Buttoncobrado.PerformClick()
+                           cobro.Buttonefectivo.PerformClick()
                            cobro.TextBoxentefec.Text = "20"
                            cobro.Buttonvercambio.PerformClick()
                            change = cobro.Labelcambio.Text
@@ -40,7 +43,7 @@ Public Class DiningRoomTests
                    sala.Buttonlimp.PerformClick()
                    Assert.Equal(12D, Module1.cantcobro)
                    Assert.Equal("8,00 €", change)
-                   Assert.Equal({"No hay nada que cobrar", "Las cantidades no son correctas. Cobro cancelado", "Tienes que devolver 8,00 €"}, Ui.Messages)
+                   Assert.Equal({"No hay nada que cobrar", "Las cantidades no son correctas. Cobro cancelado", "Las cantidades no son correctas. Cobro cancelado", "Tienes que devolver 8,00 €"}, Ui.Messages)
                End Sub)
     End Sub
 

@@ -26,6 +26,13 @@ Public Class TableServiceTests
                    Assert.Equal(2, CInt(rows.Rows(0)(0)))
                    Assert.Equal(2.5D, CDec(rows.Rows(0)(1)))
                    Assert.Equal(5D, CDec(ventas.dgvPedido.Rows.Cast(Of DataGridViewRow)().Sum(Function(r) CDec(r.Cells("Total").Value))))
+
+                   ' at another price it is a line of its own
+                   ventas.BtnCambioPrecio.PerformClick()
+                   ventas.Buttonel3.PerformClick()
+                   Steps.Order(ventas, "Bebidas", "Caña")
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal(1, CInt(Ui.Scalar("select TZCantidad from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 3 and Nombre = 'Caña' and TZCobrado = 'N' and TZPrecio = 3")))
                End Sub)
     End Sub
 End Class
