@@ -318,10 +318,9 @@ SIGUIENTE3:
 REPETIRLOTICKET2:
                     If row.Cells("Ticket").Value = 0 Then
 
-                        ' Summary mode stores the grid quantity and does not write tzinvita, so
-                        ' the authorising name is not kept for these lines.
-                        Dim ComandoTz1 As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago)
-                            output inserted.TZID values (@fecha,@trabajador,@cantidad,@producto,@param1,@ticket,@pago)", ConexionCalrirel)
+                        ' Summary mode stores the grid quantity and who authorised the invitation.
+                        Dim ComandoTz1 As New SqlCommand("insert into trazas (TZFecha,TZIDTrabajador,TZCantidad,TZIDProducto,TZPrecio,TZTicket,TZPago,tzinvita)
+                            output inserted.TZID values (@fecha,@trabajador,@cantidad,@producto,@param1,@ticket,@pago,@invita)", ConexionCalrirel)
                         Dim AdaptadorSQL3 As New SqlDataAdapter(ComandoTz1)
                         Dim CuadroDatos3 As New DataTable()
 
@@ -336,6 +335,7 @@ REPETIRLOTICKET2:
                             ComandoTz1.Parameters.AddWithValue("@producto", idprodu)
                             ComandoTz1.Parameters.AddWithValue("@ticket", Tickettx)
                             ComandoTz1.Parameters.AddWithValue("@pago", Pagotx)
+                            ComandoTz1.Parameters.AddWithValue("@invita", reso)
                             AdaptadorSQL3.Fill(CuadroDatos3)
                         Catch ex As Exception
                             Dim respuesta As String
@@ -360,16 +360,17 @@ REPETIRLOTICKET2:
 
                         Dim idventa As Object = row.Cells("TZID").Value
 
-                        ' The update keeps any existing tzinvita and takes the quantity from the
+                        ' The update writes who authorised it and takes the quantity from the
                         ' grid.
                         Dim ComandoTz12 As New SqlCommand("update trazas set TZCantidad = @cantidad,TZPago = @pago,TZIDTrabajadorCobro = @trabajador,
-                            TZFechaCobro = @fecha,TZCobrado = 'S'
+                            TZFechaCobro = @fecha,TZCobrado = 'S', tzinvita = @invita
                             where tzid = @idventa", ConexionCalrirel)
                         Dim AdaptadorSQL12 As New SqlDataAdapter(ComandoTz12)
                         Dim CuadroDatos12 As New DataTable()
 
                         ComandoTz12.CommandTimeout = 100
                         ComandoTz12.Parameters.AddWithValue("@cantidad", catnume)
+                        ComandoTz12.Parameters.AddWithValue("@invita", reso)
                         ComandoTz12.Parameters.AddWithValue("@pago", Pagotx)
                         ComandoTz12.Parameters.AddWithValue("@trabajador", accidtra)
                         ComandoTz12.Parameters.AddWithValue("@fecha", Date.Now)
