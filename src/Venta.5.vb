@@ -219,7 +219,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles ButtonPanelVaso.Click
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
+        LimpiarPanelBotones()
 
         Labelpanel.Text = "Vasos"
         LaCateg = 6
