@@ -63,7 +63,7 @@ Partial Public Class Venta
                 ' A new ticket takes the table maximum plus one, so a maximum of 41 gives 42. A
                 ' maximum of 0 starts numbering at 1.
                 If elticket = 0 Then
-                    If Dt.Rows(0)("TZTicket") = 0 Then
+                    If IsDBNull(Dt.Rows(0)("TZTicket")) OrElse Dt.Rows(0)("TZTicket") = 0 Then
                         Tickettx = 1
                     Else
                         ' Tickettx holds a string here. The + 1 on the next line relies on
@@ -230,6 +230,7 @@ Partial Public Class Venta
 
                 If elticket = 0 Then
                     Tickettx = Convert.ToString(Dt.Rows(0)("TZTicket"))
+                    If Tickettx = "" Then Tickettx = "0"
                     Tickettx = Tickettx + 1
                 Else
                     Tickettx = elticket

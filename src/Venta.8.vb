@@ -265,7 +265,7 @@ Partial Public Class Venta
         ' With no ticket in the grid, a new number is the highest TZTicket plus one, for example
         ' 41 becomes 42. A maximum of 0 starts numbering at 1.
         If salidass = 0 Then
-            If dt.Rows(0)("TZTicket") = 0 Then
+            If IsDBNull(dt.Rows(0)("TZTicket")) OrElse dt.Rows(0)("TZTicket") = 0 Then
                 Tickettx = 1
             Else
                 Tickettx = Convert.ToString(dt.Rows(0)("TZTicket"))

@@ -259,6 +259,7 @@ SIGUIENTE3:
 
                     ' In summary mode the next number is always the stored maximum plus 1.
                     Tickettx = Convert.ToString(CuadroDatoss.Rows(0)("TZTicket"))
+                    If Tickettx = "" Then Tickettx = "0"
                     Tickettx = Tickettx + 1
                 Else
                     Tickettx = TZTMANUAL

@@ -215,7 +215,7 @@ Partial Public Class Ventas2
             End If
         Next
         If tk = 0 Then
-            If dt.Rows(0).Item("TZTicket") = 0 Then
+            If IsDBNull(dt.Rows(0).Item("TZTicket")) OrElse dt.Rows(0).Item("TZTicket") = 0 Then
                 Tickettx = 1
             Else
                 Tickettx = Convert.ToString(dt.Rows(0).Item("TZTicket"))
