@@ -292,6 +292,7 @@ Partial Public Class Venta
                                 Cmd3.Parameters.AddWithValue("@param1", miphone4)
                                 Da3.Fill(Dt3)
                                 fallo2 = 1
+                                fila.Cells("Ticket").Value = Tickettx
                             Catch ex As Exception
                                 Dim lamsgbox As String
                                 lamsgbox = "No se ha podido guardar la venta, revisa la conexión a internet y dale SI después. Si el error persiste apuntalo en un papel y dale NO. Mételo nuevo cuando tengas conexión a internet"

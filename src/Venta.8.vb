@@ -339,6 +339,7 @@ Reintentar:
                     CMD2.Parameters.AddWithValue("@param4", Convert.ToString(Tickettx))
 
                     DA2.Fill(dt2)
+                    row.Cells("Ticket").Value = Tickettx
                 Catch ex As Exception
                     Dim mensaje As String = "No se ha podido guardar la Salida, revisa la conexión a internet y dale SI después. Si el error persiste apuntalo en un papel y dale NO. Mételo nuevo cuando tengas conexión a internet"
                     Dim result As MsgBoxResult = MsgBox(mensaje, MsgBoxStyle.YesNo)

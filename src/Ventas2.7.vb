@@ -295,6 +295,7 @@ GURA:       If row.Cells.Item("Ticket").Value = 0 Then 'es una linea libre que n
                     cmd1.Parameters.AddWithValue("@param1", precio1)
                     cmd1.Parameters.AddWithValue("@ticket", Tickettx)
                     da1.Fill(dt1)
+                    row.Cells("Ticket").Value = Tickettx
                 Catch ex As Exception
                     Dim mensaje As String
                     mensaje = "No se ha podido guardar la Salida, revisa la conexión a internet y dale SI después. Si el error persiste apuntalo en un papel y dale NO. Mételo nuevo cuando tengas conexión a internet"
