@@ -1166,9 +1166,7 @@ Public Class Cobrar
         yPos = yPos + 15
         e.Graphics.DrawString(New String("-"c, 40), lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
-        ' The total is printed with default Double formatting, not "0.00", so 12,5 prints with one
-        ' decimal.
-        e.Graphics.DrawString($"TOTAL: {subtotal} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
+        e.Graphics.DrawString($"TOTAL: {subtotal:0.00} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
         yPos += 30
         e.Graphics.DrawString($"Base: {base}  IVA 10%: {iva}", lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
@@ -1247,7 +1245,7 @@ Public Class Cobrar
         yPos = yPos + 15
         e.Graphics.DrawString(New String("-"c, 40), lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
-        e.Graphics.DrawString($"TOTAL: {subtotal} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
+        e.Graphics.DrawString($"TOTAL: {subtotal:0.00} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
         yPos += 30
         e.Graphics.DrawString($"Base: {base}  IVA 10%: {iva}", lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
@@ -1545,7 +1543,7 @@ Public Class Cobrar
         yPos = yPos + 15
         e.Graphics.DrawString(New String("-"c, 40), lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
-        e.Graphics.DrawString($"TOTAL: {subtotal} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
+        e.Graphics.DrawString($"TOTAL: {subtotal:0.00} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
         yPos += 30
         e.Graphics.DrawString($"Base: {base}  IVA 10%: {iva}", lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
@@ -1614,7 +1612,7 @@ Public Class Cobrar
         yPos = yPos + 15
         e.Graphics.DrawString(New String("-"c, 40), lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15
-        e.Graphics.DrawString($"TOTAL: {subtotal} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
+        e.Graphics.DrawString($"TOTAL: {subtotal:0.00} €", New Font("Courier New", 14, FontStyle.Bold), Brushes.Black, xGlobal, yPos)
         yPos += 30
         e.Graphics.DrawString($"Base: {base}  IVA 10%: {iva}", lineHeight, Brushes.Black, xGlobal, yPos)
         yPos = yPos + 15

@@ -332,7 +332,7 @@ Partial Public Class Venta
         Y = Y + 15
         e.Graphics.DrawString("------------------------------------------", par1, pen1, X, Y)
         Y = Y + 15
-        e.Graphics.DrawString("TOTAL          " & imptotal & " €", par14, pen, X, Y)
+        e.Graphics.DrawString("TOTAL          " & Format(imptotal, "0.00") & " €", par14, pen, X, Y)
         Y = Y + 10
         e.Graphics.DrawString("------------------------------------------", par1, pen1, X, Y)
         Y = Y + 15

@@ -57,7 +57,7 @@ Partial Public Class Venta
         laalturatxt = laalturatxt + 15
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, FontStyle.Bold), New System.Drawing.SolidBrush(Color.Black), hh, laalturatxt)
         laalturatxt = laalturatxt + 15
-        e.Graphics.DrawString("TOTAL          " & imptotal & " €", New System.Drawing.Font("courier new", 14, FontStyle.Bold), New System.Drawing.SolidBrush(Color.Black), hh, laalturatxt)
+        e.Graphics.DrawString("TOTAL          " & Format(imptotal, "0.00") & " €", New System.Drawing.Font("courier new", 14, FontStyle.Bold), New System.Drawing.SolidBrush(Color.Black), hh, laalturatxt)
         laalturatxt = laalturatxt + 15
         e.Graphics.DrawString("------------------------------------------", New System.Drawing.Font("courier new", 7, FontStyle.Bold), New System.Drawing.SolidBrush(Color.Black), hh, laalturatxt)
         laalturatxt = laalturatxt + 15

@@ -1615,7 +1615,7 @@ Public Class Ventas
         Dim totalFont As New Font("Courier New", 14, FontStyle.Bold)
         ' The total is printed without a number format, so it shows as many decimals as the Double
         ' holds.
-        e.Graphics.DrawString(String.Format("TOTAL: {0} €", totalGeneral), totalFont, Brushes.Black, marginLeft, yPos)
+        e.Graphics.DrawString(String.Format("TOTAL: {0:0.00} €", totalGeneral), totalFont, Brushes.Black, marginLeft, yPos)
         yPos += 30
 
         ' Base imponible e IVA

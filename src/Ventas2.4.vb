@@ -58,7 +58,7 @@ Partial Public Class Ventas2
 
         ' The total is joined to the text without a format, so 12.5 prints as "12.5" and not
         ' "12.50".
-        e.Graphics.DrawString("TOTAL          " & imptotal & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
+        e.Graphics.DrawString("TOTAL          " & Format(imptotal, "0.00") & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
 
         yTitulos = yTitulos + 10
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
@@ -171,7 +171,7 @@ Partial Public Class Ventas2
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
         yTitulos = yTitulos + 15
 
-        e.Graphics.DrawString("TOTAL          " & imptotal & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
+        e.Graphics.DrawString("TOTAL          " & Format(imptotal, "0.00") & " €", New Font("courier new", 14, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
         yTitulos = yTitulos + 15
 
         e.Graphics.DrawString("------------------------------------------", New Font("courier new", 7, FontStyle.Bold), New SolidBrush(Color.Black), xmargins, yTitulos)
