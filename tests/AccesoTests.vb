@@ -1,4 +1,4 @@
-''' <summary>Jobs 1-3: start, log in, main menu.</summary>
+''' <summary>Start, log in, main menu.</summary>
 Public Class AccesoTests
 
     <Fact>

@@ -1,4 +1,4 @@
-﻿''' <summary>Jobs 18-20: products, menu dishes, menu types.</summary>
+﻿''' <summary>Products, menu dishes, menu types.</summary>
 Public Class ProductTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Job 21: the daily closing.</summary>
+''' <summary>The daily closing.</summary>
 Public Class CierreTests
 
     Friend Shared Function CashSale(table As Integer, product As String, price As String) As Integer

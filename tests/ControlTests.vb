@@ -1,4 +1,4 @@
-﻿''' <summary>Jobs 22-27: the manager's control screens, on sales made through the program.</summary>
+﻿''' <summary>The manager's control screens, on sales made through the program.</summary>
 Public Class ControlTests
 
     ''' <summary>A product's amount today in a by-month grid (one "Dia" column a day).</summary>

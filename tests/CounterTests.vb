@@ -1,4 +1,4 @@
-''' <summary>Jobs 28-31: the counter sale screen (Venta) and pending tickets.</summary>
+''' <summary>The counter sale screen (Venta) and pending tickets.</summary>
 Public Class CounterTests
 
     Private Shared Function Lines(ticket As Integer) As DataTable
@@ -43,7 +43,7 @@ Public Class CounterTests
                End Sub)
     End Sub
 
-    ''' <summary>Job 29: a counter ticket printed unpaid; returns its number.</summary>
+    ''' <summary>A counter ticket printed unpaid; returns its number.</summary>
     Friend Shared Function PendingTicket(venta As Venta, product As String) As Integer
         Steps.Click(venta.FlowLayoutPanelBEBIDAS, product)
         venta.ButtonImprimir.PerformClick()
@@ -51,7 +51,7 @@ Public Class CounterTests
         Return LastTicket()
     End Function
 
-    ''' <summary>Job 30: the ticket recalled and cancelled with that reason.</summary>
+    ''' <summary>The ticket recalled and cancelled with that reason.</summary>
     Friend Shared Sub Cancel(venta As Venta, ticket As Integer, reason As String)
         venta.TextBoxtkbus.Text = ticket.ToString()
         venta.ButtonRecuperar.PerformClick()

@@ -1,4 +1,4 @@
-﻿''' <summary>Jobs 32-33: the dining-room sale screen (Ventas2) and its payment (Cobro).</summary>
+﻿''' <summary>The dining-room sale screen (Ventas2) and its payment (Cobro).</summary>
 Public Class DiningRoomTests
 
     ''' <summary>The dining-room screen, with a Sangría at 6 among its products.</summary>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 4-17: table service.</summary>
+''' <summary>Table service.</summary>
 Public Class TableServiceTests
 
     <Fact>
@@ -170,14 +170,14 @@ End Class
 
 Public Class MenuTests
 
-    ''' <summary>Jobs 18-20: a daily menu type whose first courses include the dish.</summary>
+    ''' <summary>A daily menu type whose first courses include the dish.</summary>
     Private Shared Sub DailyMenuWith(dish As String)
         Steps.Product(dish, "0", 17)
         Steps.MenuType("MENU DEL DIA", "12.50")
         Steps.MenuDish("MENU DEL DIA", "Primeros", dish)
     End Sub
 
-    ''' <summary>Job 14: a daily menu added to the table (+) with the dish as its first course.</summary>
+    ''' <summary>A daily menu added to the table (+) with the dish as its first course.</summary>
     Private Shared Sub OrderMenu(menus As Menus, dish As String)
         menus.Button2.PerformClick()
         Steps.Click(menus.FlpMenus, "MENU DEL DIA")
@@ -271,14 +271,14 @@ Public Class PaymentRuleTests
         Return Ui.Query("select TZCobrado, TZPago, TZTicket, TZQUIENINVITA, TZEFECTIVO from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = @p0 and Nombre = @p1", table, product).Rows(0)
     End Function
 
-    ''' <summary>Job 16: "COBRO PARCIAL", then the product's line chosen.</summary>
+    ''' <summary>"COBRO PARCIAL", then the product's line chosen.</summary>
     Private Shared Sub ChooseLine(cobrar As Cobrar, product As String)
         cobrar.Button1.PerformClick()
         Dim row = cobrar.dgvPedidoCob.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("Producto").Value = product).Index
         Steps.Handler(cobrar, "dgvPedido_CellMouseUp", cobrar.dgvPedidoCob, New DataGridViewCellMouseEventArgs(0, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
     End Sub
 
-    ''' <summary>Jobs 8-9: a table with a Tónica at 2 and a Zumo at 3.</summary>
+    ''' <summary>A table with a Tónica at 2 and a Zumo at 3.</summary>
     Private Shared Function TonicAndJuice(table As Integer) As Ventas
         Steps.Product("Tónica", "2", 1)
         Steps.Product("Zumo", "3", 1)

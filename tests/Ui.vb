@@ -198,7 +198,7 @@ Friend Module Steps
         Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible)
     End Function
 
-    ''' <summary>Job 18: a product added through Control de productos, unless it is there.</summary>
+    ''' <summary>A product added through Control de productos, unless it is there.</summary>
     Public Sub Product(name As String, price As String, category As Integer)
         If Ui.Scalar("select count(*) from Productos where Nombre = @p0", name) > 0 Then Return
         Dim form = Forms.NuevoProducto
@@ -211,7 +211,7 @@ Friend Module Steps
         Assert.True(Ui.Scalar("select count(*) from Productos where Nombre = @p0", name) > 0, String.Join("; ", Ui.Messages))
     End Sub
 
-    ''' <summary>Job 18: a product ticked "U" (in use), which the counter screen lists.</summary>
+    ''' <summary>A product ticked "U" (in use), which the counter screen lists.</summary>
     Public Sub CounterProduct(name As String, price As String)
         Product(name, price, 1)
         If CInt(Ui.Scalar("select EnUso from Productos where Nombre = @p0", name)) = 1 Then Return
@@ -225,19 +225,19 @@ Friend Module Steps
         form.Close()
     End Sub
 
-    ''' <summary>Job 3: a screen of the main menu, opened by the manager after logging in.</summary>
+    ''' <summary>A screen of the main menu, opened by the manager after logging in.</summary>
     Public Function FromMenu(Of T As Form)(caption As String) As T
         Ui.LogIn("gerente")
         Click(Forms.NuevoMenu, caption)
         Return Shown(Of T)()
     End Function
 
-    ''' <summary>Job 28: the counter screen.</summary>
+    ''' <summary>The counter screen.</summary>
     Public Function Counter() As Venta
         Return FromMenu(Of Venta)("Venta en barra")
     End Function
 
-    ''' <summary>Jobs 4-5: the table map with the waiter and the dining room chosen.</summary>
+    ''' <summary>The table map with the waiter and the dining room chosen.</summary>
     Public Function TableMap() As mesasventa
         Ui.LogIn("camarero")
         Click(Forms.NuevoMenu, "Venta de productos")
@@ -253,7 +253,7 @@ Friend Module Steps
         Return map
     End Function
 
-    ''' <summary>Job 20: a daily menu type added through Nuevo Menú, unless it is there.</summary>
+    ''' <summary>A daily menu type added through Nuevo Menú, unless it is there.</summary>
     Public Sub MenuType(name As String, price As String)
         If Ui.Scalar("select count(*) from TIPOMENU2 where MU2NOMBRE = @p0", name) > 0 Then Return
         Dim form = Forms.DiseñarMenus
@@ -265,7 +265,7 @@ Friend Module Steps
         form.Close()
     End Sub
 
-    ''' <summary>Job 19: a product given to a menu type as a dish of a course.</summary>
+    ''' <summary>A product given to a menu type as a dish of a course.</summary>
     Public Sub MenuDish(menu As String, course As String, product As String)
         Dim form = Forms.ConfigurarMenus
         form.Show()
@@ -280,14 +280,14 @@ Friend Module Steps
         form.Close()
     End Sub
 
-    ''' <summary>Job 8: a table's order screen, opened from the map.</summary>
+    ''' <summary>A table's order screen, opened from the map.</summary>
     Public Function OpenTable(number As Integer) As Ventas
         Dim map = TableMap()
         Click(map.PanelBotones, number.ToString())
         Return Shown(Of Ventas)()
     End Function
 
-    ''' <summary>Jobs 8 and 11: the order screen moved to another table number.</summary>
+    ''' <summary>The order screen moved to another table number.</summary>
     Public Function OpenTableNumber(number As Integer) As Ventas
         Dim ventas = OpenTable(1)
         ventas.BtnCambioMesa.PerformClick()
@@ -298,7 +298,7 @@ Friend Module Steps
         Return ventas
     End Function
 
-    ''' <summary>Job 9: a product of a category added to the order.</summary>
+    ''' <summary>A product of a category added to the order.</summary>
     Public Sub Order(ventas As Ventas, category As String, product As String)
         Click(ventas.flpCategorias, category)
         Click(ventas.flpProductos, product)
