@@ -1,4 +1,0 @@
-Partial Class Venta
-    Inherits System.Windows.Forms.Form
-
-End Class
