@@ -269,10 +269,10 @@ Partial Public Class Venta
             Exit Sub
         End If
 
-        Dim ccccommm As Object
-        Dim ddddommm As Object
-        Dim kkkkkommm As Object
-        Dim cmdkvosta As Object
+        Dim cantidad As Object
+        Dim nombreProducto As Object
+        Dim precio As Object
+        Dim idProducto As Object
         Dim cmdHuec2 As New SqlClient.SqlCommand("select max(TZTicket) as TZTicket from trazas ", ConexionBetania)
         Dim adaptador2 As New SqlClient.SqlDataAdapter(cmdHuec2)
         Dim dthuec2 As New DataTable
@@ -311,47 +311,47 @@ Partial Public Class Venta
 
 
         For Each drOrder As DataGridViewRow In DataGridViewventa.Rows
-            ccccommm = "  1"
-            ddddommm = drOrder.Cells("producto").Value
-            ' Name padding: the loop runs from 0 to mee inclusive, so it adds 21 - length spaces.
+            cantidad = "  1"
+            nombreProducto = drOrder.Cells("producto").Value
+            ' Name padding: the loop runs from 0 to espaciosNombre inclusive, so it adds 21 - length spaces.
             ' For example, "Agua" (4 characters) gets 17 spaces, making a 21-character column.
-            Dim mee As Integer = Len(Trim(drOrder.Cells("Producto").Value))
-            mee = 20 - mee
-            For n = 0 To mee
-                ddddommm = ddddommm & " "
+            Dim espaciosNombre As Integer = Len(Trim(drOrder.Cells("Producto").Value))
+            espaciosNombre = 20 - espaciosNombre
+            For n = 0 To espaciosNombre
+                nombreProducto = nombreProducto & " "
             Next
-            kkkkkommm = drOrder.Cells("precio").Value
+            precio = drOrder.Cells("precio").Value
             ' The price is right-aligned by adding 5 - length leading spaces.
-            Dim omm As Integer = Len((drOrder.Cells("precio").Value))
-            omm = 4 - omm
-            For CV = 0 To omm
-                kkkkkommm = " " & kkkkkommm
+            Dim espaciosPrecio As Integer = Len((drOrder.Cells("precio").Value))
+            espaciosPrecio = 4 - espaciosPrecio
+            For CV = 0 To espaciosPrecio
+                precio = " " & precio
             Next
 
             Dim imptotaltotal As Object = Format(drOrder.Cells("total").Value, "0.00")
 
             ' The total is right-aligned by adding two spaces for each of the 9 - length steps in
             ' the loop.
-            Dim omm2 As Integer = Len(Format(drOrder.Cells("total").Value, "0.00"))
-            omm2 = 8 - omm2
-            For c4ss0 = 0 To omm2
+            Dim espaciosTotal As Integer = Len(Format(drOrder.Cells("total").Value, "0.00"))
+            espaciosTotal = 8 - espaciosTotal
+            For paso = 0 To espaciosTotal
                 imptotaltotal = "  " & imptotaltotal
             Next
             imptotal = imptotal + imptotaltotal
-            implinea = ccccommm & ddddommm & kkkkkommm & imptotaltotal
-            ddddommm = ""
-            ccccommm = drOrder.Cells("cant").Value
-            cmdkvosta = drOrder.Cells("idproducto").Value
-            kkkkkommm = drOrder.Cells("precio").Value
-            Dim tateamo As Decimal
+            implinea = cantidad & nombreProducto & precio & imptotaltotal
+            nombreProducto = ""
+            cantidad = drOrder.Cells("cant").Value
+            idProducto = drOrder.Cells("idproducto").Value
+            precio = drOrder.Cells("precio").Value
+            Dim precioDecimal As Decimal
             ' The price is turned into a Decimal after swapping "." for ",", which only parses
             ' correctly under a culture that uses the comma as its decimal separator. For example,
             ' "1.50" becomes "1,50", which parses as 1.5.
-            tateamo = Replace(kkkkkommm, ".", ",")
+            precioDecimal = Replace(precio, ".", ",")
 
 ' Yes on the retry prompt jumps back to this label, so a fresh SqlCommand is built each time
 ' instead of adding the same parameter names again to the command that failed.
-emporraquemee:
+Reintentar:
             ' Only rows with Ticket 0 are inserted. Rows recovered from an existing ticket already
             ' exist in trazas and are printed but not saved again.
             If drOrder.Cells("Ticket").Value = 0 Then
@@ -365,9 +365,9 @@ emporraquemee:
                         cmd.Parameters.AddWithValue("@fecha", Date.Now)
                         ' If(x, "") sends an empty string when the value is Nothing.
                         cmd.Parameters.AddWithValue("@trabajador", If(accidtra, ""))
-                        cmd.Parameters.AddWithValue("@cantidad", If(ccccommm, ""))
-                        cmd.Parameters.AddWithValue("@producto", If(cmdkvosta, ""))
-                        cmd.Parameters.AddWithValue("@param1", tateamo)
+                        cmd.Parameters.AddWithValue("@cantidad", If(cantidad, ""))
+                        cmd.Parameters.AddWithValue("@producto", If(idProducto, ""))
+                        cmd.Parameters.AddWithValue("@param1", precioDecimal)
                         cmd.Parameters.AddWithValue("@ticket", If(Tickettx, ""))
                         cmd.Parameters.AddWithValue("@pago", If(Pagotx, ""))
                         ' Fill is used here only to run the INSERT, and no rows come back into dt.
@@ -381,7 +381,7 @@ emporraquemee:
                         ' ahead with the rest.
                         If result = vbYes Then
                             ' User chose Yes.
-                            GoTo emporraquemee
+                            GoTo Reintentar
                         Else
                             ' User chose No.
                             Exit Do
@@ -392,9 +392,9 @@ emporraquemee:
             End If
 
             ' These values are cleared before the next grid row builds its own.
-            cmdkvosta = ""
-            ccccommm = 0
-            kkkkkommm = 0
+            idProducto = ""
+            cantidad = 0
+            precio = 0
             imptotal = 0
         Next
 
