@@ -14,10 +14,10 @@ Partial Public Class Venta
     ''' </summary>
     Private Sub ButtonFact_Click(sender As Object, e As EventArgs) Handles ButtonFact.Click
 
-        Dim miimporte As Object 'Cuando vale los palines
-        Dim miimporte6 As Object
-        Dim miimporte7 As Object
-        Dim miimporte8 As Object
+        Dim cantidadTexto As Object 'Cuando vale los palines
+        Dim nombreProducto As Object
+        Dim precioLinea As Object
+        Dim totalLinea As Object
         Dim invita As String
 
         ''''Aqui Quiero que te asegures de que quien autoriza la invitación esta puesto
@@ -76,8 +76,8 @@ Partial Public Class Venta
                 End If
 
                 For Each fila As DataGridViewRow In DataGridViewventa.Rows
-                    miimporte = "  1"
-                    miimporte6 = fila.Cells("producto").Value
+                    cantidadTexto = "  1"
+                    nombreProducto = fila.Cells("producto").Value
                     Dim einulpro As Integer
                     ' The product name gets 21 minus its trimmed length in spaces. An 8-character
                     ' name gets 13, which pads it to 21. Names of 21 characters or more get no
@@ -85,43 +85,43 @@ Partial Public Class Venta
                     einulpro = Len(Trim(fila.Cells("Producto").Value))
                     einulpro = 20 - einulpro
                     For i = 0 To einulpro
-                        miimporte6 = miimporte6 & " "
+                        nombreProducto = nombreProducto & " "
                     Next
-                    miimporte7 = fila.Cells("precio").Value
+                    precioLinea = fila.Cells("precio").Value
                     Dim einul As Integer
                     ' The price is right-aligned to 5 characters. "2.5" gets 2 leading spaces.
                     einul = Len(fila.Cells("precio").Value)
                     einul = 4 - einul
                     For i = 0 To einul
-                        miimporte7 = " " & miimporte7
+                        precioLinea = " " & precioLinea
                     Next
-                    miimporte8 = Format(fila.Cells("total").Value, "0.00")
+                    totalLinea = Format(fila.Cells("total").Value, "0.00")
                     Dim einul2 As Integer
                     ' The total is formatted with two decimals and right-aligned to 9 characters.
                     ' "12.50" gets 4 leading spaces.
                     einul2 = Len(Format(fila.Cells("total").Value, "0.00"))
                     einul2 = 8 - einul2
                     For i = 0 To einul2
-                        miimporte8 = " " & miimporte8
+                        totalLinea = " " & totalLinea
                     Next
                     ' imptotal is reset to 0 at the end of every row, so it only ever holds the
                     ' current row's amount.
-                    imptotal = imptotal + miimporte8
+                    imptotal = imptotal + totalLinea
                     ' implinea is a form field. It holds only the current row's line when the
                     ' receipt below is printed.
-                    implinea = miimporte & miimporte6 & miimporte7 & miimporte8
+                    implinea = cantidadTexto & nombreProducto & precioLinea & totalLinea
 
-                    miimporte6 = ""
-                    Dim miphomo As Object
-                    Dim miphone As Object
-                    Dim miphone3 As Object
-                    Dim miphone4 As Decimal
-                    miphone3 = fila.Cells("cant").Value
-                    miphone = fila.Cells("idproducto").Value
-                    miphomo = fila.Cells("precio").Value
+                    nombreProducto = ""
+                    Dim precioTexto As Object
+                    Dim idProducto As Object
+                    Dim cantidad As Object
+                    Dim precioDecimal As Decimal
+                    cantidad = fila.Cells("cant").Value
+                    idProducto = fila.Cells("idproducto").Value
+                    precioTexto = fila.Cells("precio").Value
                     ' Dots are turned into commas before the Decimal conversion, which follows the
                     ' current culture. Under a comma-decimal culture "1.50" becomes 1,5.
-                    miphone4 = Replace(miphomo, ".", ",")
+                    precioDecimal = Replace(precioTexto, ".", ",")
 
                     If fila.Cells("Ticket").Value = 0 Then
                         Dim fallo2 As Integer
@@ -136,7 +136,7 @@ Partial Public Class Venta
                     values (@fecha,@idtra,1,@idproducto,@param1,@ticket,@pago,@invita)", ConexionCalrirel)
                             Cmd3.Parameters.AddWithValue("@fecha", CStr(Now()))
                             Cmd3.Parameters.AddWithValue("@idtra", Convert.ToString(accidtra))
-                            Cmd3.Parameters.AddWithValue("@idproducto", Convert.ToString(miphone))
+                            Cmd3.Parameters.AddWithValue("@idproducto", Convert.ToString(idProducto))
                             Cmd3.Parameters.AddWithValue("@ticket", Convert.ToString(Tickettx))
                             Cmd3.Parameters.AddWithValue("@pago", Convert.ToString(Pagotx))
                             Cmd3.Parameters.AddWithValue("@invita", invita)
@@ -144,7 +144,7 @@ Partial Public Class Venta
                             Dim Dt3 As New DataTable
                             Cmd3.CommandTimeout = 100
                             Try
-                                Cmd3.Parameters.AddWithValue("@param1", miphone4)
+                                Cmd3.Parameters.AddWithValue("@param1", precioDecimal)
                                 Da3.Fill(Dt3)
                                 fallo2 = 1
                                 fila.Cells("Ticket").Value = Tickettx
@@ -161,7 +161,7 @@ Partial Public Class Venta
                     Else
                         ' Rows already stored are updated by TZID. They are marked collected ('S')
                         ' with the current worker and time.
-                        Dim miphone2 = fila.Cells("TZID").Value
+                        Dim idTraza = fila.Cells("TZID").Value
                         Dim Cmd2 As New SqlCommand("update trazas set TZPago = @pago,TZIDTrabajadorCobro = @idtra,
                             TZFechaCobro = @fecha,TZCobrado = 'S', tzinvita = @invita,tzcantidad = 1
                             where tzid = @tzid", ConexionCalrirel)
@@ -169,7 +169,7 @@ Partial Public Class Venta
                         Cmd2.Parameters.AddWithValue("@idtra", Convert.ToString(accidtra))
                         Cmd2.Parameters.AddWithValue("@fecha", CStr(Now()))
                         Cmd2.Parameters.AddWithValue("@invita", invita)
-                        Cmd2.Parameters.AddWithValue("@tzid", Convert.ToString(miphone2))
+                        Cmd2.Parameters.AddWithValue("@tzid", Convert.ToString(idTraza))
                         Dim Da2 As New SqlDataAdapter(Cmd2)
                         Dim Dt2 As New DataTable
                         Cmd2.CommandTimeout = 100
@@ -184,9 +184,9 @@ Partial Public Class Venta
                     End If
 
 
-                    miphone = ""
-                    miphone3 = 0
-                    miphomo = 0
+                    idProducto = ""
+                    cantidad = 0
+                    precioTexto = 0
                     imptotal = 0
 
 
@@ -237,40 +237,40 @@ Partial Public Class Venta
                 End If
 
                 For Each fila As DataGridViewRow In DataGridViewventa.Rows
-                    miimporte = "  1"
-                    miimporte6 = fila.Cells("producto").Value
+                    cantidadTexto = "  1"
+                    nombreProducto = fila.Cells("producto").Value
                     Dim einulpro As Integer
                     einulpro = Len(Trim(fila.Cells("Producto").Value))
                     einulpro = 20 - einulpro
                     For i = 0 To einulpro
-                        miimporte6 = miimporte6 & " "
+                        nombreProducto = nombreProducto & " "
                     Next
-                    miimporte7 = fila.Cells("precio").Value
+                    precioLinea = fila.Cells("precio").Value
                     Dim einul As Integer
                     einul = Len(fila.Cells("precio").Value)
                     einul = 4 - einul
                     For i = 0 To einul
-                        miimporte7 = " " & miimporte7
+                        precioLinea = " " & precioLinea
                     Next
-                    miimporte8 = Format(fila.Cells("total").Value, "0.00")
+                    totalLinea = Format(fila.Cells("total").Value, "0.00")
                     Dim einul2 As Integer
                     einul2 = Len(Format(fila.Cells("total").Value, "0.00"))
                     einul2 = 8 - einul2
                     For i = 0 To einul2
-                        miimporte8 = " " & miimporte8
+                        totalLinea = " " & totalLinea
                     Next
-                    imptotal = imptotal + miimporte8
-                    implinea = miimporte & miimporte6 & miimporte7 & miimporte8
+                    imptotal = imptotal + totalLinea
+                    implinea = cantidadTexto & nombreProducto & precioLinea & totalLinea
 
-                    miimporte6 = ""
-                    Dim miphomo As Object
-                    Dim miphone As Object
-                    Dim miphone3 As Object
-                    Dim miphone4 As Decimal
-                    miphone3 = fila.Cells("cant").Value
-                    miphone = fila.Cells("idproducto").Value
-                    miphomo = fila.Cells("precio").Value
-                    miphone4 = Replace(miphomo, ".", ",")
+                    nombreProducto = ""
+                    Dim precioTexto As Object
+                    Dim idProducto As Object
+                    Dim cantidad As Object
+                    Dim precioDecimal As Decimal
+                    cantidad = fila.Cells("cant").Value
+                    idProducto = fila.Cells("idproducto").Value
+                    precioTexto = fila.Cells("precio").Value
+                    precioDecimal = Replace(precioTexto, ".", ",")
 
                     If fila.Cells("Ticket").Value = 0 Then
                         Dim fallo2 As Integer
@@ -280,8 +280,8 @@ Partial Public Class Venta
                             values (@fecha,@idtra,@cantidad,@idproducto,@param1,@ticket,@pago,@invita)", ConexionCalrirel)
                             Cmd3.Parameters.AddWithValue("@fecha", CStr(Now()))
                             Cmd3.Parameters.AddWithValue("@idtra", Convert.ToString(accidtra))
-                            Cmd3.Parameters.AddWithValue("@cantidad", Convert.ToString(miphone3))
-                            Cmd3.Parameters.AddWithValue("@idproducto", Convert.ToString(miphone))
+                            Cmd3.Parameters.AddWithValue("@cantidad", Convert.ToString(cantidad))
+                            Cmd3.Parameters.AddWithValue("@idproducto", Convert.ToString(idProducto))
                             Cmd3.Parameters.AddWithValue("@ticket", Convert.ToString(Tickettx))
                             Cmd3.Parameters.AddWithValue("@pago", Convert.ToString(Pagotx))
                             Cmd3.Parameters.AddWithValue("@invita", invita)
@@ -289,7 +289,7 @@ Partial Public Class Venta
                             Dim Dt3 As New DataTable
                             Cmd3.CommandTimeout = 100
                             Try
-                                Cmd3.Parameters.AddWithValue("@param1", miphone4)
+                                Cmd3.Parameters.AddWithValue("@param1", precioDecimal)
                                 Da3.Fill(Dt3)
                                 fallo2 = 1
                                 fila.Cells("Ticket").Value = Tickettx
@@ -304,16 +304,16 @@ Partial Public Class Venta
                             End Try
                         End While
                     Else
-                        Dim miphone2 = fila.Cells("TZID").Value
+                        Dim idTraza = fila.Cells("TZID").Value
                         Dim Cmd2 As New SqlCommand("update trazas set TZCantidad = @cantidad,TZPago = @pago,TZIDTrabajadorCobro = @idtra,
                             TZFechaCobro = @fecha,TZCobrado = 'S', tzinvita = @invita
                             where tzid = @tzid", ConexionCalrirel)
-                        Cmd2.Parameters.AddWithValue("@cantidad", Convert.ToString(miphone3))
+                        Cmd2.Parameters.AddWithValue("@cantidad", Convert.ToString(cantidad))
                         Cmd2.Parameters.AddWithValue("@invita", invita)
                         Cmd2.Parameters.AddWithValue("@pago", Convert.ToString(Pagotx))
                         Cmd2.Parameters.AddWithValue("@idtra", Convert.ToString(accidtra))
                         Cmd2.Parameters.AddWithValue("@fecha", CStr(Now()))
-                        Cmd2.Parameters.AddWithValue("@tzid", Convert.ToString(miphone2))
+                        Cmd2.Parameters.AddWithValue("@tzid", Convert.ToString(idTraza))
                         Dim Da2 As New SqlDataAdapter(Cmd2)
                         Dim Dt2 As New DataTable
                         Cmd2.CommandTimeout = 100
@@ -326,9 +326,9 @@ Partial Public Class Venta
                     End If
 
 
-                    miphone = ""
-                    miphone3 = 0
-                    miphomo = 0
+                    idProducto = ""
+                    cantidad = 0
+                    precioTexto = 0
                     imptotal = 0
 
                 Next
