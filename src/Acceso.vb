@@ -59,42 +59,41 @@ Public Class Acceso
             Exit Sub
         End If
 
-        Dim tmp55 As String = TextBoxpass.Text
 
         Try
             If (ConexionCalrirel.State = ConnectionState.Open) Then
-                Const sql67 = "select [IDTrabajador] ,[Trabajador],[Nivel],[Activo],[Telefono],[Email],[Usuario],[Pass]
+                Const sqlTrabajador = "select [IDTrabajador] ,[Trabajador],[Nivel],[Activo],[Telefono],[Email],[Usuario],[Pass]
                     FROM Trabajadores where Usuario = @nomd"
-                Dim command68 As New SqlCommand(sql67, ConexionCalrirel)
-                command68.Parameters.Add(New SqlParameter("@nomd", Trim(TextBoxanom.Text)))
-                Dim adapter68 As New SqlDataAdapter(command68)
-                Dim table68 As New DataTable()
-                adapter68.Fill(table68)
+                Dim commandTrabajador As New SqlCommand(sqlTrabajador, ConexionCalrirel)
+                commandTrabajador.Parameters.Add(New SqlParameter("@nomd", Trim(TextBoxanom.Text)))
+                Dim adapterTrabajador As New SqlDataAdapter(commandTrabajador)
+                Dim tableTrabajador As New DataTable()
+                adapterTrabajador.Fill(tableTrabajador)
 
-                Module1.accpass = Convert.ToString(table68.Rows(0).Item("PASS"))
-                Module1.accniveltra = Convert.ToString(table68.Rows(0).Item("Nivel"))
-                Module1.accnomtra = Convert.ToString(table68.Rows(0).Item("Trabajador"))
-                Module1.accidtra = Convert.ToString(table68.Rows(0).Item("IDTrabajador"))
-                Module1.accactvo = Convert.ToString(table68.Rows(0).Item("Activo"))
-                Module1.acctelefono = Convert.ToString(table68.Rows(0).Item("Telefono"))
-                Module1.accusuario = Convert.ToString(table68.Rows(0).Item("Usuario"))
-                Module1.accemail = Convert.ToString(table68.Rows(0).Item("Email"))
+                Module1.accpass = Convert.ToString(tableTrabajador.Rows(0).Item("PASS"))
+                Module1.accniveltra = Convert.ToString(tableTrabajador.Rows(0).Item("Nivel"))
+                Module1.accnomtra = Convert.ToString(tableTrabajador.Rows(0).Item("Trabajador"))
+                Module1.accidtra = Convert.ToString(tableTrabajador.Rows(0).Item("IDTrabajador"))
+                Module1.accactvo = Convert.ToString(tableTrabajador.Rows(0).Item("Activo"))
+                Module1.acctelefono = Convert.ToString(tableTrabajador.Rows(0).Item("Telefono"))
+                Module1.accusuario = Convert.ToString(tableTrabajador.Rows(0).Item("Usuario"))
+                Module1.accemail = Convert.ToString(tableTrabajador.Rows(0).Item("Email"))
 
                 If TextBoxpass.Text <> (Trim(Module1.accpass)) Then
                     MsgBox("CONTRASEÑA INCORRECTA", MsgBoxStyle.Critical)
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
-                Const sql68 = "INSERT INTO ControlAcceso (CAIDTrabajador,CAFecha,CAVersion) 
+                Const sqlAcceso = "INSERT INTO ControlAcceso (CAIDTrabajador,CAFecha,CAVersion) 
                         VALUES (@IT,@FE,@VER)"
-                Dim command69 As New SqlCommand(sql68, ConexionCalrirel)
-                command69.Parameters.Add(New SqlParameter("@IT", Module1.accidtra))
-                command69.Parameters.Add(New SqlParameter("@FE", Date.Now))
-                command69.Parameters.Add(New SqlParameter("@VER", Module1.VERSIONbt))
+                Dim commandAcceso As New SqlCommand(sqlAcceso, ConexionCalrirel)
+                commandAcceso.Parameters.Add(New SqlParameter("@IT", Module1.accidtra))
+                commandAcceso.Parameters.Add(New SqlParameter("@FE", Date.Now))
+                commandAcceso.Parameters.Add(New SqlParameter("@VER", Module1.VERSIONbt))
 
-                Dim adapter69 As New SqlDataAdapter(command69)
-                Dim table69 As New DataTable()
-                adapter69.Fill(table69)
+                Dim adapterAcceso As New SqlDataAdapter(commandAcceso)
+                Dim tableAcceso As New DataTable()
+                adapterAcceso.Fill(tableAcceso)
                 Me.Hide()
                 NuevoMenu.Show()
 
@@ -114,13 +113,13 @@ Public Class Acceso
         End Try
 
         'TRAIGO LOS PRODUCTOS QUE HAY DISPONIBLES PARA VENDER 
-        Dim command55 As New SqlCommand("select imagen,IDProducto,Nombre,Precio,IDCategoria,EnUso,ConCombinado from productos 
+        Dim commandProductos As New SqlCommand("select imagen,IDProducto,Nombre,Precio,IDCategoria,EnUso,ConCombinado from productos 
                 order by nombre", ConexionCalrirel)
-        Dim adapter55 As New SqlDataAdapter(command55)
-        Dim table55 As New DataTable()
-        command55.CommandTimeout = 100
+        Dim adapterProductos As New SqlDataAdapter(commandProductos)
+        Dim tableProductos As New DataTable()
+        commandProductos.CommandTimeout = 100
         Try
-            adapter55.Fill(table55)
+            adapterProductos.Fill(tableProductos)
         Catch ex As Exception
             MsgBox("No se ha podido obtener los productos disponibles" & vbLf & ex.Message, MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
@@ -128,17 +127,17 @@ Public Class Acceso
         End Try
 
 
-        Module1.cuantasImagenes = table55.Rows.Count
+        Module1.cuantasImagenes = tableProductos.Rows.Count
 
-        For n = 0 To table55.Rows.Count - 1
+        For n = 0 To tableProductos.Rows.Count - 1
 
-            Module1.miArrayimagenes(n, 0) = table55.Rows(n).Item("IDProducto")
-            Module1.miArrayimagenes(n, 1) = table55.Rows(n).Item("Imagen")
-            Module1.miArrayimagenes(n, 2) = table55.Rows(n).Item("Nombre")
-            Module1.miArrayimagenes(n, 3) = table55.Rows(n).Item("Precio")
-            Module1.miArrayimagenes(n, 4) = table55.Rows(n).Item("IDCategoria")
-            Module1.miArrayimagenes(n, 5) = table55.Rows(n).Item("EnUso")
-            Module1.miArrayimagenes(n, 6) = table55.Rows(n).Item("ConCombinado")
+            Module1.miArrayimagenes(n, 0) = tableProductos.Rows(n).Item("IDProducto")
+            Module1.miArrayimagenes(n, 1) = tableProductos.Rows(n).Item("Imagen")
+            Module1.miArrayimagenes(n, 2) = tableProductos.Rows(n).Item("Nombre")
+            Module1.miArrayimagenes(n, 3) = tableProductos.Rows(n).Item("Precio")
+            Module1.miArrayimagenes(n, 4) = tableProductos.Rows(n).Item("IDCategoria")
+            Module1.miArrayimagenes(n, 5) = tableProductos.Rows(n).Item("EnUso")
+            Module1.miArrayimagenes(n, 6) = tableProductos.Rows(n).Item("ConCombinado")
         Next n
 
         Application.DoEvents()
