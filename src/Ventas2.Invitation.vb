@@ -73,35 +73,35 @@ Partial Public Class Ventas2
 
                     impunidad = "  1"
                     implalimento = row.Cells("producto").Value
-                    Dim tammm As Integer
-                    tammm = Len(Trim(row.Cells("Producto").Value))
+                    Dim espaciosNombre As Integer
+                    espaciosNombre = Len(Trim(row.Cells("Producto").Value))
                     ' This pads the product to 21 characters: 20 - length, plus one because the
                     ' loop runs from 0. "Cafe" gets 17 spaces. A name longer than 21 characters is
                     ' left as is and pushes the columns right.
-                    tammm = 20 - tammm
+                    espaciosNombre = 20 - espaciosNombre
                     Dim xp As Integer
-                    For xp = 0 To tammm
+                    For xp = 0 To espaciosNombre
                         implalimento = implalimento & " "
                     Next
 
                     impprecio = row.Cells("precio").Value
-                    Dim tammm2 As Integer
-                    tammm2 = Len(row.Cells("precio").Value)
+                    Dim espaciosPrecio As Integer
+                    espaciosPrecio = Len(row.Cells("precio").Value)
                     ' Left-pads the price to 5 characters, so "1.5" gets 2 spaces.
-                    tammm2 = 4 - tammm2
+                    espaciosPrecio = 4 - espaciosPrecio
                     Dim xp2 As Integer
-                    For xp2 = 0 To tammm2
+                    For xp2 = 0 To espaciosPrecio
                         impprecio = " " & impprecio
 
                     Next
 
                     impimporte = Format(row.Cells("total").Value, "0.00")
-                    Dim tammm3 As Integer
-                    tammm3 = Len(Format(row.Cells("total").Value, "0.00"))
+                    Dim espaciosTotal As Integer
+                    espaciosTotal = Len(Format(row.Cells("total").Value, "0.00"))
                     ' Left-pads the formatted amount to 9 characters, so "12.50" gets 4 spaces.
-                    tammm3 = 8 - tammm3
+                    espaciosTotal = 8 - espaciosTotal
                     Dim xp3 As Integer
-                    For xp3 = 0 To tammm3
+                    For xp3 = 0 To espaciosTotal
                         impimporte = " " & impimporte
                     Next
                     ' imptotal is reset to 0 at the end of every row, so here it only ever holds
@@ -274,30 +274,30 @@ SIGUIENTE3:
 
                     impunidad = "  1"
                     implalimento = row.Cells("producto").Value
-                    Dim tammm As Integer
-                    tammm = Len(Trim(row.Cells("Producto").Value))
-                    tammm = 20 - tammm
+                    Dim espaciosNombre As Integer
+                    espaciosNombre = Len(Trim(row.Cells("Producto").Value))
+                    espaciosNombre = 20 - espaciosNombre
                     Dim xp As Integer
-                    For xp = 0 To tammm
+                    For xp = 0 To espaciosNombre
                         implalimento = implalimento & " "
                     Next
 
                     impprecio = row.Cells("precio").Value
-                    Dim tammm2 As Integer
-                    tammm2 = Len(row.Cells("precio").Value)
-                    tammm2 = 4 - tammm2
+                    Dim espaciosPrecio As Integer
+                    espaciosPrecio = Len(row.Cells("precio").Value)
+                    espaciosPrecio = 4 - espaciosPrecio
                     Dim xp2 As Integer
-                    For xp2 = 0 To tammm2
+                    For xp2 = 0 To espaciosPrecio
                         impprecio = " " & impprecio
 
                     Next
 
                     impimporte = Format(row.Cells("total").Value, "0.00")
-                    Dim tammm3 As Integer
-                    tammm3 = Len(Format(row.Cells("total").Value, "0.00"))
-                    tammm3 = 8 - tammm3
+                    Dim espaciosTotal As Integer
+                    espaciosTotal = Len(Format(row.Cells("total").Value, "0.00"))
+                    espaciosTotal = 8 - espaciosTotal
                     Dim xp3 As Integer
-                    For xp3 = 0 To tammm3
+                    For xp3 = 0 To espaciosTotal
                         impimporte = " " & impimporte
                     Next
                     imptotal = imptotal + impimporte
