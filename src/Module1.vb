@@ -53,6 +53,23 @@ Module Module1
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Empties a panel of dynamic buttons and disposes them with the fonts they were given, so
+    ''' refilling a panel does not pile up window and font handles.
+    ''' </summary>
+    Public Sub VaciarPanel(contenedor As Control)
+        Dim botones(contenedor.Controls.Count - 1) As Control
+        contenedor.Controls.CopyTo(botones, 0)
+        contenedor.Controls.Clear()
+        For Each ctl As Control In botones
+            Dim fuente As Drawing.Font = ctl.Font
+            ctl.Dispose()
+            If TypeOf ctl Is Button AndAlso fuente IsNot contenedor.Font AndAlso fuente IsNot Control.DefaultFont Then
+                fuente.Dispose()
+            End If
+        Next
+    End Sub
+
     ''' <summary>A number given as a number or as text with a decimal comma or point ("2,5", "2.5").</summary>
     Private Function Importe(valor) As Decimal
         If TypeOf valor Is String Then Return Decimal.Parse(Replace(valor, ",", "."), Globalization.CultureInfo.InvariantCulture)

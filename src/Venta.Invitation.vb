@@ -373,7 +373,7 @@ Partial Public Class Venta
     ''' </summary>
     Private Sub ButtonSalidaP_Click(sender As Object, e As EventArgs) Handles ButtonSalidaP.Click
         ' Clearing first stops buttons from the previous panel from piling up.
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Salida almacen"
         LaCateg = 8
         Dim t As Object

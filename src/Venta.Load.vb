@@ -3,7 +3,7 @@ Partial Public Class Venta
 
     Private Sub Venta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Clearing first means reloading the form never leaves duplicate buttons in the panel.
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
 
         Labelpanel.Text = "Bebidas"
 

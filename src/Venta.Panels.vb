@@ -141,7 +141,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub ButtonPanelbebidasClick(sender As Object, e As EventArgs) Handles ButtonPanelbebidas.Click
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Bebidas"
         LaCateg = 1
         ' The bound is inclusive, so cuantasImagenes is the last index, not the count.
@@ -176,7 +176,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub ButtonPanelSalado_Click(sender As Object, e As EventArgs) Handles ButtonPanelSalado.Click
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Salados"
         LaCateg = 2
         For i = 0 To cuantasImagenes
@@ -204,7 +204,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub ButtonPanelCombinados_Click(sender As Object, e As EventArgs) Handles ButtonPanelCombinados.Click
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Combinados"
         LaCateg = 3
         For i = 0 To cuantasImagenes
@@ -234,7 +234,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub ButtonPanelDulce_Click(sender As Object, e As EventArgs) Handles ButtonPanelDulce.Click
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Dulce"
         LaCateg = 4
         For i = 0 To cuantasImagenes
@@ -263,7 +263,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub ButtonPanelHelados_Click(sender As Object, e As EventArgs) Handles ButtonPanelHelados.Click
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Helados"
         LaCateg = 5
         For i = 0 To cuantasImagenes

@@ -219,7 +219,7 @@ Partial Public Class Venta
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles ButtonPanelVaso.Click
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
 
         Labelpanel.Text = "Vasos"
         LaCateg = 6

@@ -135,19 +135,9 @@ Partial Public Class Venta
         AddHandler pd.PrintPage, AddressOf Abrir_Cajon_PrintPage
         pd.Print()
     End Sub
-    Private Sub LimpiarPanelBotones()
-        For i As Integer = FlowLayoutPanelBEBIDAS.Controls.Count - 1 To 0 Step -1
-            Dim viejo As Control = FlowLayoutPanelBEBIDAS.Controls(i)
-            Dim fuenteVieja As Font = viejo.Font
-            viejo.Dispose()
-            If fuenteVieja IsNot FlowLayoutPanelBEBIDAS.Font Then fuenteVieja.Dispose()
-        Next
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
-    End Sub
-
     Private Sub Buttoncafes_Click(sender As Object, e As EventArgs) Handles Buttoncafes.Click
         ' The previous category's buttons are cleared before the panel is refilled.
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Cafes e infusiones"
 
         LaCateg = 7

@@ -443,7 +443,7 @@ SIGUIENTE4:
 
     Private Sub ButtonSalidaP_Click(sender As Object, e As EventArgs) Handles ButtonSalidaP.Click
         ' Clears the previous category's buttons before adding these.
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Salida almacen"
 
         ' Category 8 is the warehouse-issue group. Only items in that category whose column 5 is

@@ -142,7 +142,7 @@ Partial Public Class Ventas2
             FlowLayoutcat.Controls.Add(MIBOTON)
         Next
 
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Bebidas"
         LaCateg = 1
         ' The bound is inclusive, so cuantasImagenes must be the last valid index of
@@ -304,7 +304,7 @@ Partial Public Class Ventas2
     ''' </summary>
     Private Sub ButtonPanelbebidasClick(sender As Object, e As System.EventArgs) Handles ButtonPanelbebidas.Click
 
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Bebidas"
         LaCateg = 1
         For n = 0 To cuantasImagenes
@@ -335,7 +335,7 @@ Partial Public Class Ventas2
     ''' </summary>
     Private Sub ButtonPanelSalado_Click(sender As Object, e As System.EventArgs) Handles ButtonPanelSalado.Click
 
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Salados"
         LaCateg = 2
         For n = 0 To cuantasImagenes

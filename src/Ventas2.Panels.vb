@@ -8,7 +8,7 @@ Partial Public Class Ventas2
     Private Sub ButtonPanelCombinados_Click(sender As Object, e As EventArgs) Handles ButtonPanelCombinados.Click
 
         ' Clearing first makes the panel show only this category's buttons.
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Combinados"
 
         LaCateg = 3 
@@ -46,7 +46,7 @@ Partial Public Class Ventas2
 
     Private Sub ButtonPanelDulce_Click(sender As Object, e As EventArgs) Handles ButtonPanelDulce.Click
 
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
 
         Labelpanel.Text = "Dulce"
 
@@ -77,7 +77,7 @@ Partial Public Class Ventas2
 
     Private Sub ButtonPanelHelados_Click(sender As Object, e As EventArgs) Handles ButtonPanelHelados.Click
 
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
 
         Labelpanel.Text = "Helados"
 
@@ -104,18 +104,6 @@ Partial Public Class Ventas2
             End If
         Next
 
-    End Sub
-
-    Private Sub LimpiarPanelBotones()
-        For i As Integer = FlowLayoutPanelBEBIDAS.Controls.Count - 1 To 0 Step -1
-            Dim c As Control = FlowLayoutPanelBEBIDAS.Controls(i)
-            Dim f As Font = c.Font
-            c.Dispose()
-            If f IsNot FlowLayoutPanelBEBIDAS.Font Then
-                f.Dispose()
-            End If
-        Next
-        FlowLayoutPanelBEBIDAS.Controls.Clear()
     End Sub
 
     Private Sub Buttonefectivo_Click(sender As Object, e As EventArgs) Handles Buttonefectivo.Click

@@ -373,7 +373,7 @@ Partial Public Class Ventas2
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs)
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Vasos"
         LaCateg = 6
 

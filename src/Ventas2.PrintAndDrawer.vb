@@ -172,7 +172,7 @@ Partial Public Class Ventas2
 
     Private Sub Buttoncafes_Click(sender As Object, e As EventArgs) Handles Buttoncafes.Click
         ' The panel is cleared first so buttons from a previously chosen category do not stay.
-        LimpiarPanelBotones()
+        VaciarPanel(FlowLayoutPanelBEBIDAS)
         Labelpanel.Text = "Cafes e infusiones"
 
         LaCateg = 7

@@ -795,17 +795,4 @@ Public Class mesasventa
         Labeltrabajador.Text = trabajadorSeleccionado
 
     End Sub
-
-    Private Sub VaciarPanel(contenedor As Control)
-        Dim botones(contenedor.Controls.Count - 1) As Control
-        contenedor.Controls.CopyTo(botones, 0)
-        contenedor.Controls.Clear()
-        For Each ctl As Control In botones
-            Dim fuente As Drawing.Font = ctl.Font
-            ctl.Dispose()
-            If TypeOf ctl Is Button AndAlso fuente IsNot contenedor.Font AndAlso fuente IsNot Control.DefaultFont Then
-                fuente.Dispose()
-            End If
-        Next
-    End Sub
 End Class
