@@ -255,6 +255,7 @@ Public Class Cobrar
         dgvPedidoCob.ClearSelection()
         lblTotalGeneral.Text = "Total: " & 0 & " €"
         ImpTodoMesa = 1
+        filasSeleccionadas.Clear()
         ActualizaDataLoadUnd(mesaselect, Mid(Now, 1, 10))
         dgvPedidoCob.ClearSelection()
         For Each fila As DataGridViewRow In dgvPedidoCob.Rows
@@ -811,7 +812,10 @@ Public Class Cobrar
 
         Next
         ' The keypad only adds a comma as the decimal mark, so these conversions depend on a
-        ' culture that uses the comma as its decimal separator: "12,5" reads as 12.5.
+        ' culture that uses the comma as its decimal separator: "12,5" reads as 12.5. The zero
+        ' key can leave a box empty, which counts as 0.
+        If TextBoxEntregado.Text = "" Then TextBoxEntregado.Text = "0"
+        If TextBoxPTarjeta.Text = "" Then TextBoxPTarjeta.Text = "0"
         Dim recibio As Decimal = CDec(TextBoxEntregado.Text)
         Dim TarjetaP As Decimal = CDec(TextBoxPTarjeta.Text)
 
@@ -823,13 +827,13 @@ Public Class Cobrar
         Dim totalproducto As Decimal = subtotal 'Precio de los productos del ticket
         Dim totalCobrar As Decimal = 0
         Dim pagoTotal As Decimal = CDec((recibio + TarjetaP)) 'Dinero introducido
-        Dim devuelto As Decimal = CDec(TextBoxdev.Text)
+        Dim devuelto As Decimal = 0
         Dim totalImporte As Decimal = 0
         Dim pagoparcial As Decimal = 0
 
         ' Change is worked out against subtotal. Cash 50,00 on a subtotal of 42,30 gives devuelto
         ' 7,70 and pagoparcial 42,30, the cash kept. With card only, recibio is 0, so neither
-        ' branch runs: pagoparcial stays 0 and devuelto keeps whatever TextBoxdev held.
+        ' branch runs: pagoparcial and devuelto stay 0.
         If recibio > 0 And TarjetaP = 0 Then
             devuelto = Format(recibio - subtotal, "0.00")
             pagoparcial = recibio - devuelto
@@ -881,16 +885,16 @@ Public Class Cobrar
         If ImpTodoMesa = 0 Then
 
             ' Each update opens its own connection, with no shared transaction. If one fails, its
-            ' message is shown and the loop goes on, and the rows already updated stay marked as
-            ' paid.
+            ' message is shown and the charge stops there, before the movement and the receipt;
+            ' the rows already updated stay marked as paid.
             For Each fila As DataGridViewRow In dgvPedidoCob.Rows
                 Dim CodProd = fila.Cells("IdProducto").Value
                 ' Only id 12 goes through the menu update, which also marks the lines sharing its
                 ' TZIDSUBMENU. Id 13 and ordinary products are matched by product id alone.
                 If CodProd <> 12 Then
-                    GuardarTicketProductoTodo(mesaselect, CodProd, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim)
+                    If Not GuardarTicketProductoTodo(mesaselect, CodProd, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim) Then Exit Sub
                 Else
-                    GuardarTicketProductoMenu(mesaselect, CodProd, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim)
+                    If Not GuardarTicketProductoMenu(mesaselect, CodProd, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim) Then Exit Sub
                 End If
             Next
         Else
@@ -901,9 +905,9 @@ Public Class Cobrar
                 Dim CodprodU = fila.Cells("TZID").Value
                 Dim CodProd = fila.Cells("IdProducto").Value
                 If CodProd <> 12 Then
-                    GuardarTicketProductoParcial(mesaselect, CodprodU, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim)
+                    If Not GuardarTicketProductoParcial(mesaselect, CodprodU, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim) Then Exit Sub
                 Else
-                    GuardarTicketProductoMenuP(mesaselect, CodprodU, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim)
+                    If Not GuardarTicketProductoMenuP(mesaselect, CodprodU, NuevoNumTicket, pagoparcial, TarjetaP, Invita, TextBoxQuienInvita.Text.Trim) Then Exit Sub
                 End If
 
             Next
@@ -1275,7 +1279,7 @@ Public Class Cobrar
     ''' ticket. The TZCobrado = 'N' filter means a repeat call changes nothing: when two grid rows
     ''' share a product id, the first call marks all the matching lines and the second finds none.
     ''' </summary>
-    Private Sub GuardarTicketProductoTodo(TMesa As String, Tidproducto As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String)
+    Private Function GuardarTicketProductoTodo(TMesa As String, Tidproducto As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String) As Boolean
 
         Dim sql As String = "update Trazas2 set TZEFECTIVO = @PagEfect, TZTARJETA = @PagTarj, TZESINVITACION = @Invita
         ,TZCobrado = 'S',TZFechaCobro = @FechaCobro
@@ -1310,21 +1314,22 @@ Public Class Cobrar
 
                     ' Fill only runs the UPDATE; the DataTable stays empty.
                     da.Fill(dt)
+                    Return True
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir el producto del ticket de toda la mesa" & ex.Message, 0 + 16)
-                    Exit Sub
+                    Exit Function
                 End Try
             End Using
         Catch ex As Exception
             MessageBox.Show("Error al actualizar el producto: " & ex.Message)
         End Try
 
-    End Sub
+    End Function
     ''' <summary>
     ''' Marks one line by TZID. The table and date must also match, so a TZID from another table or
     ''' day changes nothing.
     ''' </summary>
-    Private Sub GuardarTicketProductoParcial(TMesa As String, Tzid As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String)
+    Private Function GuardarTicketProductoParcial(TMesa As String, Tzid As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String) As Boolean
 
         Dim sql As String = "update Trazas2 Set TZEFECTIVO = @PagEfect, TZTARJETA = @PagTarj, TZESINVITACION = @Invita,TZCobrado = 'S'
         ,TZFechaCobro = @FechaCobro
@@ -1354,21 +1359,22 @@ Public Class Cobrar
                     cmd.Parameters.AddWithValue("@Fecha", Mid(Now, 1, 10))
                     cmd.Parameters.AddWithValue("@Tzid", Tzid)
                     da.Fill(dt)
+                    Return True
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir el producto del ticket" & ex.Message, 0 + 16)
-                    Exit Sub
+                    Exit Function
                 End Try
             End Using
         Catch ex As Exception
             MessageBox.Show("Error al cargar el producto: " & ex.Message)
         End Try
 
-    End Sub
+    End Function
     ''' <summary>
     ''' Marks every unpaid id-12 line of the table today, together with all the lines sharing their
     ''' TZIDSUBMENU. All unpaid menus are settled in one call, whichever grid row triggered it.
     ''' </summary>
-    Private Sub GuardarTicketProductoMenu(TMesa As String, Tidproducto As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String)
+    Private Function GuardarTicketProductoMenu(TMesa As String, Tidproducto As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String) As Boolean
 
         Dim sql As String = "update Trazas2 set TZEFECTIVO = @PagEfect, TZTARJETA = @PagTarj, TZESINVITACION = @Invita
         ,TZCobrado = 'S',TZFechaCobro = @FechaCobro
@@ -1406,20 +1412,21 @@ Public Class Cobrar
                     cmd.Parameters.AddWithValue("@Mesa", TMesa)
                     cmd.Parameters.AddWithValue("@Fecha", Mid(Now, 1, 10))
                     da.Fill(dt)
+                    Return True
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir el producto del ticket de toda la mesa" & ex.Message, 0 + 16)
-                    Exit Sub
+                    Exit Function
                 End Try
             End Using
         Catch ex As Exception
             MessageBox.Show("Error al actualizar el producto: " & ex.Message)
         End Try
-    End Sub
+    End Function
     ''' <summary>
     ''' Marks the unpaid lines whose TZIDSUBMENU matches the one on the chosen id-12 line. That menu
     ''' line is included only when it carries the same TZIDSUBMENU.
     ''' </summary>
-    Private Sub GuardarTicketProductoMenuP(TMesa As String, TzidU As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String)
+    Private Function GuardarTicketProductoMenuP(TMesa As String, TzidU As String, TTicket As String, pagoEf As String, pagoTj As String, Invita As String, QuienInvita As String) As Boolean
 
         Dim sql As String = "update Trazas2 set TZEFECTIVO = @PagEfect, TZTARJETA = @PagTarj, TZESINVITACION = @Invita
         ,TZCobrado = 'S',TZFechaCobro = @FechaCobro
@@ -1458,16 +1465,17 @@ Public Class Cobrar
                     cmd.Parameters.AddWithValue("@Fecha", Mid(Now, 1, 10))
                     cmd.Parameters.AddWithValue("@TzidU", TzidU)
                     da.Fill(dt)
+                    Return True
                 Catch ex As Exception
                     MsgBox("No se ha podido añadir el producto del ticket de toda la mesa" & ex.Message, 0 + 16)
-                    Exit Sub
+                    Exit Function
                 End Try
             End Using
         Catch ex As Exception
             MessageBox.Show("Error al actualizar el producto: " & ex.Message)
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Prints a bill without charging anything and without a ticket number or payment line: all

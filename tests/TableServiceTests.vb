@@ -250,11 +250,13 @@ Public Class ChargeTests
                            Dim cobrar = CType(f, Cobrar)
                            cobrar.ButtonCobrR.PerformClick()
                            cobrar.Buttonefectivo.PerformClick()
+                           cobrar.Buttonel0.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
                            cobrar.Buttonel5.PerformClick()
                            cobrar.ButtonCobrR.PerformClick()
                        End Sub
                    ventas.Button1.PerformClick()
-                   Assert.Equal({"No se ha puesto la forma de pago", "Hay que devolver 3,80"}, Ui.Messages)
+                   Assert.Equal({"No se ha puesto la forma de pago", "El total pagado no coincide con el total a cobrar", "Hay que devolver 3,80"}, Ui.Messages)
                    Dim line = Ui.Query("select TZCobrado, TZTicket, TZPago from Trazas2 join Productos on IDProducto = TZIDProducto where TZMESA = 4 and Nombre = 'Café'").Rows(0)
                    Assert.Equal({"S", nextTicket.ToString(), "0"}, {line(0).ToString(), line(1).ToString(), line(2).ToString()})
                    Assert.Equal(1, CInt(Ui.Scalar("select count(*) from MOVIMIENTOS where MVTIPOMOV = 5 and MVTICKET = @p0", nextTicket)))
@@ -291,12 +293,20 @@ Public Class PaymentRuleTests
     <Fact>
     Public Sub Partial_charge_by_card_pays_only_the_chosen_line()
         Ui.Run(Sub()
+                   Steps.Product("Agua", "1,5", 1)
                    Dim ventas = TonicAndJuice(22)
+                   Steps.Order(ventas, "Bebidas", "Agua")
                    Ui.OnModal(GetType(Cobrar)) =
                        Sub(f)
                            Dim cobrar = CType(f, Cobrar)
+                           ChooseLine(cobrar, "Zumo")
+                           cobrar.Buttontarjeta.PerformClick()
+                           cobrar.Buttonel3.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
+                           ' a second partial charge on the lines that are left
                            ChooseLine(cobrar, "Tónica")
                            cobrar.Buttontarjeta.PerformClick()
+                           cobrar.ButtonLimpTk.PerformClick()
                            cobrar.Buttonel2.PerformClick()
                            cobrar.ButtonCobrR.PerformClick()
                            cobrar.ButtonSalir.PerformClick()
@@ -304,7 +314,8 @@ Public Class PaymentRuleTests
                    ventas.Button1.PerformClick()
                    Assert.Empty(Ui.Messages)
                    Assert.Equal({"S", "1"}, {Line(22, "Tónica")(0).ToString(), Line(22, "Tónica")(1).ToString()})
-                   Assert.Equal("N", Line(22, "Zumo")(0).ToString())
+                   Assert.Equal("S", Line(22, "Zumo")(0).ToString())
+                   Assert.Equal("N", Line(22, "Agua")(0).ToString())
                End Sub)
     End Sub
 
@@ -319,14 +330,17 @@ Public Class PaymentRuleTests
                            cobrar.Buttonefectivo.PerformClick()
                            cobrar.Buttonel5.PerformClick()
                            cobrar.ButtonCobrR.PerformClick()
-                           cobrar.ButtonSalir.PerformClick()
+                           ' the rest by card in mixed mode, no cash: no change to give
+                           cobrar.Button2.PerformClick()
+                           cobrar.Buttonel2.PerformClick()
+                           cobrar.ButtonCobrR.PerformClick()
                        End Sub
                    ventas.Button1.PerformClick()
                    Assert.Equal({"Hay que devolver 2,00"}, Ui.Messages)
                    Dim paid = Line(27, "Zumo")
                    Assert.Equal(3D, CDec(paid(4)))
                    Assert.Equal(3D, CDec(Ui.Scalar("select MVPRECIO from MOVIMIENTOS where MVTIPOMOV = 5 and MVTICKET = @p0", paid(2))))
-                   Assert.Equal("N", Line(27, "Tónica")(0).ToString())
+                   Assert.Equal({"S", "1"}, {Line(27, "Tónica")(0).ToString(), Line(27, "Tónica")(1).ToString()})
                End Sub)
     End Sub
 
