@@ -10,9 +10,10 @@ Partial Public Class Cierre
         TextBoxtotaltarjcaja.Text = Replace(TextBoxtotaltarjcaja.Text, ".", ",")
 
 
-        ' Both differences are compared as text against fixed literals, so the form
-        ' PrintZ_PrintPage writes them in decides whether this check passes.
-        If TextBoxdescuadretarj.Text <> "0" And TextBoxdescuadreefec.Text <> "0,00" Then
+        ' Either difference stops the Z. The card difference is compared as a number, as "Ver
+        ' cuadre" does, and the cash one as text, so the form PrintZ_PrintPage writes it in
+        ' decides whether this check passes.
+        If TextBoxdescuadretarj.Text <> 0 Or TextBoxdescuadreefec.Text <> "0,00" Then
 
             MsgBox("No se puede hacer Z si hay algun descuadre")
 
@@ -20,6 +21,13 @@ Partial Public Class Cierre
 
         Else
 
+            ' The float and the till's card total are typed. Left empty or not a number, they
+            ' stop the Z here rather than failing to convert below.
+            If Not IsNumeric(TextBoxcambio.Text) Or Not IsNumeric(TextBoxtotaltarjcaja.Text) Then
+                MsgBox("Hay que poner el cambio y el total de tarjeta de la caja")
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
 
             ' Expects eight digits, ddmmaaaa, rebuilt below as dd/mm/aaaa. Nothing checks the
             ' entry, and an empty or cancelled entry becomes "//", which is still offered for

@@ -17,12 +17,17 @@ Public Class CierreTests
         Return CInt(Ui.Scalar("select max(TZTicket) from Trazas2"))
     End Function
 
-    ''' <summary>Counts the drawer as the app says (less withdrawals), checks it and makes the Z.</summary>
-    Friend Shared Sub Balance(cierre As Cierre)
+    ''' <summary>Counts the drawer as the app says (less withdrawals).</summary>
+    Friend Shared Sub CountCash(cierre As Cierre)
         Dim cash = CDec(cierre.TextBoxtotalefectivoapp.Text) - CDec(cierre.TextBoxefretirado.Text)
         cierre.TextBox1e.Text = Math.Floor(cash).ToString()
         cierre.TextBox1c.Text = ((cash - Math.Floor(cash)) * 100).ToString("0")
         cierre.Buttonvertotalefec.PerformClick()
+    End Sub
+
+    ''' <summary>Counts the drawer, checks it and the card total and makes the Z.</summary>
+    Friend Shared Sub Balance(cierre As Cierre)
+        CountCash(cierre)
         cierre.TextBoxtotaltarjcaja.Text = cierre.TextBoxtotaltarjapp.Text
         cierre.ButtonTotalapp.PerformClick()
         Ui.Inputs.Enqueue(Date.Today.ToString("ddMMyyyy"))
@@ -72,6 +77,23 @@ Public Class CierreTests
                    cierre.ButtonimprimirZ.PerformClick()
                    Assert.Equal({"No cuadra el efectivo total", "No cuadra las tajetas en el total", "No se puede hacer Z si hay algun descuadre"}, Ui.Messages)
                    Assert.Equal(Drawing.Color.Salmon, cierre.TextBoxdescuadreefec.BackColor)
+
+                   ' the cash counted right, the card still off
+                   Ui.Messages.Clear()
+                   CountCash(cierre)
+                   cierre.ButtonTotalapp.PerformClick()
+                   cierre.ButtonimprimirZ.PerformClick()
+                   Assert.Equal({"No cuadra las tajetas en el total", "No se puede hacer Z si hay algun descuadre"}, Ui.Messages)
+
+                   ' both right, the float emptied
+                   Ui.Messages.Clear()
+                   cierre.TextBoxtotaltarjcaja.Text = cierre.TextBoxtotaltarjapp.Text
+                   cierre.ButtonTotalapp.PerformClick()
+                   Dim float = cierre.TextBoxcambio.Text
+                   cierre.TextBoxcambio.Text = ""
+                   cierre.ButtonimprimirZ.PerformClick()
+                   Assert.Equal({"Hay que poner el cambio y el total de tarjeta de la caja"}, Ui.Messages)
+                   cierre.TextBoxcambio.Text = float
 
                    Ui.Messages.Clear()
                    Dim before = Ui.PrintedSoFar("POS-80A")
