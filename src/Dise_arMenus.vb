@@ -621,9 +621,8 @@ Public Class DiseñarMenus
     End Sub
 
     ''' <summary>
-    ''' Unlike the row-header click, this only records the menu id and name. The price, supplement,
-    ''' in-use and component fields keep whatever they held, and Guardar writes those values to this
-    ''' menu.
+    ''' Like the row-header click, this loads the menu's price, supplement, in-use and component
+    ''' fields, so Guardar writes this menu's own values back to it.
     ''' </summary>
     Private Sub dgvDMenus_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDMenus.CellContentClick
         If e.RowIndex < 0 Then
@@ -637,6 +636,7 @@ Public Class DiseñarMenus
         ' RellenalosMenus.
         LabelMenuselec.Text = fila.Cells(0).Value.ToString()
         MenuSelec = fila.Cells(3).Value.ToString()
+        ActualizaComponentesAD()
     End Sub
 
     ''' <summary>

@@ -92,6 +92,7 @@ Public Class MenuTypeTests
     <Fact>
     Public Sub A_menu_type_is_added_changed_given_courses_and_deleted()
         Ui.Run(Sub()
+                   Steps.MenuType("MENU INFANTIL", "8.00")
                    Dim form = Steps.FromMenu(Of DiseñarMenus)("Nuevo Menú")
                    form.TextBoxNuevoMenu.Text = "MEN"
                    form.BtnAñadirMenu.PerformClick()
@@ -117,6 +118,15 @@ Public Class MenuTypeTests
                    form.TextBoxPrecioMenu.Text = "27,50"
                    form.ButtonGuardarMenu.PerformClick()
                    Assert.Equal(27.5D, CDec(Ui.Scalar("select MU2PRECIOD from TIPOMENU2 where MU2ID = @p0", id)))
+
+                   ' another menu chosen by a cell keeps its own price
+                   row = form.dgvDMenus.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("MU2NOMBRE").Value) = "MENU DE GRUPO")
+                   row.Selected = True
+                   Steps.Handler(form, "dgvDMenus_RowHeaderMouseClick", form.dgvDMenus, New DataGridViewCellMouseEventArgs(-1, row.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                   row = form.dgvDMenus.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("MU2NOMBRE").Value) = "MENU INFANTIL")
+                   Steps.Handler(form, "dgvDMenus_CellContentClick", form.dgvDMenus, New DataGridViewCellEventArgs(0, row.Index))
+                   form.ButtonGuardarMenu.PerformClick()
+                   Assert.Equal(8D, CDec(Ui.Scalar("select MU2PRECIOD from TIPOMENU2 where MU2NOMBRE = 'MENU INFANTIL'")))
 
                    row = form.dgvDMenus.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("MU2NOMBRE").Value) = "MENU DE GRUPO")
                    Steps.Handler(form, "dgvDMenus_CellContentClick", form.dgvDMenus, New DataGridViewCellEventArgs(0, row.Index))
