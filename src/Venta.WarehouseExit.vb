@@ -110,37 +110,15 @@ Partial Public Class Venta
 
     End Sub
 
+    ''' <summary>
+    ''' The slip shows Tickettx, the ticket its lines were saved under just before printing.
+    ''' </summary>
     Private Sub PrintSalidaAlmacen_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintSalidaAlmacen.PrintPage
-        Dim CMD As New SqlClient.SqlCommand("select max(TZTicket) as TZTicket from trazas ", ConexionCalrirel)
-
-        Dim DA As New SqlClient.SqlDataAdapter(CMD)
-        Dim dt As New DataTable
-        CMD.CommandTimeout = 100
-        Try
-            DA.Fill(dt)
-        Catch ex As Exception
-            MsgBox("No se ha podido obtener el numero de ticket", MsgBoxStyle.Critical, Title:=Nothing)
-            Me.Cursor = Cursors.Default
-            Exit Sub
-        End Try
-
-        Dim salida As Integer
         Dim xx As Single
         Dim yy As Single
         Dim total As String
         Dim imptotal As Double
         Dim precio, cantidad, productoTexto As Object
-
-        ' The ticket number is worked out again here at print time, from the highest TZTicket
-        ' stored after the rows were saved.
-        salida = dt.Rows(0)("TZTicket")
-
-        If salida = 0 Then
-            Tickettx = 1
-        Else
-            Tickettx = Convert.ToString(dt.Rows(0)("TZTicket"))
-            Tickettx = Tickettx + 1
-        End If
 
         xx = 1.0
         Dim fuente As New Font("Arial", 8, FontStyle.Bold)

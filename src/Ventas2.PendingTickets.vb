@@ -115,9 +115,9 @@ Partial Public Class Ventas2
             Exit Sub
         End Try
 
-        Dim numerodeTicket = CInt(dt.Rows(0)("TZTicket"))
+        Dim numerodeTicket = If(IsDBNull(dt.Rows(0)("TZTicket")), 0, CInt(dt.Rows(0)("TZTicket")))
 
-        ' A maximum of zero starts the numbering at 1.
+        ' A maximum of zero, or none while trazas is empty, starts the numbering at 1.
         If numerodeTicket = 0 Then
             Tickettx = 1
         Else

@@ -50,7 +50,7 @@ Partial Public Class Ventas2
         Next
     End Sub
 
-    Private Sub ButtonPaneltra_Click(sendert As Object, e As EventArgs) Handles ButtonPaneltra.Click
+    Private Sub ButtonPaneltra_Click(sendert As Object, e As EventArgs)
 
 
         ' Sender is read late-bound (.text and .name), so it must be a control carrying the worker
@@ -60,37 +60,10 @@ Partial Public Class Ventas2
         Labeltra.Text = sendert.text
     End Sub
 
+    ''' <summary>
+    ''' The slip shows Tickettx, the ticket its lines were saved under just before printing.
+    ''' </summary>
     Private Sub PrintSalidaAlmacen_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintSalidaAlmacen.PrintPage
-        Dim cmd As SqlCommand
-        Dim da As SqlDataAdapter
-        Dim da1 As SqlDataAdapter
-        Dim dt As DataTable
-        cmd = New SqlCommand("select max(TZTicket) as TZTicket from trazas ", ConexionBetania)
-        da = New SqlDataAdapter(cmd)
-        dt = New DataTable
-
-        cmd.CommandTimeout = 100
-
-
-        'anota el numero de ticket de la tabla trazas ++1. El maximo tzticket E induido en trazas.
-
-        Try
-            da.Fill(dt)
-        Catch ex As Exception
-            MsgBox("No se ha podido obtener el numero de ticket", MsgBoxStyle.Critical)
-            Cursor = Cursors.Default
-            Exit Sub
-        End Try
-        ' A maximum of 0 starts numbering at 1. Otherwise the ticket is the maximum plus one.
-        Dim tk = CInt(dt.Rows(0).Item("TZTicket"))
-        If tk = 0 Then
-            Tickettx = 1
-        Else
-            Tickettx = Convert.ToString(dt.Rows(0).Item("TZTicket"))
-            ' Tickettx holds the string here, and adding 1 converts it late-bound: "41" + 1 gives
-            ' 42.
-            Tickettx = Tickettx + 1
-        End If
         'Imprimir el Ticket a Almacen
 
         Dim x As Single = 1
