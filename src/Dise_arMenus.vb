@@ -629,13 +629,9 @@ Public Class DiseñarMenus
             Exit Sub
         End If
         ' The grid keeps the default RowHeaderSelect mode, where clicking a cell does not select
-        ' its row. The row is selected here so that SelectedRows holds it.
+        ' its row. The row is selected here so that SelectedRows holds it, and
+        ' ActualizaComponentesAD reads the menu's id, name and fields from it.
         dgvDMenus.Rows(e.RowIndex).Selected = True
-        Dim fila As DataGridViewRow = dgvDMenus.Rows(e.RowIndex)
-        ' Cells(0) and Cells(3) are MU2NOMBRE and MU2ID, by the column order of the SELECT in
-        ' RellenalosMenus.
-        LabelMenuselec.Text = fila.Cells(0).Value.ToString()
-        MenuSelec = fila.Cells(3).Value.ToString()
         ActualizaComponentesAD()
     End Sub
 
